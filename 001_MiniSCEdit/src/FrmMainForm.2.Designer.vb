@@ -1,0 +1,62 @@
+Partial Class FrmMainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem4 As System.Windows.Forms.MenuItem
+    Friend WithEvents StatusBar1 As System.Windows.Forms.StatusBar
+    Friend WithEvents FaTabStrip1 As FarsiLibrary.Win.FATabStrip
+    Friend WithEvents ToolBar1 As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton2 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton3 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton4 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents Custom1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
+    Friend WithEvents Csharp1 As System.Windows.Forms.MenuItem
+    Friend WithEvents VisualBasicMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents HtmlMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents JavaScriptMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents SQL1 As System.Windows.Forms.MenuItem
+    Friend WithEvents PhpMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ToolBarButton10 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton11 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton12 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton13 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton14 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton5 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton6 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton7 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton8 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton15 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents MenuItem13 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem14 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem15 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem16 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem17 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem18 As System.Windows.Forms.MenuItem
+    Friend WithEvents UndoToolStripMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents RedoToolStripMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem21 As System.Windows.Forms.MenuItem
+    Friend WithEvents CutToolStripMenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents CopyToolStripMenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents PasteToolStripMenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents DeleteToolStripMenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem26 As System.Windows.Forms.MenuItem
+    Friend WithEvents ClearClipboardToolStripMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenu
+    Friend WithEvents CutToolStripMenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents CopyToolStripMenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents PasteToolStripMenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents DeleteToolStripMenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem19 As System.Windows.Forms.MenuItem
+    Friend WithEvents SelectAllToolStripMenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents MenuItem22 As System.Windows.Forms.MenuItem
+    Friend WithEvents WordWrapMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem23 As System.Windows.Forms.MenuItem
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class FrmMainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItem79 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem80 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem81 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem83 As System.Windows.Forms.MenuItem
+    Friend WithEvents TabControl1 As FarsiLibrary.Win.FATabStrip
+    Friend WithEvents FaTabStripItem1 As FarsiLibrary.Win.FATabStripItem
+    Friend WithEvents FastColoredTextBox1 As FastColoredTextBoxNS.FastColoredTextBox
+    Friend WithEvents MenuItem31 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem82 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem84 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem85 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem86 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem87 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem88 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem89 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem91 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem92 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem93 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem94 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem95 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem96 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem97 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem98 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem99 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem100 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem101 As System.Windows.Forms.MenuItem
+    Friend WithEvents StatusBarPanel3 As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents MenuItem103 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem102 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem104 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem105 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem107 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem108 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem109 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem110 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem111 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem106 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem112 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem113 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem114 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem115 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem116 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem117 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem118 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem119 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem120 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem121 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem122 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem123 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem124 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem125 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem126 As System.Windows.Forms.MenuItem
+End Class

@@ -1,0 +1,51 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ITEM_ProtectSelectedText As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem60 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_CopyToClipboard As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_CurrentFileName As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_CurrentFilePath As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_CurrentFileDirectory As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_ClearClipboard As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem66 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_LineOperations As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_SplitLines As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_JoinLines As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_RemoveBlankLines As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem71 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_DuplicateLines As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_CompressLines As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem74 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_SortLinesAscending As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_SortLinesDescending As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem77 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_SelectCurrentLine As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_DeleteDuplicateLines As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_DeleteLine As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_BlankOperations As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_TrimLeadingSpaces As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_TrimTrailingSpaces As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_TrimLeadingAndTrailingSpaces As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem88 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_EOLToSpace As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_TABToSpace As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_SpaceToTAB As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem92 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_SpaceToNewLine As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_NewLineToSpace As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem95 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_ConvertCase As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_UpperCase As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_LowerCase As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_SentenceCase As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_TitleCase As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem101 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_InvertedCase As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_ReversedCase As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem104 As System.Windows.Forms.MenuItem
+    Friend WithEvents ASCIIHEXToolStripMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents HEXASCIIToolStripMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem107 As System.Windows.Forms.MenuItem
+    Friend WithEvents ASCIIBINToolStripMenuItem As System.Windows.Forms.MenuItem
+End Class

@@ -1,0 +1,53 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ITEM_DeselectAll As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem169 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_MoveCursorTo As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_BeginningOfDoc As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_MiddleOfDoc As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_EndOfDoc As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem174 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_SetReadOnly As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_MarkClean As System.Windows.Forms.MenuItem
+    Friend WithEvents MITEM_Format As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_Cursor As System.Windows.Forms.MenuItem
+    Friend WithEvents IBeamToolStripMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents CrossToolStripMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_RulerView As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_VerticalNumbers As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem190 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_WordWrap As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_Font As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_BulletStyle As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem194 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_IncreaseIndent As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_DecreaseIndent As System.Windows.Forms.MenuItem
+    Friend WithEvents MITEM_View As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_TopMost As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_TransparentMode As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_FullScreen As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem202 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_GeneralSettings As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_CustomizeToolbar As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_TabSelect As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_FirstTab As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_SecondTab As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_ThirdTab As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_FourthTab As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem210 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_NextTab As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_PerviousTab As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem213 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_Toolbar As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_FormatBar As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_StatusBar As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_Ruler As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_MinimizeToTray As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_RulerValue As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem224 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_OnScreenKeyboard As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_Calc As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_WindowsExplorer As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem228 As System.Windows.Forms.MenuItem
+End Class

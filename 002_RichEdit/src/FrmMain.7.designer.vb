@@ -1,0 +1,52 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ITEM_CaptureTab As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem23 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_NewTabPaste As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem25 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem27 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem29 As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_GoogleSearch As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_WikipediaSearch As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_Save As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_FileAsZip As System.Windows.Forms.MenuItem
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ITEM_AllFilesAs As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem40 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem38 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem39 As System.Windows.Forms.MenuItem
+    Friend WithEvents TabControl1 As FlatTabControl.FlatTabControl
+    Friend WithEvents ITEM_AskfmSearch As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_YahooSearch As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_FileAsPDF As System.Windows.Forms.MenuItem
+    Friend WithEvents BottomToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents TopToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents RightToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents LeftToolStripPanel As System.Windows.Forms.ToolStripPanel
+    Friend WithEvents ContentPanel As System.Windows.Forms.ToolStripContentPanel
+    Friend WithEvents ITEM_SwapWithClipborad As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_FindInFiles As System.Windows.Forms.MenuItem
+    Friend WithEvents ITEM_MergeFiles As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem48 As System.Windows.Forms.MenuItem
+    Friend WithEvents CITEM_RenameTab As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem51 As System.Windows.Forms.MenuItem
+    Friend WithEvents CITEM_OpenInExplorer As System.Windows.Forms.MenuItem
+    Friend WithEvents CITEM_OpenInCMD As System.Windows.Forms.MenuItem
+    Friend WithEvents CITEM_Reload As System.Windows.Forms.MenuItem
+    Friend WithEvents CITEM_DocSummary As System.Windows.Forms.MenuItem
+    Friend WithEvents ContextMenuStrip2 As CsContextMenu
+    Friend WithEvents CITEM_Cut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CITEM_Copy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CITEM_Paste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CITEM_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CITEM_SelectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CITEM_ConvTo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CITEM_UpperCase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CITEM_LowerCase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CITEM_SentenceCase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CITEM_TitleCase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CITEM_InvertedCase As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,52 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SS1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents FormatBar As System.Windows.Forms.ToolStrip
+    Friend WithEvents TBAR_AlignLeft As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_AlignCenter As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_AlignRight As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_Bold As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_Italic As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_Underline As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmbFontSize As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents TBAR_Strikeout As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmbFont As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TBAR_NewTab As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_OpenFile As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_Save As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_Print As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_MarkClean As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_Find As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_Cut As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_Copy As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_Paste As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_Undo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_DateTime As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_WordWrap As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblspcchar As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblnum As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TBAR_BulletPoints As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TBAR_Replace As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TBAR_Redo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lblLineInfo As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbChInfo As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TBAR_TopMost As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_SelFontColor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_SelFont As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_SelBackColor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_CloseAll As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_FullScreen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBAR_ReadOnly As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Spelling1 As NetSpell.SpellChecker.Spelling
+    Friend WithEvents WordDictionary1 As NetSpell.SpellChecker.Dictionary.WordDictionary
+    Friend WithEvents RulerControl1 As Lyquidity.UtilityLibrary.Controls.RulerControl
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+End Class
