@@ -136,6 +136,36 @@ Partial Public Class FrmMainForm
         Return False
     End Function
 
+    ''' <summary>
+    ''' Loads a file into the editor's single tab and picks the syntax whose Open dialog filter
+    ''' entry lists its extension (the entries follow the Language menu), TXT when none does.
+    ''' </summary>
+    Private Sub OpenMyFile(ByVal path As String)
+        If checkExisting(path) Then Exit Sub
+        Dim syntaxItems() As MenuItem = {Custom1, AdaSyntaxMenuItem, AsmSyntaxMenuItem, AUTOIT1, Batch1, Csharp1, CppMenuItem, CSS1, EIFFEL1, HASKELL1, HtmlMenuItem, InfSyntaxMenuItem, IniMenuItem, JavaScriptMenuItem, LISP1, LuaMenuItem, ObjectiveCMenuItem, PASCAL1, PERL1, PhpMenuItem, PYTHON1, SCALA1, SHELL1, SQL1, VisualBasicMenuItem, VhdlSyntaxMenuItem, XML1}
+        Dim filters() As String = ofd.Filter.Split("|"c)
+        Dim syntax As MenuItem = Custom1
+        For i As Integer = 0 To syntaxItems.Length - 1
+            If filters(i * 2 + 1).Split(";"c).Contains("*" & IO.Path.GetExtension(path).ToLower()) Then syntax = syntaxItems(i)
+        Next
+        FastColoredTextBox1.Text = File.ReadAllText(path)
+        syntax.PerformClick()
+        FastColoredTextBox1.ClearUndo()
+        FastColoredTextBox1.IsChanged = False
+        FaTabStripItem1.Tag = path
+        FaTabStripItem1.Title = IO.Path.GetFileName(path)
+        INIWrite(App_Path() & "/SCE_Settings.ini", "MISC", "LastOpenedFile", path)
+    End Sub
+
+    Private Sub MenuItem23_Click(ByVal sender As System.Object,
+                                 ByVal e As System.EventArgs) Handles MenuItem23.Click 'Open
+        If ofd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            OpenMyFile(ofd.FileName)
+            mruList.AddItem(ofd.FileName)
+            CurrentSyntax()
+        End If
+    End Sub
+
 #End Region
 
 #Region "Save"

@@ -155,6 +155,34 @@ Partial Public Class FrmMainForm
 		INIWrite(App_Path() & "/SCE_Settings.ini", "HeadBooleans", "AutoCompleteBrackets", CStr(MenuItem146.Checked))
 	End Sub
 
+	''' <summary>
+	''' Folding steps of the Trim commands: each adds one trimmed line to the text built so far,
+	''' joined by a line break. The Copy variants serve the whole-document branch.
+	''' </summary>
+	Private Function AppendLineTrimEnd(ByVal acc As String, ByVal line As String) As String
+		Return If(acc.Length = 0, "", acc & Environment.NewLine) & line.TrimEnd()
+	End Function
+
+	Private Function AppendLineTrimmed(ByVal acc As String, ByVal line As String) As String
+		Return If(acc.Length = 0, "", acc & Environment.NewLine) & line.Trim()
+	End Function
+
+	Private Function AppendLineTrimStart(ByVal acc As String, ByVal line As String) As String
+		Return If(acc.Length = 0, "", acc & Environment.NewLine) & line.TrimStart()
+	End Function
+
+	Private Function AppendLineTrimEndCopy(ByVal acc As String, ByVal line As String) As String
+		Return AppendLineTrimEnd(acc, line)
+	End Function
+
+	Private Function AppendLineTrimmedCopy(ByVal acc As String, ByVal line As String) As String
+		Return AppendLineTrimmed(acc, line)
+	End Function
+
+	Private Function AppendLineTrimStartCopy(ByVal acc As String, ByVal line As String) As String
+		Return AppendLineTrimStart(acc, line)
+	End Function
+
 
 #End Region
 

@@ -14,9 +14,6 @@ Imports Lyquidity.UtilityLibrary.Controls.RulerControl
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private Const EM_LINEINDEX As Integer = &HBB
-    Private Const EM_LINELENGTH As Integer = &HC1
-    Private Const EM_LINEFROMCHAR As Integer = &HC9
 
     ''' <summary>
     ''' Puts the error type, message and inner exception into one critical box, so a failed

@@ -188,7 +188,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ManageFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_ManageFiles.Click
-        FrmManageFiles.ShowDialog()
+        FrmChooseItem.ShowDialog()
     End Sub
 
     Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_Print.Click

@@ -6,9 +6,6 @@ Imports System.Text.RegularExpressions
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Const EM_LINEINDEX As Int32 = &HBB
-    Const EM_LINELENGTH As Int32 = &HC1
-    Const EM_LINEFROMCHAR As Int32 = &HC9
 
     Private Sub JoinLinesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_JoinLines.Click
         Try

@@ -313,7 +313,7 @@ Partial Public Class FrmMain
                     ' renders where that font is not installed.
                     mainText.Font = FontFactory.GetFont(Application.StartupPath & ekI1ilMRELhtSOAtZU.eejtfkcrlGw2SwoiQ6.eBtrhqJVQ(150692), ekI1ilMRELhtSOAtZU.eejtfkcrlGw2SwoiQ6.eBtrhqJVQ(150726), BaseFont.EMBEDDED)
                     ' Only plain Text is written; rich-text formatting is lost.
-                    mainText.Add(CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text)
+                    mainText.Add(New Chunk(CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text))
                     doc.Add(mainText)
                     doc.Close()
                 Catch dex As iTextSharp.text.DocumentException

@@ -356,7 +356,7 @@ Partial Public Class FrmMain
         Me.CITEM_ReadOnlyFlag = New System.Windows.Forms.MenuItem()
         Me.CITEM_ClearReadOnlyFlag = New System.Windows.Forms.MenuItem()
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
-        Me.TabControl1 = New FlatTabControl.FlatTabControl()
+        Me.TabControl1 = New TabControl()
         Me.ContextMenuStrip2 = New RichEdit.CsContextMenu()
         Me.CITEM_Undo = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripSeparator()

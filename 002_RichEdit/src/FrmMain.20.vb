@@ -11,15 +11,6 @@ Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
 
-    ''' <summary>
-    ''' Each value is a separate bit, so flags can be combined with Or.
-    ''' </summary>
-    Public Enum BinFlags As UInteger
-        SHERB_NOCONFIRMATION = &H1
-        SHERB_NOPROGRESSUI = &H2
-        SHERB_NOSOUND = &H4
-    End Enum
-
 
     ''' <summary>
     ''' True only when the file is strictly larger than 5 MB (5,242,880 bytes), so a file of exactly

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents AutoSaveTMR As System.Windows.Forms.Timer
+    Public WithEvents AutoSaveTMR As New System.Windows.Forms.Timer
     Public WithEvents mruList As RichEdit.BrariLio.MRUMenu
 
     Public Function INIRead(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String) As String

@@ -16,7 +16,7 @@ Partial Class FrmMain
     Friend WithEvents MenuItem40 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem38 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem39 As System.Windows.Forms.MenuItem
-    Friend WithEvents TabControl1 As FlatTabControl.FlatTabControl
+    Friend WithEvents TabControl1 As TabControl
     Friend WithEvents ITEM_AskfmSearch As System.Windows.Forms.MenuItem
     Friend WithEvents ITEM_YahooSearch As System.Windows.Forms.MenuItem
     Friend WithEvents ITEM_FileAsPDF As System.Windows.Forms.MenuItem

@@ -106,7 +106,6 @@ Partial Public Class FrmMain
         PrintPreviewDialog1.ShowIcon = False
         AddHandler Timer2.Tick, AddressOf Timer2_Tick
         AddHandler Timer3.Tick, AddressOf Timer3_Tick
-        AddHandler AutoSaveTMR.Tick, AddressOf AutoSaveTMR_Tick
         ' Both timers tick every 100 ms. Timer2 refreshes the line and character labels, the paste
         ' items and the read-aloud caption.
         Timer2.Enabled = True
@@ -117,12 +116,12 @@ Partial Public Class FrmMain
         AutoSaveTMR.Enabled = INIRead(Application.StartupPath + AutoSaveFile, AutoSaveFileSection, "Enabled", "False")
         ConvertAutoSaveMinutes()
     End Sub
-    Dim ASDF As String = Application.StartupPath
+    Friend ASDF As String = Application.StartupPath
 
 
     Dim PrintPreviewDialog1 As New PrintPreviewDialog, PrintDialog1 As New PrintDialog, PageSetupDialog1 As New PageSetupDialog, PrintDocument1 As New Printing.PrintDocument, NotifyIcon1 As New NotifyIcon
-    Dim ColorDialog1 As New ColorDialog, OpenFileDialog1 As New OpenFileDialog, FontDialog1 As New FontDialog, ofd As New OpenFileDialog
-    Dim Timer2 As New Timer, Timer3 As New Timer, AutoSaveTMR As New Timer
+    Friend ColorDialog1 As New ColorDialog, OpenFileDialog1 As New OpenFileDialog, FontDialog1 As New FontDialog, ofd As New OpenFileDialog
+    Dim Timer2 As New Timer, Timer3 As New Timer
 
 
     Private Sub ClearToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -18,6 +18,7 @@ Namespace BrariLio
         Private _showClearText As String = "Clear Recent Files"
         Private _validate As Boolean = True 'Validate file paths exist before adding them
         Private _storeRelativePaths As Boolean = False 'Whether to store relative paths to files
+        Private _autoResize As Boolean = True 'Fit the width of file names to the owner form
         Private _owner As Form 'Parent form
         Private WithEvents _frm As New Form 'Form used to show greater detail about MRU list
         Private WithEvents _listbox As New ListBox 'Listbox used to select item from details form
@@ -144,6 +145,20 @@ Namespace BrariLio
             End Get
             Set(ByVal Value As Boolean)
                 _storeRelativePaths = Value
+            End Set
+        End Property
+
+        'Setting it again, as the owner's resize does, fits Width to the owner's width
+        Public Property AutoResize() As Boolean
+            Get
+                Return _autoResize
+            End Get
+            Set(ByVal Value As Boolean)
+                _autoResize = Value
+                If Value And _owner IsNot Nothing Then
+                    Width = Math.Max(10, _owner.Width \ Math.Max(1, TextRenderer.MeasureText("x", _owner.Font).Width))
+                    buildMenu()
+                End If
             End Set
         End Property
 #End Region

@@ -75,5 +75,22 @@ Namespace ShellAssociation
                 Exit For
             Next
         End Sub
+
+        ''' <summary>
+        ''' Registers the running program under App Paths, so the Run box starts it by its file name.
+        ''' </summary>
+        Friend Shared Sub SetRunCommand()
+            Dim registryKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\App Paths\" & Path.GetFileName(Application.ExecutablePath))
+            registryKey.SetValue(String.Empty, Application.ExecutablePath)
+            registryKey.SetValue("Path", ApplicationExecutionPath())
+            registryKey.Close()
+        End Sub
+
+        ''' <summary>
+        ''' Removes the running program from App Paths.
+        ''' </summary>
+        Friend Shared Sub RemoveRunCommand()
+            Registry.CurrentUser.DeleteSubKeyTree("Software\Microsoft\Windows\CurrentVersion\App Paths\" & Path.GetFileName(Application.ExecutablePath), False)
+        End Sub
     End Class
 End Namespace

@@ -1,0 +1,16 @@
+#!/bin/bash
+# Builds the solution, runs every test assembly under Mono inside Xvfb and prints "N passed, N failed".
+cd "$(dirname "$0")/.." || exit 1
+dotnet build Editors.sln -v q -nologo || exit 1
+export MONO_IOMAP=all PATH="$PWD/stubs/bin:$PATH"
+passed=0; failed=0
+for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
+  dir=$(dirname "$dll")
+  out=$(cd "$dir" && xvfb-run -a mono xunit.console.exe "$(basename "$dll")" -noappdomain -noshadow -parallel none 2>&1)
+  echo "$out"
+  sum=$(echo "$out" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
+  t=$(echo "$sum" | sed -E 's/Total: ([0-9]+).*/\1/'); e=$(echo "$sum" | sed -E 's/.*Errors: ([0-9]+).*/\1/'); f=$(echo "$sum" | sed -E 's/.*Failed: ([0-9]+)/\1/')
+  if [ -z "$sum" ]; then failed=$((failed + 1)); else passed=$((passed + t - f)); failed=$((failed + f + e)); fi
+done
+echo "$passed passed, $failed failed"
+[ "$failed" -eq 0 ]
