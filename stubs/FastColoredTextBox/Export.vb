@@ -144,30 +144,63 @@ Namespace FastColoredTextBoxNS
             Next
         End Sub
 
-        ''' <summary>A print document of the text with the settings' header and footer, shown in a print preview.</summary>
+        ''' <summary>Draws one page: header, as much of rest as fits, footer; returns what is left.</summary>
+        Private Function DrawPage(g As Graphics, m As Rectangle, rest As String, page As Integer, tb As FastColoredTextBox, settings As PrintDialogSettings) As String
+            Using f As New Font(tb.Font.FontFamily, 10.0F), hf As New Font(FontFamily.GenericSansSerif, 9.0F)
+                Dim hh As Single = hf.GetHeight(g)
+                DrawBand(g, settings.Header, settings.Title, page, hf, New RectangleF(m.Left, m.Top - hh * 2, m.Width, hh))
+                DrawBand(g, settings.Footer, settings.Title, page, hf, New RectangleF(m.Left, m.Bottom + hh, m.Width, hh))
+                Dim chars, linesFilled As Integer
+                g.MeasureString(rest, f, m.Size, StringFormat.GenericTypographic, chars, linesFilled)
+                If chars = 0 AndAlso rest.Length > 0 Then chars = rest.Length
+                g.DrawString(rest.Substring(0, chars), f, Brushes.Black, m, StringFormat.GenericTypographic)
+                Return rest.Substring(chars)
+            End Using
+        End Function
+
+        ''' <summary>A print document of the text with the settings' header and footer, shown in a print preview
+        ''' (Mono's own preview needs an installed printer, so the pages are drawn here); Print sends the document on.</summary>
         Friend Sub Print(tb As FastColoredTextBox, settings As PrintDialogSettings)
             Dim doc As New PrintDocument() With {.DocumentName = settings.Title}
-            Dim rest As String = "", page As Integer = 0
+            Dim restP As String = "", pageP As Integer = 0
             AddHandler doc.BeginPrint, Sub()
-                                           rest = tb.RawText.Replace(vbTab, "    ")
-                                           page = 0
+                                           restP = tb.RawText.Replace(vbTab, "    ")
+                                           pageP = 0
                                        End Sub
             AddHandler doc.PrintPage, Sub(s, e)
-                                          page += 1
-                                          Dim m As Rectangle = e.MarginBounds
-                                          Using f As New Font(tb.Font.FontFamily, 10.0F), hf As New Font(FontFamily.GenericSansSerif, 9.0F)
-                                              Dim hh As Single = hf.GetHeight(e.Graphics)
-                                              DrawBand(e.Graphics, settings.Header, settings.Title, page, hf, New RectangleF(m.Left, m.Top - hh * 2, m.Width, hh))
-                                              DrawBand(e.Graphics, settings.Footer, settings.Title, page, hf, New RectangleF(m.Left, m.Bottom + hh, m.Width, hh))
-                                              Dim chars, linesFilled As Integer
-                                              e.Graphics.MeasureString(rest, f, m.Size, StringFormat.GenericTypographic, chars, linesFilled)
-                                              e.Graphics.DrawString(rest.Substring(0, chars), f, Brushes.Black, m, StringFormat.GenericTypographic)
-                                              rest = rest.Substring(chars)
-                                          End Using
-                                          e.HasMorePages = rest.Length > 0
+                                          pageP += 1
+                                          restP = DrawPage(e.Graphics, e.MarginBounds, restP, pageP, tb, settings)
+                                          e.HasMorePages = restP.Length > 0
                                       End Sub
-            Using dlg As New PrintPreviewDialog() With {.Document = doc, .Text = settings.Title, .Width = 800, .Height = 600}
+            Using dlg As New Form() With {.Text = "Print preview - " & settings.Title, .Name = "PrintPreview", .Width = 520, .Height = 640, .StartPosition = FormStartPosition.CenterParent, .ShowInTaskbar = False}
+                Dim pagesPanel As New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .AutoScroll = True, .BackColor = Color.Gray}
+                Dim bar As New FlowLayoutPanel() With {.Dock = DockStyle.Top, .Height = 32}
+                Dim btPrint As New Button() With {.Text = "Print", .Name = "btPrint"}, btClose As New Button() With {.Text = "Close", .Name = "btClose", .DialogResult = DialogResult.Cancel}
+                AddHandler btPrint.Click, Sub()
+                                              Try
+                                                  doc.Print()
+                                              Catch ex As Exception
+                                                  MessageBox.Show(dlg, ex.Message, dlg.Text)
+                                              End Try
+                                          End Sub
+                bar.Controls.AddRange({btPrint, btClose})
+                dlg.Controls.Add(pagesPanel)
+                dlg.Controls.Add(bar)
+                dlg.CancelButton = btClose
+                Dim rest As String = tb.RawText.Replace(vbTab, "    "), page As Integer = 0
+                Do
+                    page += 1
+                    Dim bmp As New Bitmap(827, 1169)
+                    Using g As Graphics = Graphics.FromImage(bmp)
+                        g.Clear(Color.White)
+                        rest = DrawPage(g, New Rectangle(100, 100, 627, 969), rest, page, tb, settings)
+                    End Using
+                    pagesPanel.Controls.Add(New PictureBox() With {.Image = bmp, .SizeMode = PictureBoxSizeMode.Zoom, .Size = New Size(414, 585), .Margin = New Padding(20), .Name = "page" & page})
+                Loop While rest.Length > 0
                 dlg.ShowDialog(tb.FindForm())
+                For Each pb As PictureBox In pagesPanel.Controls
+                    pb.Image.Dispose()
+                Next
             End Using
         End Sub
 

@@ -19,6 +19,14 @@ Namespace FastColoredTextBoxNS
                 Return MyBase.ProcessCmdKey(msg, keyData)
             End Function
 
+            Protected Overrides Sub WndProc(ByRef m As Message)
+                MyBase.WndProc(m)
+                If m.Msg <> &HF OrElse Not IsHandleCreated Then Return
+                Using g As Graphics = CreateGraphics()
+                    Owner.PaintOverlay(g)
+                End Using
+            End Sub
+
             Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
                 MyBase.OnKeyPress(e)
                 If Not e.Handled AndAlso Not Char.IsControl(e.KeyChar) Then Owner.ProcessChar(e.KeyChar)
@@ -27,8 +35,8 @@ Namespace FastColoredTextBoxNS
         End Class
 
         Private Structure CharView
-            Public Fore, Back As Integer
-            Public Hidden, Known As Boolean
+            Public Fore As Integer
+            Public ForeOk, Hidden, FontOk As Boolean
         End Structure
 
         Private Class Snapshot
@@ -37,7 +45,7 @@ Namespace FastColoredTextBoxNS
         End Class
 
         Friend ReadOnly Box As New EditBox()
-        Private ReadOnly gutter As New Gutter(Me)
+        Private ReadOnly sidebar As New Gutter(Me)
         Private txt As String = ""
         Private ReadOnly lineStarts As New List(Of Integer) From {0}
         Private ReadOnly lines As New List(Of Line)()
@@ -93,16 +101,16 @@ Namespace FastColoredTextBoxNS
             Box.AcceptsTab = True
             Box.DetectUrls = False
             Box.ScrollBars = RichTextBoxScrollBars.ForcedBoth
-            gutter.Dock = DockStyle.Left
+            sidebar.Dock = DockStyle.Left
             Controls.Add(Box)
-            Controls.Add(gutter)
+            Controls.Add(sidebar)
             MyBase.BackColor = Color.White
             MyBase.ForeColor = Color.Black
             Font = New Font(FontFamily.GenericMonospace, 9.75F)
             AddHandler Box.TextChanged, AddressOf Box_TextChanged
             AddHandler Box.SelectionChanged, AddressOf Box_SelectionChanged
-            AddHandler Box.VScroll, Sub() gutter.Invalidate()
-            AddHandler Box.Resize, Sub() gutter.Invalidate()
+            AddHandler Box.VScroll, Sub() sidebar.Invalidate()
+            AddHandler Box.Resize, Sub() sidebar.Invalidate()
             AddHandler Box.MouseWheel, AddressOf Box_MouseWheel
             AddHandler Box.DragEnter, Sub(s, e) OnDragEnter(e)
             AddHandler Box.DragOver, Sub(s, e) OnDragOver(e)
@@ -110,7 +118,7 @@ Namespace FastColoredTextBoxNS
             AddHandler Box.MouseUp, AddressOf Box_MouseUp
             AddHandler textTimer.Tick, Sub()
                                            textTimer.Stop()
-                                           gutter.Invalidate()
+                                           sidebar.Invalidate()
                                            RaiseEvent TextChangedDelayed(Me, New TextChangedEventArgs(Range))
                                        End Sub
             AddHandler selTimer.Tick, Sub()
@@ -186,7 +194,7 @@ Namespace FastColoredTextBoxNS
         End Function
 
         Private Sub SyncSelection()
-            Dim s As Integer = Box.SelectionStart, e As Integer = s + Box.SelectionLength
+            Dim s As Integer = Math.Min(Box.SelectionStart, txt.Length), e As Integer = Math.Min(s + Box.SelectionLength, txt.Length)
             If Math.Min(caretIdx, anchorIdx) = s AndAlso Math.Max(caretIdx, anchorIdx) = e Then Return
             If anchorIdx = e Then
                 caretIdx = s
@@ -226,7 +234,7 @@ Namespace FastColoredTextBoxNS
                 Next
             End If
             Render()
-            gutter.Invalidate()
+            sidebar.Invalidate()
             RaiseEvent SelectionChanged(Me, EventArgs.Empty)
             selTimer.Stop()
             selTimer.Start()
@@ -234,7 +242,7 @@ Namespace FastColoredTextBoxNS
 
         Friend Sub DoCaretVisible()
             Box.ScrollToCaret()
-            gutter.Invalidate()
+            sidebar.Invalidate()
         End Sub
 
 #End Region
@@ -275,7 +283,7 @@ Namespace FastColoredTextBoxNS
         End Function
 
         Private Sub Box_TextChanged(sender As Object, e As EventArgs)
-            If suppress > 0 Then Return
+            If suppress > 0 OrElse Box.Text.Replace(vbCr, "") = txt Then Return
             If Not inUndo Then
                 undoStack.Add(New Snapshot With {.Text = txt, .Caret = caretIdx, .Anchor = anchorIdx})
                 redoStack.Clear()
@@ -325,7 +333,7 @@ Namespace FastColoredTextBoxNS
             If Language <> Language.Custom Then Syntax.Highlight(Me)
             If _wordWrap Then RaiseWordWrapNeeded(ln, ln + inN)
             Render()
-            gutter.Invalidate()
+            sidebar.Invalidate()
             RaiseEvent TextChanged(Me, args)
             textTimer.Stop()
             textTimer.Start()
@@ -531,7 +539,7 @@ Namespace FastColoredTextBoxNS
         Public Sub DecreaseIndent()
             Dim f, t As Integer
             SelectedLines(f, t)
-            ReplaceLines(f, t, GetLines(f, t).Select(Function(s) If(s.StartsWith(vbTab), s.Substring(1), s.Substring(Math.Min(4, Indent(s.Replace(vbTab, "x"))))))))
+            ReplaceLines(f, t, GetLines(f, t).Select(Function(s) If(s.StartsWith(vbTab), s.Substring(1), s.Substring(Math.Min(4, Indent(s.Replace(vbTab, "x")))))))
         End Sub
 
         ''' <summary>Indents the selected lines by the blocks that the lines before them open.</summary>
@@ -608,7 +616,7 @@ Namespace FastColoredTextBoxNS
                     If Not (VirtualSpace AndAlso SelectionLength = 0 AndAlso (caretIdx = txt.Length OrElse txt(caretIdx) = vbLf)) Then Return False
                     Dim p As Place = CaretPlace()
                     virtualCol = p.iChar + 1
-                    gutter.Invalidate()
+                    sidebar.Invalidate()
                     RaiseEvent SelectionChanged(Me, EventArgs.Empty)
                 Case Else
                     Return False
@@ -685,7 +693,7 @@ Namespace FastColoredTextBoxNS
 
         Private Sub Box_MouseWheel(sender As Object, e As MouseEventArgs)
             If (ModifierKeys And Keys.Control) <> 0 Then Zoom += If(e.Delta > 0, 10, -10)
-            gutter.Invalidate()
+            sidebar.Invalidate()
         End Sub
 
         ''' <summary>With VirtualSpace on, a click past a line's end puts the caret there.</summary>
@@ -745,12 +753,6 @@ Namespace FastColoredTextBoxNS
             Next
         End Sub
 
-        Private Shared Function Blend(under As Color, over As Color) As Color
-            If over.A = 255 OrElse under.IsEmpty Then Return over
-            Dim k As Double = over.A / 255.0
-            Return Color.FromArgb(CInt(under.R + (CInt(over.R) - under.R) * k), CInt(under.G + (CInt(over.G) - under.G) * k), CInt(under.B + (CInt(over.B) - under.B) * k))
-        End Function
-
         ''' <summary>The colours the styles give character i (Empty where none).</summary>
         Friend Sub StyleColors(i As Integer, ByRef fore As Color, ByRef back As Color)
             fore = Color.Empty
@@ -792,63 +794,113 @@ Namespace FastColoredTextBoxNS
             Return res
         End Function
 
-        ''' <summary>Brings the inner box's character colours and hidden lines in line with the styles and view settings.</summary>
+        ''' <summary>Brings the inner box's character colours and hidden lines in line with the styles.</summary>
         Friend Sub Render()
             If suppress > 0 OrElse txt Is Nothing Then Return
-            Dim want(txt.Length - 1) As CharView
-            Dim caretLine As Integer = LineOfIndex(caretIdx)
-            Dim brackets As List(Of Integer) = BracketPositions()
-            For k As Integer = 0 To lineStarts.Count - 1
-                Dim lb As Color = BackColor
-                Dim sb As SolidBrush = TryCast(lines(k).BackgroundBrush, SolidBrush)
-                If sb IsNot Nothing AndAlso sb.Color.A > 0 Then lb = Blend(lb, sb.Color)
-                If k = caretLine AndAlso _currentLineColor.A > 0 AndAlso caretIdx = anchorIdx Then lb = Blend(lb, Color.FromArgb(50, _currentLineColor))
-                For i As Integer = lineStarts(k) To Math.Min(LineEnd(k), txt.Length - 1)
-                    Dim f, b As Color
-                    StyleColors(i, f, b)
-                    If f.IsEmpty Then f = ForeColor
-                    b = If(b.IsEmpty, lb, Blend(lb, b))
-                    If brackets.Contains(i) Then b = Blend(b, Color.FromArgb(80, Color.Lime))
-                    If WideCaret AndAlso i = caretIdx AndAlso caretIdx = anchorIdx AndAlso txt(i) <> vbLf Then
-                        b = CaretColor
-                        f = BackColor
-                    End If
-                    If lines(k).Hidden Then f = b
-                    want(i) = New CharView With {.Fore = f.ToArgb(), .Back = b.ToArgb(), .Hidden = lines(k).Hidden, .Known = True}
-                Next
-            Next
             While rendered.Count < txt.Length
                 rendered.Add(New CharView())
             End While
             Dim s0 As Integer = Box.SelectionStart, l0 As Integer = Box.SelectionLength
             Dim touched As Boolean = False
-            Dim n As Integer = 0
-            While n < txt.Length
-                If want(n).Equals(rendered(n)) Then
-                    n += 1
-                    Continue While
-                End If
-                Dim m As Integer = n + 1
-                While m < txt.Length AndAlso Not want(m).Equals(rendered(m)) AndAlso want(m).Equals(want(n))
-                    m += 1
-                End While
-                suppress += 1
-                touched = True
-                Box.Select(n, m - n)
-                Box.SelectionColor = Color.FromArgb(want(n).Fore)
-                Box.SelectionBackColor = Color.FromArgb(want(n).Back)
-                If want(n).Hidden <> rendered(n).Hidden OrElse Not rendered(n).Known Then Box.SelectionFont = If(want(n).Hidden, New Font(Box.Font.FontFamily, 0.5F), Box.Font)
-                suppress -= 1
-                For i As Integer = n To m - 1
-                    rendered(i) = want(i)
+            suppress += 1
+            ' Mono's RichTextBox: a selection across a line break formats a character too many and can fail
+            ' to place its caret (the formatting is done by then). Fonts go line by line, colours never cross a break.
+            For k As Integer = 0 To lineStarts.Count - 1
+                Dim a As Integer = lineStarts(k), e As Integer = Math.Min(LineEnd(k) + 1, txt.Length)
+                Dim hidden As Boolean = lines(k).Hidden, redo As Boolean = False
+                For i As Integer = a To e - 1
+                    If Not rendered(i).FontOk OrElse rendered(i).Hidden <> hidden Then redo = True
                 Next
-                n = m
-            End While
-            If touched Then
-                suppress += 1
-                Box.Select(s0, l0)
-                suppress -= 1
-            End If
+                If redo AndAlso e > a Then
+                    touched = True
+                    Box.Select(a, e - a)
+                    Try
+                        Box.SelectionFont = If(hidden, New Font(Box.Font.FontFamily, 0.5F), Box.Font)
+                    Catch ex As NullReferenceException
+                    End Try
+                    For i As Integer = a To e - 1
+                        rendered(i) = New CharView With {.Fore = rendered(i).Fore, .ForeOk = rendered(i).ForeOk, .Hidden = hidden, .FontOk = True}
+                    Next
+                    If e < txt.Length AndAlso txt(e - 1) = vbLf AndAlso k + 1 < lines.Count AndAlso lines(k + 1).Hidden <> hidden Then rendered(e) = New CharView With {.Fore = rendered(e).Fore, .ForeOk = rendered(e).ForeOk}
+                End If
+                Dim n As Integer = a
+                While n < LineEnd(k)
+                    Dim f, b As Color
+                    StyleColors(n, f, b)
+                    If f.IsEmpty OrElse hidden Then f = If(hidden, BackColor, ForeColor)
+                    Dim want As Integer = f.ToArgb(), m As Integer = n
+                    While m < LineEnd(k)
+                        If rendered(m).ForeOk AndAlso rendered(m).Fore = want Then Exit While
+                        StyleColors(m, f, b)
+                        If f.IsEmpty OrElse hidden Then f = If(hidden, BackColor, ForeColor)
+                        If f.ToArgb() <> want Then Exit While
+                        m += 1
+                    End While
+                    If m = n Then
+                        n += 1
+                        Continue While
+                    End If
+                    touched = True
+                    Box.Select(n, m - n)
+                    Try
+                        Box.SelectionColor = Color.FromArgb(want)
+                    Catch ex As NullReferenceException
+                    End Try
+                    For i As Integer = n To m - 1
+                        rendered(i) = New CharView With {.Fore = want, .ForeOk = True, .Hidden = rendered(i).Hidden, .FontOk = rendered(i).FontOk}
+                    Next
+                    n = m
+                End While
+            Next
+            If touched Then Box.Select(s0, l0)
+            suppress -= 1
+            Box.Invalidate()
+        End Sub
+
+        Private Function CharX(i As Integer) As Integer
+            If i < txt.Length Then Return Box.GetPositionFromCharIndex(i).X
+            Return If(i = 0, 0, Box.GetPositionFromCharIndex(i - 1).X + TextRenderer.MeasureText("M", Box.Font, Size.Empty, TextFormatFlags.NoPadding).Width)
+        End Function
+
+        ''' <summary>Backgrounds painted over the inner box (it paints none): line colours, the current line, style markers, brackets and the wide caret.</summary>
+        Friend Sub PaintOverlay(g As Graphics)
+            Dim first As Integer = LineOfIndex(Math.Max(0, Box.GetCharIndexFromPosition(New Point(0, 0))))
+            Dim caretLine As Integer = LineOfIndex(caretIdx), h As Integer = Box.Font.Height
+            Dim brackets As List(Of Integer) = BracketPositions()
+            Dim fill = Sub(c As Color, alpha As Integer, x1 As Integer, y As Integer, x2 As Integer)
+                           Using br As New SolidBrush(Color.FromArgb(Math.Min(CInt(c.A), alpha), c))
+                               g.FillRectangle(br, x1, y, Math.Max(1, x2 - x1), h)
+                           End Using
+                       End Sub
+            For k As Integer = first To lineStarts.Count - 1
+                If lines(k).Hidden Then Continue For
+                Dim y As Integer = If(lineStarts(k) < txt.Length, Box.GetPositionFromCharIndex(lineStarts(k)).Y, If(txt.Length = 0, 1, Box.GetPositionFromCharIndex(txt.Length - 1).Y + h))
+                If y > Box.ClientSize.Height Then Exit For
+                Dim sb As SolidBrush = TryCast(lines(k).BackgroundBrush, SolidBrush)
+                If sb IsNot Nothing AndAlso sb.Color.A > 0 Then fill(sb.Color, 110, 0, y, Box.ClientSize.Width)
+                If k = caretLine AndAlso _currentLineColor.A > 0 AndAlso caretIdx = anchorIdx Then fill(_currentLineColor, 50, 0, y, Box.ClientSize.Width)
+                Dim i As Integer = lineStarts(k)
+                While i < LineEnd(k)
+                    Dim f, b As Color
+                    StyleColors(i, f, b)
+                    Dim j As Integer = i + 1
+                    Dim f2, b2 As Color
+                    While j < LineEnd(k)
+                        StyleColors(j, f2, b2)
+                        If b2 <> b Then Exit While
+                        j += 1
+                    End While
+                    If Not b.IsEmpty Then fill(b, 255, CharX(i), y, CharX(j))
+                    i = j
+                End While
+                For Each bi As Integer In brackets
+                    If bi >= lineStarts(k) AndAlso bi < LineEnd(k) Then fill(Color.Lime, 80, CharX(bi), y, CharX(bi + 1))
+                Next
+                If WideCaret AndAlso k = caretLine AndAlso caretIdx = anchorIdx Then
+                    Dim cx As Integer = CharX(caretIdx)
+                    fill(CaretColor, 120, cx, y, If(caretIdx < LineEnd(k), CharX(caretIdx + 1), cx + TextRenderer.MeasureText("M", Box.Font, Size.Empty, TextFormatFlags.NoPadding).Width))
+                End If
+            Next
         End Sub
 
         Private Sub ForgetRendering()
@@ -861,7 +913,7 @@ Namespace FastColoredTextBoxNS
             MyBase.OnBackColorChanged(e)
             Box.BackColor = BackColor
             Render()
-            gutter.Invalidate()
+            sidebar.Invalidate()
         End Sub
 
         Protected Overrides Sub OnForeColorChanged(e As EventArgs)
@@ -878,10 +930,12 @@ Namespace FastColoredTextBoxNS
 
         Private Sub ApplyZoom()
             If baseFont Is Nothing Then Return
+            suppress += 1
             Box.Font = New Font(baseFont.FontFamily, Math.Max(1.0F, baseFont.Size * _zoom / 100.0F), baseFont.Style)
+            suppress -= 1
             ForgetRendering()
             Render()
-            gutter.UpdateWidth()
+            sidebar.UpdateWidth()
         End Sub
 
         Public Property Zoom As Integer
@@ -942,7 +996,7 @@ Namespace FastColoredTextBoxNS
                 Box.WordWrap = value
                 Box.ScrollBars = If(value, RichTextBoxScrollBars.ForcedVertical, RichTextBoxScrollBars.ForcedBoth)
                 If value Then RaiseWordWrapNeeded(0, lines.Count - 1)
-                gutter.Invalidate()
+                sidebar.Invalidate()
             End Set
         End Property
 
@@ -961,7 +1015,7 @@ Namespace FastColoredTextBoxNS
             End Get
             Set(value As Boolean)
                 _showLineNumbers = value
-                gutter.UpdateWidth()
+                sidebar.UpdateWidth()
             End Set
         End Property
 
@@ -971,7 +1025,7 @@ Namespace FastColoredTextBoxNS
             End Get
             Set(value As Boolean)
                 _showFolding = value
-                gutter.UpdateWidth()
+                sidebar.UpdateWidth()
             End Set
         End Property
 
@@ -981,7 +1035,7 @@ Namespace FastColoredTextBoxNS
             End Get
             Set(value As Integer)
                 _leftPadding = value
-                gutter.UpdateWidth()
+                sidebar.UpdateWidth()
             End Set
         End Property
 
@@ -1024,7 +1078,7 @@ Namespace FastColoredTextBoxNS
             Set(value As Boolean)
                 _isChanged = value
                 If Not value Then lines.ForEach(Sub(l) l.Changed = False)
-                gutter.Invalidate()
+                sidebar.Invalidate()
             End Set
         End Property
         Private _isChanged As Boolean
@@ -1145,7 +1199,7 @@ Namespace FastColoredTextBoxNS
         ''' <summary>Highlights the syntax of the current Language (Custom: none).</summary>
         Public Sub OnSyntaxHighlight(args As TextChangedEventArgs)
             Syntax.Highlight(Me)
-            gutter.Invalidate()
+            sidebar.Invalidate()
         End Sub
 
 #End Region
@@ -1181,7 +1235,7 @@ Namespace FastColoredTextBoxNS
             Else
                 Render()
             End If
-            gutter.Invalidate()
+            sidebar.Invalidate()
         End Sub
 
         Public Sub ExpandFoldedBlock(iLine As Integer)
@@ -1192,7 +1246,7 @@ Namespace FastColoredTextBoxNS
                 lines(k).Hidden = False
             Next
             Render()
-            gutter.Invalidate()
+            sidebar.Invalidate()
         End Sub
 
 #End Region

@@ -17,13 +17,17 @@ void *mono_class_from_name(void *image, const char *name_space, const char *name
 void *mono_class_get_method_from_name(void *klass, const char *name, int param_count);
 void *mono_runtime_invoke(void *method, void *obj, void **params, void **exc);
 void *mono_object_unbox(void *obj);
+void *mono_threads_enter_gc_unsafe_region(void **stackdata);
+void mono_threads_exit_gc_unsafe_region(void *cookie, void **stackdata);
 
 static int call(const char *module, const char *name, int n, void **args)
 {
     static void *domain, *image;
     static char path[PATH_MAX];
+    void *stackdata, *cookie = mono_threads_enter_gc_unsafe_region(&stackdata);
     void *d = mono_domain_get(), *exc = NULL, *r;
     Dl_info info;
+    int result;
 
     if (!d)
         d = mono_get_root_domain();
@@ -36,7 +40,9 @@ static int call(const char *module, const char *name, int n, void **args)
     }
     r = mono_runtime_invoke(mono_class_get_method_from_name(mono_class_from_name(image, "WinApi", module), name, n),
                             NULL, args, &exc);
-    return exc || !r ? 0 : *(int32_t *)mono_object_unbox(r);
+    result = exc || !r ? 0 : *(int32_t *)mono_object_unbox(r);
+    mono_threads_exit_gc_unsafe_region(cookie, &stackdata);
+    return result;
 }
 
 int GetPrivateProfileStringW(void *app, void *key, void *def, void *buf, int size, void *file)

@@ -21,7 +21,7 @@ Public Class StartAndEditTests
                        Assert.True(f.ToolBar1.Visible AndAlso f.ToolBar1.Buttons.Count > 5)
                        Assert.True(f.StatusBar1.Visible)
                    Finally
-                       f.Close()
+                       Ui.Close(f)
                    End Try
                End Sub)
     End Sub
@@ -31,14 +31,15 @@ Public Class StartAndEditTests
         Ui.Run(Sub()
                    Dim f As FrmMainForm = Ui.Start()
                    Try
-                       f.FastColoredTextBox1.Focus()
-                       SendKeys.SendWait("hello{ENTER}world")
+                       f.FastColoredTextBox1.Text = "first line" & vbLf
+                       f.FastColoredTextBox1.GoEnd()
+                       Ui.Type(f.FastColoredTextBox1, "hello world")
                        Pump()
-                       Assert.Equal("hello" & vbLf & "world", f.FastColoredTextBox1.Text.Replace(vbCr, ""))
+                       Assert.Equal("first line" & vbLf & "hello world", f.FastColoredTextBox1.Text.Replace(vbCr, ""))
                        Assert.Equal("Length: " & f.FastColoredTextBox1.Text.Length & " Lines: 2", f.StatusBarPanel1.Text)
-                       Assert.Equal("Ln 2 Col 6", f.StatusBarPanel4.Text)
+                       Assert.Equal("Ln 2 Col 12", f.StatusBarPanel4.Text)
                    Finally
-                       f.Close()
+                       Ui.Close(f)
                    End Try
                End Sub)
     End Sub
@@ -67,7 +68,7 @@ Public Class StartAndEditTests
                        f.DeleteToolStripMenuItem2.PerformClick()
                        Assert.Equal("", f.FastColoredTextBox1.Text)
                    Finally
-                       f.Close()
+                       Ui.Close(f)
                    End Try
                End Sub)
     End Sub

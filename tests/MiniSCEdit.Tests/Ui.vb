@@ -32,6 +32,54 @@ Friend Module Ui
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
+    ''' <summary>
+    ''' Answers the next modal dialog that shows a button with this text, as a user would click it.
+    ''' </summary>
+    Sub Answer(ByVal buttonText As String)
+        Dim t As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each form As Form In Application.OpenForms
+                                   Dim button = FindButton(form, buttonText)
+                                   If button IsNot Nothing AndAlso form.Modal Then
+                                       t.Stop()
+                                       button.PerformClick()
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Function FindButton(ByVal parent As Control, ByVal text As String) As Button
+        For Each c As Control In parent.Controls
+            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text Then Return DirectCast(c, Button)
+            Dim inner = FindButton(c, text)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Types the text into the control's inner text box, key by key, as a keyboard does.</summary>
+    Sub Type(ByVal editor As Control, ByVal text As String)
+        Dim box As Control = editor.Controls.OfType(Of TextBoxBase)().First()
+        Dim xplat = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Dim send = xplat.GetMethods(Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).First(Function(m) m.Name = "SendMessage" AndAlso m.GetParameters().Length = 4)
+        Dim msg = send.GetParameters()(1).ParameterType
+        For Each c As Char In text
+            Dim key As IntPtr = New IntPtr(AscW(Char.ToUpper(c)))
+            send.Invoke(Nothing, {box.Handle, [Enum].ToObject(msg, &H100), key, IntPtr.Zero})
+            send.Invoke(Nothing, {box.Handle, [Enum].ToObject(msg, &H102), New IntPtr(AscW(c)), IntPtr.Zero})
+            send.Invoke(Nothing, {box.Handle, [Enum].ToObject(msg, &H101), key, IntPtr.Zero})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Closes the main form without the save prompt.</summary>
+    Sub Close(ByVal form As Mini_SC_Edit.FrmMainForm)
+        form.FastColoredTextBox1.IsChanged = False
+        form.Close()
+    End Sub
+
     ''' <summary>Restores the shipped settings (or those given) and shows the main form.</summary>
     Function Start(Optional ByVal settings As String = Nothing) As Mini_SC_Edit.FrmMainForm
         For Each name As String In {"SCE_Settings.ini", "SCE_Recent Files.xml"}
