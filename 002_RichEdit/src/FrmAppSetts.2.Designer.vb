@@ -26,7 +26,7 @@ Partial Class FrmAppSetts
     Friend WithEvents RB_WindowsDefault As System.Windows.Forms.RadioButton
     Friend WithEvents RB_RichEdit As System.Windows.Forms.RadioButton
     Friend WithEvents TV_Settings As System.Windows.Forms.TreeView
-    Friend WithEvents Divider1 As RichEdit.Divider
+    Friend WithEvents Divider1 As Divider
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents GB1_Page4 As System.Windows.Forms.GroupBox
     Friend WithEvents RB_ExplorereIntegration As System.Windows.Forms.CheckBox
@@ -50,7 +50,7 @@ Partial Class FrmAppSetts
     Friend WithEvents CB_OpenLicenseRichEdit As System.Windows.Forms.CheckBox
     Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
     Friend WithEvents LBL_VisibleRecents As System.Windows.Forms.Label
-    Friend WithEvents Divider2 As RichEdit.Divider
+    Friend WithEvents Divider2 As Divider
     Friend WithEvents CB_HighlightURLs As System.Windows.Forms.CheckBox
     Friend WithEvents CB_ScrollVisible As System.Windows.Forms.CheckBox
     Friend WithEvents TabPage6 As System.Windows.Forms.TabPage

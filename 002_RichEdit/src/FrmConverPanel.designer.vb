@@ -33,8 +33,8 @@ Partial Class FrmConverPanel
         Me.TB_OCT = New System.Windows.Forms.TextBox
         Me.Label5 = New System.Windows.Forms.Label
         Me.BTN_OK = New System.Windows.Forms.Button
-        Me.Divider2 = New RichEdit.Divider
-        Me.Divider1 = New RichEdit.Divider
+        Me.Divider2 = New Divider
+        Me.Divider1 = New Divider
         Me.TB_ROT13 = New System.Windows.Forms.TextBox
         Me.Label6 = New System.Windows.Forms.Label
         Me.SuspendLayout()

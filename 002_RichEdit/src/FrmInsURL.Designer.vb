@@ -31,7 +31,7 @@ Partial Class FrmInsURL
         Me.CB_CloseAfter = New System.Windows.Forms.CheckBox()
         Me.RB_InsertAtCursor = New System.Windows.Forms.RadioButton()
         Me.RB_AppendExisting = New System.Windows.Forms.RadioButton()
-        Me.Divider1 = New RichEdit.Divider()
+        Me.Divider1 = New Divider()
         Me.GB1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -184,5 +184,5 @@ Partial Class FrmInsURL
     Friend WithEvents RB_InsertAtCursor As System.Windows.Forms.RadioButton
     Friend WithEvents RB_AppendExisting As System.Windows.Forms.RadioButton
     Friend WithEvents CB_CloseAfter As System.Windows.Forms.CheckBox
-    Friend WithEvents Divider1 As RichEdit.Divider
+    Friend WithEvents Divider1 As Divider
 End Class

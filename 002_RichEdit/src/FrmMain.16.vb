@@ -393,7 +393,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_About.Click
-        FrmAbout.ShowDialog()
+        Call New FrmAbout().ShowDialog()
     End Sub
 
     Private Sub ChangelogToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_Changelog.Click

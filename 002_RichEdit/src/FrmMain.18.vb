@@ -233,7 +233,7 @@ Partial Public Class FrmMain
 
         Dim currentCharIndex As Integer = 0
 
-        For i = 0 To lines.Length - 1
+        For i As Integer = 0 To lines.Length - 1
             currentCharIndex += (lines(i).Length + vbCrLf.Length)
             If currentCharIndex > charIndex Then Return i
         Next
@@ -343,7 +343,7 @@ Partial Public Class FrmMain
 
         Dim currentCharIndex As Integer = 0
 
-        For i = 0 To line - 1
+        For i As Integer = 0 To line - 1
             currentCharIndex += lines(i).Length + vbCrLf.Length
         Next
 

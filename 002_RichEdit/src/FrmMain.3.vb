@@ -5,7 +5,7 @@ Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
     Public WithEvents AutoSaveTMR As New System.Windows.Forms.Timer
-    Public WithEvents mruList As RichEdit.BrariLio.MRUMenu
+    Public WithEvents mruList As BrariLio.MRUMenu
 
     Public Function INIRead(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String) As String
         Return INIRead(INIPath, SectionName, KeyName, "")

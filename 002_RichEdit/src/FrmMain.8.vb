@@ -156,7 +156,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub DeveloperToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        FrmAbout.Show()
+        Call New FrmAbout().Show()
 
     End Sub
 

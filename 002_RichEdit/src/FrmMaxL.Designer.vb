@@ -27,7 +27,7 @@ Partial Class FrmMaxL
         Me.BTN_OK = New System.Windows.Forms.Button
         Me.BTN_Cancel = New System.Windows.Forms.Button
         Me.LBL_Invalid = New System.Windows.Forms.Label
-        Me.Divider1 = New RichEdit.Divider
+        Me.Divider1 = New Divider
         Me.SuspendLayout()
         '
         'TextBox1
@@ -118,5 +118,5 @@ Partial Class FrmMaxL
     Friend WithEvents BTN_OK As System.Windows.Forms.Button
     Friend WithEvents BTN_Cancel As System.Windows.Forms.Button
     Friend WithEvents LBL_Invalid As System.Windows.Forms.Label
-    Friend WithEvents Divider1 As RichEdit.Divider
+    Friend WithEvents Divider1 As Divider
 End Class

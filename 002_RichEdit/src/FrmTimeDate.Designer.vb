@@ -30,7 +30,7 @@ Partial Class FrmTimeDate
         Me.GB1 = New System.Windows.Forms.GroupBox
         Me.RB_InsertAtCursor = New System.Windows.Forms.RadioButton
         Me.RB_Append = New System.Windows.Forms.RadioButton
-        Me.Divider1 = New RichEdit.Divider
+        Me.Divider1 = New Divider
         Me.GB1.SuspendLayout()
         Me.SuspendLayout()
         'CB_CloseAfter
@@ -150,5 +150,5 @@ Partial Class FrmTimeDate
     Friend WithEvents GB1 As System.Windows.Forms.GroupBox
     Friend WithEvents RB_InsertAtCursor As System.Windows.Forms.RadioButton
     Friend WithEvents RB_Append As System.Windows.Forms.RadioButton
-    Friend WithEvents Divider1 As RichEdit.Divider
+    Friend WithEvents Divider1 As Divider
 End Class

@@ -27,7 +27,7 @@ Partial Class FrmUploadFTP
         Me.TabControl1 = New System.Windows.Forms.TabControl
         Me.TabPage1 = New System.Windows.Forms.TabPage
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.Divider1 = New RichEdit.Divider
+        Me.Divider1 = New Divider
         Me.TB_Timeout = New System.Windows.Forms.TextBox
         Me.LBL_Timeout = New System.Windows.Forms.Label
         Me.BTN_Next = New System.Windows.Forms.Button
@@ -41,7 +41,7 @@ Partial Class FrmUploadFTP
         Me.LBL_Host = New System.Windows.Forms.Label
         Me.TabPage2 = New System.Windows.Forms.TabPage
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
-        Me.Divider2 = New RichEdit.Divider
+        Me.Divider2 = New Divider
         Me.CB_Binary = New System.Windows.Forms.CheckBox
         Me.CB_Passive = New System.Windows.Forms.CheckBox
         Me.ProgressBar1 = New System.Windows.Forms.ProgressBar
@@ -429,6 +429,6 @@ Partial Class FrmUploadFTP
     Friend WithEvents LBL_RmtDir As System.Windows.Forms.Label
     Friend WithEvents StatusBar1 As System.Windows.Forms.StatusBar
     Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
-    Friend WithEvents Divider1 As RichEdit.Divider
-    Friend WithEvents Divider2 As RichEdit.Divider
+    Friend WithEvents Divider1 As Divider
+    Friend WithEvents Divider2 As Divider
 End Class

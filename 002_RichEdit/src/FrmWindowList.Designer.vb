@@ -33,7 +33,7 @@ Partial Class FrmWindowList
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.BTN_OK = New System.Windows.Forms.Button()
         Me.lst = New System.Windows.Forms.ListView()
-        Me.Divider1 = New RichEdit.Divider()
+        Me.Divider1 = New Divider()
         Me.ToolStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -168,5 +168,5 @@ Partial Class FrmWindowList
     Friend WithEvents BTN_OK As System.Windows.Forms.Button
     Friend WithEvents TBAR_Save As System.Windows.Forms.ToolStripButton
     Friend WithEvents lst As System.Windows.Forms.ListView
-    Friend WithEvents Divider1 As RichEdit.Divider
+    Friend WithEvents Divider1 As Divider
 End Class
