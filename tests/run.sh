@@ -6,7 +6,7 @@ export MONO_IOMAP=all PATH="$PWD/stubs/bin:$PATH"
 passed=0; failed=0
 for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
   dir=$(dirname "$dll")
-  out=$(cd "$dir" && xvfb-run -a mono xunit.console.exe "$(basename "$dll")" -noappdomain -noshadow -parallel none 2>&1)
+  out=$(cd "$dir" && timeout 1500 xvfb-run -a mono xunit.console.exe "$(basename "$dll")" -noappdomain -noshadow -parallel none 2>&1)
   echo "$out"
   sum=$(echo "$out" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
   t=$(echo "$sum" | sed -E 's/Total: ([0-9]+).*/\1/'); e=$(echo "$sum" | sed -E 's/.*Errors: ([0-9]+).*/\1/'); f=$(echo "$sum" | sed -E 's/.*Failed: ([0-9]+)/\1/')
