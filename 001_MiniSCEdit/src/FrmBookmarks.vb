@@ -27,7 +27,7 @@ Public Class FrmBookmarks
             Bookmark.DoVisible()
         End If
         If CheckBox1.Checked = True Then
-            Me.Dispose()
+            Me.Close()
         End If
 
     End Sub
@@ -46,7 +46,7 @@ Public Class FrmBookmarks
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged

@@ -7,7 +7,7 @@ Partial Public Class FrmAppSetts
     ''' option, the window order, the line-number sub-options and the label language. Each read can
     ''' throw, and an exception stops every step after it.
     ''' </summary>
-    Private Sub AppSetts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AppSetts_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The theme is applied through the tree view's native handle, so the handle is created
         ' here if it does not exist yet. Passing Nothing as the last argument leaves the sub-app
         ' list unset.

@@ -75,6 +75,6 @@ Partial Public Class FrmAppSetts
     ''' Integer result is an HRESULT, where zero means success and any other value means the theme
     ''' was not changed, so the control keeps its current look.
     ''' </summary>
-    Public Declare Unicode Function SetWindowTheme Lib "uxtheme" (ByVal hWnd As IntPtr, ByVal textSubAppName As String, ByVal textSubIdList As String) As Integer
+    Public Declare Unicode Function SetWindowTheme Lib "uxtheme" (ByVal hWnd As IntPtr, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPWStr)> ByVal textSubAppName As String, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPWStr)> ByVal textSubIdList As String) As Integer
 
 End Class

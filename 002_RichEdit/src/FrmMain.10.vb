@@ -233,7 +233,7 @@ Partial Public Class FrmMain
                 If Char.IsSymbol(chr) Or Char.IsPunctuation(chr) = True Then sc += 1
                 If chr = " " Then spc += 1
             Next
-            lblspcchar.Text = "Spaces: " & sc
+            lblspcchar.Text = "Spaces: " & spc
             lblnum.Text = "Numbers: " & num
             If CType(TabControl1.SelectedTab.Controls(0), RichTextBox).ReadOnly = True Then
                 TBAR_ReadOnly.Checked = True
@@ -258,7 +258,7 @@ Partial Public Class FrmMain
     End Sub
 
 
-    Private Sub Notepad_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Notepad_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Ruler mouse tracking is turned off while the window is minimized.
         If WindowState = FormWindowState.Minimized Then
             RulerControl1.MouseTrackingOn = False

@@ -263,6 +263,7 @@ Partial Public Class FrmMain
             newPage.DocSaved = False
             newPage.ForeColor = Color.Black
             TabControl1.TabPages.Add(newPage)
+            TabControl1.SelectedTab = newPage
             UpdateTitle()
             UpdateBoxStatus()
 
@@ -369,6 +370,7 @@ Partial Public Class FrmMain
                     newPage.DocChanged = False
                     newPage.DocSaved = True
                     TabControl1.TabPages.Add(newPage)
+                    TabControl1.SelectedTab = newPage
                     UpdateTitle()
                 End If
                 ' Runs even when loading failed, so it shortens whichever tab is currently
@@ -449,6 +451,7 @@ Partial Public Class FrmMain
                     newPage.DocChanged = False
                     newPage.DocSaved = True
                     TabControl1.TabPages.Add(newPage)
+                    TabControl1.SelectedTab = newPage
                     UpdateTitle()
 
                 End If

@@ -58,6 +58,7 @@ Partial Public Class FrmMain
                     tabPage.DocSaved = True
 
                     TabControl1.TabPages.Add(tabPage)
+                    TabControl1.SelectedTab = tabPage
                     UpdateTitle()
                 End If
                 ShortenTabName()

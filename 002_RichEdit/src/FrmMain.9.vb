@@ -47,7 +47,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub Notepad_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Notepad_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape closes the window only when the Exit-Escape-key setting is true.
             If INIRead(Application.StartupPath & "\INI.ini", "Exit", "Exit-Escape-key", "") = True Then
@@ -56,7 +56,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub Notepad_Load(sender As Object, e As System.EventArgs)
+    Private Sub Notepad_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         UserSettings.LoadUserSettings()
 
         Dim IFCollection As Drawing.Text.InstalledFontCollection

@@ -74,11 +74,9 @@ Partial Public Class FrmMain
 #Region "Line Duplicator Class"
 
     ''' <summary>
-    ''' Declared without bounds, this array is Nothing until ReDim or an assignment sizes it,
-    ''' and reading Length or an element before then throws NullReferenceException. ReDim
-    ''' without Preserve discards the earlier contents.
+    ''' The caret line's first character index (0), its line number (1) and its length (2).
     ''' </summary>
-    Private _selLnx() As Integer
+    Private _selLnx(2) As Integer
     Private _DupeString As String
 
 #End Region

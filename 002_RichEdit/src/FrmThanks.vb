@@ -106,6 +106,6 @@ Public Class FrmThanks
     ''' applies only the "Explorer" sub-app theme.
     ''' </summary>
     Public Declare Unicode Function SetWindowTheme Lib "uxtheme" (ByVal hWnd As IntPtr,
-         ByVal textSubAppName As String,
-         ByVal textSubIdList As String) As Integer
+         <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPWStr)> ByVal textSubAppName As String,
+         <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPWStr)> ByVal textSubIdList As String) As Integer
 End Class

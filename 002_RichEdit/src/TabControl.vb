@@ -257,7 +257,7 @@ lo And &HFFFF)
                 tabImage = ImageList.Images(page.ImageIndex)
             End If
             ' Checked after ImageIndex, so a valid ImageKey wins when both are set.
-            If page.ImageKey.Length > 0 AndAlso ImageList.Images.ContainsKey(page.ImageKey) Then
+            If Not String.IsNullOrEmpty(page.ImageKey) AndAlso ImageList.Images.ContainsKey(page.ImageKey) Then
                 tabImage = ImageList.Images(page.ImageKey)
             End If
         End If

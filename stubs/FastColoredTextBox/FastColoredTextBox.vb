@@ -128,6 +128,12 @@ Namespace FastColoredTextBoxNS
             Render()
         End Sub
 
+        ''' <summary>The document shown first counts as a change: the delayed event reports it.</summary>
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            MyBase.OnLoad(e)
+            textTimer.Start()
+        End Sub
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             SuspendLayout()
         End Sub
@@ -496,10 +502,10 @@ Namespace FastColoredTextBoxNS
 
         ''' <summary>Replaces lines fromLine..toLine by newLines as one undo step and selects them.</summary>
         Private Sub ReplaceLines(fromLine As Integer, toLine As Integer, newLines As IEnumerable(Of String), Optional selFrom As Integer = -1, Optional selTo As Integer = -1)
-            Dim a As Integer = lineStarts(fromLine), block As String = String.Join(vbLf, newLines)
+            Dim a As Integer = lineStarts(fromLine), block As String = String.Join(vbLf, newLines), caretFirst As Boolean = CaretIndex <= anchorIdx
             If Not ReplaceText(a, LineEnd(toLine), block) Then Return
             If selFrom < 0 Then
-                SetSelection(a + block.Length, a)
+                SetSelection(If(caretFirst, a, a + block.Length), If(caretFirst, a + block.Length, a))
             Else
                 SetSelection(PlaceToIndex(New Place(Integer.MaxValue, selTo)), lineStarts(selFrom))
             End If
@@ -776,6 +782,7 @@ Namespace FastColoredTextBoxNS
             For Each i As Integer In cands
                 If i < 0 OrElse i >= txt.Length Then Continue For
                 Dim o As Integer = open.IndexOf(txt(i)), cl As Integer = close.IndexOf(txt(i))
+                If o < 0 AndAlso cl < 0 Then Continue For
                 Dim inside As Boolean = (i = c - 1 AndAlso o >= 0) OrElse (i = c AndAlso cl >= 0)
                 If inside <> (BracketsHighlightStrategy = BracketsHighlightStrategy.Strategy1) Then Continue For
                 Dim depth As Integer = 0, stepDir As Integer = If(o >= 0, 1, -1), kind As Integer = Math.Max(o, cl)

@@ -205,7 +205,7 @@ Namespace BrariLio
 
                     Dim mruListNode As XmlNodeList = xDoc.GetElementsByTagName("mruList").Item(0).ChildNodes
                     For Each child As XmlNode In mruListNode
-                        Dim filePath As String = child.Attributes.Item("path").Value
+                        Dim filePath As String = child.Attributes.ItemOf("path").Value
                         If _storeRelativePaths Then
                             filePath = transformPath(filePath, False) 'Transform back to an absolute path
                         End If

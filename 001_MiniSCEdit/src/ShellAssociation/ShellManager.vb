@@ -23,7 +23,7 @@ Namespace ShellAssociation
             End If
 
             Dim subKeys As String() = shellKey.GetSubKeyNames()
-            Return subKeys.Any(Function(key) key.Contains("Mini SC Edit"))
+            Return subKeys.Any(Function(key) key.IndexOf("Mini SC Edit", StringComparison.OrdinalIgnoreCase) >= 0)
         End Function
 
         ''' <summary>
@@ -68,7 +68,7 @@ Namespace ShellAssociation
             End If
             Dim subKeys As String() = shellKey.GetSubKeyNames()
             For Each key As String In subKeys
-                If Not key.Contains("Mini SC Edit") Then
+                If key.IndexOf("Mini SC Edit", StringComparison.OrdinalIgnoreCase) < 0 Then
                     Continue For
                 End If
                 Registry.CurrentUser.DeleteSubKeyTree([String].Format("Software\Classes\*\shell\{0}", key))

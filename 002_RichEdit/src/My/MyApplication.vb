@@ -5,20 +5,22 @@ Option Infer Off
 Namespace My
     Partial Class MyApplication
         ''' <summary>
-        ''' Kept as a field so the held mutex stays alive as long as the application.
+        ''' Kept as a field so the held lock stays alive as long as the application. A named mutex is
+        ''' seen by its own process only under Mono, a lock on a file by every process.
         ''' </summary>
-        Private objMutex As System.Threading.Mutex
+        Private objMutex As System.IO.FileStream
 
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
             ' A stored OneInstance of 0, the default, turns on the one-instance check. Any
             ' non-zero value lets more copies run.
-            If Not CBool(FrmMain.INIRead(FrmMain.ASDF & "Program\", "OneInstance", "0", PATH_SETTINGS)) Then
+            If Not CBool(FrmMain.INIRead(FrmMain.ASDF & PATH_SETTINGS, "Program", "OneInstance", "0")) Then
                 'accept only one instance
-                objMutex = New System.Threading.Mutex(False, My.Application.Info.ProductName)
-                'not owner of the mutex and mutex is being used by another process
-
-                If Not objMutex.WaitOne(0, False) Then
-                    ' Another copy holds the mutex, so drop this handle and quit before any form
+                objMutex = New System.IO.FileStream(System.IO.Path.Combine(System.IO.Path.GetTempPath(), My.Application.Info.ProductName & ".lock"), System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.ReadWrite, System.IO.FileShare.ReadWrite)
+                'not owner of the lock and the lock is being held by another process
+                Dim owner As Boolean = True
+                Try : objMutex.Lock(0, 1) : Catch ex As System.IO.IOException : owner = False : End Try
+                If Not owner Then
+                    ' Another copy holds the lock, so drop this handle and quit before any form
                     ' opens.
                     objMutex.Close()
                     objMutex = Nothing
@@ -30,10 +32,10 @@ Namespace My
             End If
 
             'File association
-            If Not CBool(FrmMain.INIRead(FrmMain.ASDF & "Documents\", "RemoveAssoc", "False", PATH_SETTINGS)) Then ShellAssociation.ShellManager.RemoveOpenWithLink() Else If CBool(FrmMain.INIRead(FrmMain.ASDF & "Documents\", "AddAssoc", "False", PATH_SETTINGS)) Then ShellAssociation.ShellManager.SetOpenWithLink()
+            If Not CBool(FrmMain.INIRead(FrmMain.ASDF & PATH_SETTINGS, "Documents", "RemoveAssoc", "False")) Then ShellAssociation.ShellManager.RemoveOpenWithLink() Else If CBool(FrmMain.INIRead(FrmMain.ASDF & PATH_SETTINGS, "Documents", "AddAssoc", "False")) Then ShellAssociation.ShellManager.SetOpenWithLink()
 
             ' Checked means open the main editor directly and skip the welcome screen.
-            FrmWelcome.CB_DontShow.Checked = CBool(FrmMain.INIRead(FrmMain.ASDF & "Program\", "ShowWelcome", "True", PATH_SETTINGS))
+            FrmWelcome.CB_DontShow.Checked = CBool(FrmMain.INIRead(FrmMain.ASDF & PATH_SETTINGS, "Program", "ShowWelcome", "False"))
             If FrmWelcome.CB_DontShow.Checked Then
                 ApplicationContext.MainForm = FrmMain
             Else
