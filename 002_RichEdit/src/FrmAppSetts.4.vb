@@ -264,7 +264,7 @@ Partial Public Class FrmAppSetts
     ''' code does not raise Click, so loading the dialog does not rewrite the key.
     ''' </summary>
     Private Sub CheckBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_MultipleInstances.Click
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Main", "MultipleInstances", CStr(Me.CB_MultipleInstances.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Program", "OneInstance", CStr(Me.CB_MultipleInstances.Checked))
     End Sub
 
 End Class

@@ -48,7 +48,7 @@ Partial Public Class FrmAppSetts
         Application.Exit()  ' Quit itself
     End Sub
     Private Sub CheckBox6_CheckedChanged(sender As Object, e As EventArgs) Handles CB_AutoFocusNewTabs.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AutoFocusNewTabs", "Ayarlar", CB_AutoFocusNewTabs.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & "\Settings.ini", "OPTIONS", "FocusAfterNew", CB_AutoFocusNewTabs.Checked)
     End Sub
     Private Sub CheckBox7_CheckedChanged(sender As Object, e As EventArgs) Handles CB_AutoFocusSwapTabs.CheckedChanged
         FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AutoFocusSwapTabs", "Ayarlar", CB_AutoFocusSwapTabs.Checked)
@@ -57,7 +57,7 @@ Partial Public Class FrmAppSetts
         FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "OpenLicenseRichEdit", "Ayarlar", CB_OpenLicenseRichEdit.Checked)
     End Sub
     Private Sub CheckBox9_CheckedChanged(sender As Object, e As EventArgs) Handles CB_HighlightURLs.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "DetectUrls", "Ayarlar", CB_HighlightURLs.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & "\Settings.ini", "OPTIONS", "WordWrapEnable", CB_HighlightURLs.Checked)
         ' Applies the option to every open tab at once, not only to new ones. Every page in the
         ' main tab control must be a cTabPage, or the loop's cast throws.
         For Each atTab As cTabPage In FrmMain.TabControl1.TabPages
@@ -69,7 +69,7 @@ Partial Public Class FrmAppSetts
         Next
     End Sub
     Private Sub CheckBox10_CheckedChanged(sender As Object, e As EventArgs) Handles CB_ScrollVisible.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "ScrollbarsVisible", "Ayarlar", CB_ScrollVisible.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & "\Settings.ini", "OPTIONS", "ScrollEnable", CB_ScrollVisible.Checked)
         For Each atTab As cTabPage In FrmMain.TabControl1.TabPages
             If CB_ScrollVisible.Checked = True Then
                 ' ForcedBoth keeps both scrollbars shown always; Both shows them only when the

@@ -30,7 +30,7 @@ Public Class FrmFindinFiles
 
             SearchDirectory(lst, dir_info, patterns, from_string, to_string)
 
-            If from_string Is Nothing Then
+            If from_string IsNot Nothing Then
                 MsgBox("Replaced in " & lst.Items.Count & " files!", MsgBoxStyle.Information)
             Else
                 MsgBox("Found in " & lst.Items.Count & " files!", MsgBoxStyle.Information)

@@ -19,7 +19,7 @@ Partial Public Class FrmMain
             ' throws. The Catch reports both.
             CType(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionFont = New Font(cmbFont.Text, Convert.ToInt32(cmbFontSize.Text), CType(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionFont.Style)
             ' Written only after the font was applied, so a failed change is not saved.
-            INIWrite(App_Path() & "/options.ini", "FONT", "SIZE", cmbFontSize.Text)
+            INIWrite(App_Path() & "\INI.ini", "Font", "Size", cmbFontSize.Text)
         Catch ex As Exception
             If EnglishdefaultToolStripMenuItem.Checked = True Then
                 MsgBox("Something went wrong while apling font while changing index of Font size combo", MsgBoxStyle.Exclamation, "ERROR")
@@ -75,7 +75,7 @@ Partial Public Class FrmMain
             ' the option file.
             If cmbFont.Focused = False Then Exit Sub
             CType(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionFont = New Font(cmbFont.Text, Convert.ToInt32(cmbFontSize.Text), CType(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionFont.Style)
-            INIWrite(App_Path() & "/options.ini", "FONT", "NAME", cmbFont.Text)
+            INIWrite(App_Path() & "\INI.ini", "Font", "FontFamily", cmbFont.Text)
         Catch ex As Exception
         End Try
     End Sub
@@ -443,10 +443,10 @@ Partial Public Class FrmMain
                         OpenTabTXT(mruPath)
                 End Select
                 ' These options apply to whichever tab is selected once the file has been opened.
-                If CBool(INIRead(Application.StartupPath & "/options.ini", "URLS", "DetectURLS", "True")) = True Then
+                If CBool(INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "WordWrapEnable", "True")) = True Then
                     CType(TabControl1.SelectedTab.Controls(0), RichTextBox).DetectUrls = True
                 End If
-                If CBool(INIRead(Application.StartupPath & "/options.ini", "SCROLLBARS", "DoForceScrollBars", "True")) = True Then
+                If CBool(INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "ScrollEnable", "True")) = True Then
                     CType(TabControl1.SelectedTab.Controls(0), RichTextBox).ScrollBars = RichTextBoxScrollBars.ForcedBoth
                 End If
                 ' Stores the path just opened so it can be read back from the MRU section.

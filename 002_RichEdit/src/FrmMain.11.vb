@@ -267,17 +267,15 @@ Partial Public Class FrmMain
             UpdateTitle()
             UpdateBoxStatus()
 
-            ' CBool on a missing key (read as "") throws, and the empty Catch swallows it. As a
-            ' result, every option after the failing one is skipped.
-            If CBool(INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "FocusAfterNew", "")) Then
+            If CBool(INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "FocusAfterNew", "False")) Then
                 CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).Focus()
             End If
 
-            If CBool(INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "WordWrapEnable", "")) Then
+            If CBool(INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "WordWrapEnable", "False")) Then
                 CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).DetectUrls = True
             End If
 
-            If CBool(INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "ScrollEnable", "")) Then
+            If CBool(INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "ScrollEnable", "False")) Then
                 CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).ScrollBars = RichTextBoxScrollBars.ForcedBoth
             End If
 

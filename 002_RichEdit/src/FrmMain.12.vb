@@ -23,11 +23,11 @@ Partial Public Class FrmMain
                             OpenTabUNI(filepath)
                         End If
                         mruList.AddItem(filepath)
-                        Dim detectlinks As Boolean = INIRead(Application.StartupPath & "\config.ini", "SETTINGS", "auto_detect_links", "False")
+                        Dim detectlinks As Boolean = INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "WordWrapEnable", "False")
                         If detectlinks = True Then
                             CType(TabControl1.SelectedTab.Controls(0), RichTextBox).DetectUrls = True
                         End If
-                        Dim alwayshorizontal As Boolean = INIRead(Application.StartupPath & "\config.ini", "SETTINGS", "always_horizontal_scrollbar", "True")
+                        Dim alwayshorizontal As Boolean = INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "ScrollEnable", "True")
                         If alwayshorizontal = True Then
                             CType(TabControl1.SelectedTab.Controls(0), RichTextBox).ScrollBars = RichTextBoxScrollBars.ForcedBoth
                         End If
@@ -444,9 +444,9 @@ As String
         ITEM_PlainTextUni.Checked = False
 
 
-        INIWrite(App_Path() & "\config.ini", "DEFAULT_FORMAT", "RichText", ITEM_RichText.Checked)
-        INIWrite(App_Path() & "\config.ini", "DEFAULT_FORMAT", "PlainText", ITEM_PlainText.Checked)
-        INIWrite(App_Path() & "\config.ini", "DEFAULT_FORMAT", "PlainTextUni", ITEM_PlainTextUni.Checked)
+        INIWrite(App_Path() & MainForm, LoadFileFormatW, IsCheckedRT, ITEM_RichText.Checked)
+        INIWrite(App_Path() & MainForm, LoadFileFormatP, IsCheckedPT, ITEM_PlainText.Checked)
+        INIWrite(App_Path() & MainForm, LoadFileFormatU, IsCheckedPTU, ITEM_PlainTextUni.Checked)
         FormatBar.Enabled = True
 
 
@@ -469,9 +469,9 @@ As String
         ITEM_PlainTextUni.Checked = False
         ITEM_PlainText.Checked = True
 
-        INIWrite(App_Path() & "\config.ini", "DEFAULT_FORMAT", "RichText", ITEM_RichText.Checked)
-        INIWrite(App_Path() & "\config.ini", "DEFAULT_FORMAT", "PlainText", ITEM_PlainText.Checked)
-        INIWrite(App_Path() & "\config.ini", "DEFAULT_FORMAT", "PlainTextUni", ITEM_PlainTextUni.Checked)
+        INIWrite(App_Path() & MainForm, LoadFileFormatW, IsCheckedRT, ITEM_RichText.Checked)
+        INIWrite(App_Path() & MainForm, LoadFileFormatP, IsCheckedPT, ITEM_PlainText.Checked)
+        INIWrite(App_Path() & MainForm, LoadFileFormatU, IsCheckedPTU, ITEM_PlainTextUni.Checked)
         FormatBar.Enabled = False
 
         ITEM_SpecialChar.Enabled = False

@@ -121,7 +121,7 @@ Partial Public Class FrmMain
                 If LinesArray.Length = 1 Then
                     S = DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText.TrimStart()
                 Else
-                    S = LinesArray.Aggregate(FinalTrimmedText, Function(line As String, l As String) line & Environment.NewLine & l.TrimStart())
+                    S = String.Join(Environment.NewLine, LinesArray.Select(Function(l As String) l.TrimStart()))
                 End If
                 FinalTrimmedText = S
                 DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = FinalTrimmedText
@@ -166,7 +166,7 @@ ByVal e As System.EventArgs) Handles ITEM_TrimTrailingSpaces.Click
         If bcc.Length = 1 Then
             S = DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).Text.TrimEnd()
         Else
-            S = bcc.Aggregate(FinalTrimmedText, Function(line As String, l As String) line & Environment.NewLine & l.TrimEnd())
+            S = String.Join(Environment.NewLine, bcc.Select(Function(l As String) l.TrimEnd()))
         End If
         FinalTrimmedText = S
         DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).Text = FinalTrimmedText

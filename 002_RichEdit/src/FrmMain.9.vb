@@ -89,7 +89,7 @@ Partial Public Class FrmMain
 
         mruList = New BrariLio.MRUMenu(ITEM_RecentFiles, Me)
         mruList.FileName = Application.StartupPath & "\mru.indx"
-        mruList.MaxItems = CInt(INIRead(Application.StartupPath & "\INI.ini", "RecentFilesMaxCount", "x"))
+        mruList.MaxItems = CInt(INIRead(Application.StartupPath & "\User-sett.ini", "Settings", "Spellcheck"))
         mruList.Load()
 
         ' The font and colour steps below cast the selected tab's first control to RichTextBox, so

@@ -21,8 +21,8 @@ Public Class UserSettings
             FrmMain.ITEM_PlainTextUni.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "MainMenu", "PlainTextUniChecked", "0")
             ' The font name and size are copied as raw text without validation. Whatever the combo
             ' boxes accept here is what the toolbar shows.
-            FrmMain.cmbFontSize.Text = FrmMain.INIRead(Application.StartupPath & "\program.ini", "ToolBar", "FontSize", "10")
-            FrmMain.cmbFont.Text = FrmMain.INIRead(Application.StartupPath & "\program.ini", "ToolBar", "Font", "Arial")
+            FrmMain.cmbFontSize.Text = FrmMain.INIRead(Application.StartupPath & "\INI.ini", "Font", "Size", "9")
+            FrmMain.cmbFont.Text = FrmMain.INIRead(Application.StartupPath & "\INI.ini", "Font", "FontFamily", "Microsoft Sans Serif")
 
             ' Toolbar settings
             FrmMain.ITEM_Toolbar.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "MainMenu", "Toolbar", "1")
@@ -70,13 +70,13 @@ Public Class UserSettings
 
             ' Ruler properties
             FrmMain.RulerControl1.Visible = FrmMain.INIRead(Application.StartupPath & "\program.ini", "Ruler", "RulerVisible", "1")
-            FrmMain.ITEM_Ruler.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "Ruler", "RulerChecked", "1")
+            FrmMain.ITEM_Ruler.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "MainMenu", "Ruler", "1")
             FrmMain.ITEM_MinimizeToTray.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "MainMenu", "MinimizeToTray", "0")
             FrmMain.ToolStripStatusLabel3.Visible = FrmMain.INIRead(Application.StartupPath & "\program.ini", "MainMenu", "CharCounter", "1")
             FrmMain.ITEM_RulerValue.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "Ruler", "RulerMouseLocation", "0")
             ' This default is the word "False" rather than "0". Both convert to False.
             FrmMain.RulerControl1.VerticalNumbers = FrmMain.INIRead(Application.StartupPath & "\program.ini", "Ruler", "VerticalNumbers", "False")
-            FrmMain.ITEM_VerticalNumbers.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "Ruler", "ItemVertNumbersChecked", "0")
+            FrmMain.ITEM_VerticalNumbers.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "Ruler", "VerticalNumbers", "False")
 
             ' FrmAppSetts
             FrmAppSetts.TrackBar1.Value = FrmMain.INIRead(Application.StartupPath & "\program.ini", "Zoom", "ZoomTrackBarValue", "9")
@@ -99,14 +99,14 @@ Public Class UserSettings
             FrmAppSetts.RB_Text.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "Text", "0")
             FrmAppSetts.RB_RichEdit.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "RichEdit", "1")
             FrmAppSetts.RB_WindowsDefault.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "WindowsDefault", "0")
-            FrmAppSetts.CB_MultipleInstances.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "MultipleInstances", "1")
+            FrmAppSetts.CB_MultipleInstances.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "Program", "OneInstance", "0")
             FrmAppSetts.CB_ShowConfirmation.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "ExitConfirmation", "0")
             FrmAppSetts.CB_RememberLastFile.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "RememberLastFile", "1")
-            FrmAppSetts.CB_AutoFocusNewTabs.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "AutoFocusNewTabs", "0")
+            FrmAppSetts.CB_AutoFocusNewTabs.Checked = FrmMain.INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "FocusAfterNew", "0")
             FrmAppSetts.CB_AutoFocusSwapTabs.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "AutoFocusSwapTabs", "0")
             FrmAppSetts.CB_OpenLicenseRichEdit.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "OpenLicenseRichEdit", "0")
-            FrmAppSetts.CB_ScrollVisible.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "ScrollVisible", "0")
-            FrmAppSetts.CB_HighlightURLs.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "HighlightURLs", "0")
+            FrmAppSetts.CB_ScrollVisible.Checked = FrmMain.INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "ScrollEnable", "0")
+            FrmAppSetts.CB_HighlightURLs.Checked = FrmMain.INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "WordWrapEnable", "0")
             FrmAppSetts.CB_UseLineNum.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "UseLineNum", "0")
             FrmAppSetts.CB_ShowGrid.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "ShowGrid", "0")
             FrmAppSetts.CB_ShowMargin.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "AppSettings", "ShowMargin", "0")
@@ -192,8 +192,8 @@ Public Class UserSettings
             FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "MainMenu", "RichEditChecked", FrmMain.ITEM_RichText.Checked)
             FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "MainMenu", "PlainTextChecked", FrmMain.ITEM_PlainText.Checked)
             FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "MainMenu", "PlainTextUniChecked", FrmMain.ITEM_PlainTextUni.Checked)
-            FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "ToolBar", "FontSize", FrmMain.cmbFontSize.Text)
-            FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "ToolBar", "Font", FrmMain.cmbFont.Text)
+            FrmMain.INIWrite(FrmMain.App_Path() & "\INI.ini", "Font", "Size", FrmMain.cmbFontSize.Text)
+            FrmMain.INIWrite(FrmMain.App_Path() & "\INI.ini", "Font", "FontFamily", FrmMain.cmbFont.Text)
             ' Nothing is written while minimized, so the previous Maximized flag, size and
             ' position stay in the file. Windows reports off-screen coordinates for a minimized
             ' form.
@@ -201,15 +201,15 @@ Public Class UserSettings
             ElseIf FrmMain.WindowState = FormWindowState.Maximized Then
                 ' Only the flag is stored when maximized. Width, Height, X and Y keep the last
                 ' normal-state values, so the window can return to its earlier bounds.
-                FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "MainMenu", "Maximized", True)
+                FrmMain.INIWrite(FrmMain.App_Path() & "\INI.ini", "WindowSize", "Maximize", True)
             Else
-                FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "MainMenu", "Maximized", False)
+                FrmMain.INIWrite(FrmMain.App_Path() & "\INI.ini", "WindowSize", "Maximize", False)
                 ' Width and Height are the outer form size including borders. X and Y are the
                 ' screen coordinates of its top-left corner.
-                FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "MainMenu", "Width", FrmMain.Width)
-                FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "MainMenu", "Height", FrmMain.Height)
-                FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "MainMenu", "X", FrmMain.Location.X)
-                FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "MainMenu", "Y", FrmMain.Location.Y)
+                FrmMain.INIWrite(FrmMain.App_Path() & "\INI.ini", "WindowSize", "Width", FrmMain.Width)
+                FrmMain.INIWrite(FrmMain.App_Path() & "\INI.ini", "WindowSize", "Height", FrmMain.Height)
+                FrmMain.INIWrite(FrmMain.App_Path() & "\INI.ini", "WindowSize", "Location.X", FrmMain.Location.X)
+                FrmMain.INIWrite(FrmMain.App_Path() & "\INI.ini", "WindowSize", "Location.Y", FrmMain.Location.Y)
             End If
         Catch ex As Exception
 

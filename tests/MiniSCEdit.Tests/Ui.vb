@@ -20,6 +20,8 @@ Friend Module Ui
             t.SetApartmentState(ApartmentState.STA)
             t.Start()
             ready.WaitOne()
+            ' The runner ends with the tests: the loop ends too, so the process can exit.
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() pump.Invoke(Sub() Application.ExitThread())
         End If
         Dim failure As Exception = Nothing
         pump.Invoke(Sub()
