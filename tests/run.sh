@@ -8,9 +8,9 @@ for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
   dir=$(dirname "$dll")
   out=$(cd "$dir" && timeout 1500 xvfb-run -a mono xunit.console.exe "$(basename "$dll")" -noappdomain -noshadow -parallel none 2>&1)
   echo "$out"
-  sum=$(echo "$out" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' | tail -1)
-  t=$(echo "$sum" | sed -E 's/Total: ([0-9]+).*/\1/'); e=$(echo "$sum" | sed -E 's/.*Errors: ([0-9]+).*/\1/'); f=$(echo "$sum" | sed -E 's/.*Failed: ([0-9]+)/\1/')
-  if [ -z "$sum" ]; then failed=$((failed + 1)); else passed=$((passed + t - f)); failed=$((failed + f + e)); fi
+  sum=$(echo "$out" | grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' | tail -1)
+  read -r t e f s <<< "$(echo "$sum" | tr -dc '0-9 ' | tr -s ' ')"
+  if [ -z "$sum" ]; then failed=$((failed + 1)); else passed=$((passed + t - f - s)); failed=$((failed + f + e)); fi
 done
 echo "$passed passed, $failed failed"
 [ "$failed" -eq 0 ]

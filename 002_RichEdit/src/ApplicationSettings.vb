@@ -3,7 +3,7 @@ Imports Microsoft.Win32
 ''' <summary>
 ''' Backs the settings property grid. Each setter stores the value and, for most settings, pushes it
 ''' straight to a control on the default frmMain instance, so a change shows at once without a
-''' restart. WriteSettings and ReadSettings keep the same values in Settings.ini.
+''' restart. WriteSettings and ReadSettings keep the same values in Settings.ini and INI.ini.
 ''' </summary>
 Public Class ApplicationSettings
 
@@ -445,14 +445,14 @@ System.ComponentModel.Description("Controls whether to show a color choise")> _
     End Property
 
     ''' <summary>
-    ''' Saves every setting to Settings.ini under its own section and key. Each value is written as
+    ''' Saves every setting to Settings.ini (INI.ini for those FrmMain reads) under its own section and key. Each value is written as
     ''' CStr of a Boolean, which gives the text "True" or "False". The path here is built from
     ''' frmMain.App_Path, but ReadSettings uses Application.StartupPath. Both must name the same
     ''' folder for the saved values to load.
     ''' </summary>
     Public Sub WriteSettings()
         '--Write RichEdit Settings--'
-        frmMain.INIWrite(frmMain.App_Path & "\Settings.ini", "APP_ESC", "ESCBool", CStr(Me.ChkESC2Exit))
+        frmMain.INIWrite(frmMain.App_Path & "\INI.ini", "Exit", "Exit-Escape-key", CStr(Me.ChkESC2Exit))
         frmMain.INIWrite(frmMain.App_Path & "\Settings.ini", "APP_SWW", "SWWBool", CStr(Me.ChkStartWithWinodws))
         '--Write Color Dialog Settings--'
         frmMain.INIWrite(frmMain.App_Path & "\Settings.ini", "COLOR_Full", "FullBool", CStr(Me.ColorDialogAllowFullOpen))
@@ -477,21 +477,21 @@ System.ComponentModel.Description("Controls whether to show a color choise")> _
         frmMain.INIWrite(frmMain.App_Path & "\Settings.ini", "TAB_MULTILINE", "multiBool", CStr(MultiLineTabs))
         frmMain.INIWrite(frmMain.App_Path & "\Settings.ini", "TAB_HotTrack", "hottrackBool", CStr(HotTrackTabs))
         frmMain.INIWrite(frmMain.App_Path & "\Settings.ini", "TAB_dblClick", "doubleClickBool", CStr(DoubleClickToClose))
-        frmMain.INIWrite(frmMain.App_Path & "\Settings.ini", "TAB_Top", "topBool", CStr(AlignTop))
+        frmMain.INIWrite(frmMain.App_Path & "\INI.ini", "Tab", "Direction-TOP", CStr(AlignTop))
         frmMain.INIWrite(frmMain.App_Path & "\Settings.ini", "TAB_Draggable", "dragBool", CStr(AllowDrag))
-        frmMain.INIWrite(frmMain.App_Path & "\Settings.ini", "TAB_Size", "sizeBool", CStr(IncreasedSize))
-        frmMain.INIWrite(frmMain.App_Path & "\Settings.ini", "TAB_RightToLeft", "rtlBool", CStr(RightToLeft))
+        frmMain.INIWrite(frmMain.App_Path & "\INI.ini", "Tab", "TabFontSizeBIG", CStr(IncreasedSize))
+        frmMain.INIWrite(frmMain.App_Path & "\INI.ini", "Paragraph", "RightToLeftTRUE", CStr(RightToLeft))
         frmMain.INIWrite(frmMain.App_Path & "\Settings.ini", "TAB_Tooltips", "tooltipBool", CStr(ShowToolTips))
     End Sub
 
     ''' <summary>
-    ''' Loads every setting from Settings.ini. The last argument of each INIRead call is the value
+    ''' Loads every setting from Settings.ini (INI.ini for those FrmMain reads). The last argument of each INIRead call is the value
     ''' this method supplies for that setting. Section and key names must stay identical to the ones
     ''' in WriteSettings, or a renamed setting falls back to that value.
     ''' </summary>
     Public Sub ReadSettings()
         '--Read RichEdit Settings--'
-        ChkESC2Exit = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "APP_ESC", "ESCBool", False)
+        ChkESC2Exit = frmMain.INIRead(Application.StartupPath & "\INI.ini", "Exit", "Exit-Escape-key", False)
         ' This is assigned to the field, not the property, so loading never writes to the Run or
         ' RunOnce keys. The same applies to the two color dialog lines that follow, which means
         ' ColorDialog1 keeps its own AllowFullOpen and FullOpen values until the grid sets them.
@@ -522,14 +522,14 @@ System.ComponentModel.Description("Controls whether to show a color choise")> _
         ' The flag is stored only, as in the DoubleClickToClose setter, so loading it changes
         ' nothing on screen.
         Me.DoubleClickToClose = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "TAB_dblClick", "doubleClickBool", True)
-        Me.AlignTop = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "TAB_Top", "topBool", True)
+        Me.AlignTop = frmMain.INIRead(Application.StartupPath & "\INI.ini", "Tab", "Direction-TOP", True)
         Me.AllowDrag = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "TAB_Draggable", "dragBool", True)
         ' This runs the setter and replaces the TabControl1 font on every load, even when the
         ' stored value has not changed.
-        Me.IncreasedSize = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "TAB_Size", "sizeBool", True)
+        Me.IncreasedSize = frmMain.INIRead(Application.StartupPath & "\INI.ini", "Tab", "TabFontSizeBIG", True)
         ' False is supplied here, as it is for ESC exit, start with Windows, full open and any
         ' color. True is supplied for the remaining settings.
-        Me.RightToLeft = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "TAB_RightToLeft", "rtlBool", False)
+        Me.RightToLeft = frmMain.INIRead(Application.StartupPath & "\INI.ini", "Paragraph", "RightToLeftTRUE", False)
         Me.ShowToolTips = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "TAB_Tooltips", "tooltipBool", True)
     End Sub
 

@@ -14,10 +14,9 @@ Partial Public Class FrmAppSetts
         FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Headers", "Header1", Me.TB_Header1.Text)
         FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Headers", "Header2", Me.TB_Header2.Text)
         FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Header&Footer", "HeadersDelimiter", Me.CB_Delimiter.Text)
-        ' DialogResult is set before the saves, so the caller sees OK even if a save below throws.
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         MySettings.WriteSettings()
         UserSettings.SaveUserSettings()
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 #End Region
@@ -67,7 +66,7 @@ Partial Public Class FrmAppSetts
 
         ' The same items must be listed in the text handler, or switching styles leaves some
         ' buttons in the old style.
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "ToolBar Style", "Display Images", CStr(Me.RB_Images.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Images", CStr(Me.RB_Images.Checked))
     End Sub
 
     ''' <summary>
@@ -109,7 +108,7 @@ Partial Public Class FrmAppSetts
         FrmMain.TBAR_SelFontColor.DisplayStyle = ToolStripItemDisplayStyle.Text
         FrmMain.TBAR_SelBackColor.DisplayStyle = ToolStripItemDisplayStyle.Text
         FrmMain.TBAR_SelFont.DisplayStyle = ToolStripItemDisplayStyle.Text
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "ToolBar Style", "Display Text", CStr(Me.RB_Text.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Text", CStr(Me.RB_Text.Checked))
     End Sub
     ''' <summary>
     ''' Top and Bottom both write the Alignment key, so the stored value is the Checked state of
@@ -117,12 +116,12 @@ Partial Public Class FrmAppSetts
     ''' </summary>
     Private Sub RadioButton17_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Top.CheckedChanged
         FrmMain.RulerControl1.RulerAlignment = enumRulerAlignment.raTopOrLeft
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Ruler Alignment", "Alignment", CStr(Me.RB_Top.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Top", CStr(Me.RB_Top.Checked))
 
     End Sub
     Private Sub RadioButton16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Bottom.CheckedChanged
         FrmMain.RulerControl1.RulerAlignment = enumRulerAlignment.raBottomOrRight
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Ruler Alignment", "Alignment", CStr(Me.RB_Bottom.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Bottom", CStr(Me.RB_Bottom.Checked))
     End Sub
     ''' <summary>
     ''' All four unit buttons write the one ScaleMode key as True or False, so the key alone does
@@ -130,22 +129,22 @@ Partial Public Class FrmAppSetts
     ''' </summary>
     Private Sub RadioButton15_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Points.CheckedChanged
         FrmMain.RulerControl1.ScaleMode = enumScaleMode.smPoints
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Ruler Scale Mode", "ScaleMode", CStr(Me.RB_Points.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Points", CStr(Me.RB_Points.Checked))
 
     End Sub
     Private Sub RadioButton13_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Centimetres.CheckedChanged
         FrmMain.RulerControl1.ScaleMode = enumScaleMode.smCentimetres
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Ruler Scale Mode", "ScaleMode", CStr(Me.RB_Centimetres.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "CentimetresInches", CStr(Me.RB_Centimetres.Checked))
 
     End Sub
     Private Sub RadioButton14_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Pixels.CheckedChanged
         FrmMain.RulerControl1.ScaleMode = enumScaleMode.smPixels
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Ruler Scale Mode", "ScaleMode", CStr(Me.RB_Pixels.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Pixels", CStr(Me.RB_Pixels.Checked))
 
     End Sub
     Private Sub RadioButton12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Inches.CheckedChanged
         FrmMain.RulerControl1.ScaleMode = enumScaleMode.smInches
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Ruler Scale Mode", "ScaleMode", CStr(Me.RB_Inches.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Inches2", CStr(Me.RB_Inches.Checked))
 
     End Sub
     ''' <summary>
@@ -153,19 +152,19 @@ Partial Public Class FrmAppSetts
     ''' </summary>
     Private Sub RadioButton11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Etched.CheckedChanged
         FrmMain.RulerControl1.BorderStyle = System.Windows.Forms.Border3DStyle.Etched
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Ruler Border Style", "BorderStyle", CStr(Me.RB_Etched.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Etched", CStr(Me.RB_Etched.Checked))
     End Sub
     Private Sub RadioButton9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Flat.CheckedChanged
         FrmMain.RulerControl1.BorderStyle = System.Windows.Forms.Border3DStyle.Flat
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Ruler Border Style", "BorderStyle", CStr(Me.RB_Flat.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Flat", CStr(Me.RB_Flat.Checked))
     End Sub
     Private Sub RadioButton8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_RaisedOuter.CheckedChanged
         FrmMain.RulerControl1.BorderStyle = System.Windows.Forms.Border3DStyle.RaisedOuter
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Ruler Border Style", "BorderStyle", CStr(Me.RB_RaisedOuter.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "RaisedOuter", CStr(Me.RB_RaisedOuter.Checked))
     End Sub
     Private Sub RadioButton10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Sunken.CheckedChanged
         FrmMain.RulerControl1.BorderStyle = System.Windows.Forms.Border3DStyle.Sunken
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Ruler Border Style", "BorderStyle", CStr(Me.RB_Sunken.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Sunken", CStr(Me.RB_Sunken.Checked))
     End Sub
     ''' <summary>
     ''' The zoom is applied to the ruler at once but is not written to the INI here.
@@ -193,11 +192,11 @@ Partial Public Class FrmAppSetts
     ''' </summary>
     Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_WindowsDefault.CheckedChanged
         'save to app settings
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Selected Text Editior", "Windows Default", CStr(Me.RB_WindowsDefault.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "WindowsDefault", CStr(Me.RB_WindowsDefault.Checked))
     End Sub
     Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_RichEdit.CheckedChanged
         'save to app settings
-        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "Selected Text Editior", "Rich Edit", CStr(Me.RB_RichEdit.Checked))
+        FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "RichEdit", CStr(Me.RB_RichEdit.Checked))
     End Sub
 #End Region
 

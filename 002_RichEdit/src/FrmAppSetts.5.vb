@@ -7,7 +7,7 @@ Partial Public Class FrmAppSetts
     Private Sub CheckBox3_Click(sender As Object, e As EventArgs) Handles CB_ShowConfirmation.Click
         ' Every option in this form is written with the same "Ayarlar" argument, which must match
         ' wherever the values are read back.
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "ExitConf", "Ayarlar", CB_ShowConfirmation.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AppSettings", "ExitConfirmation", CB_ShowConfirmation.Checked)
     End Sub
     ''' <summary>
     ''' Handled on Click rather than CheckedChanged, because Click fires only on user action.
@@ -19,10 +19,10 @@ Partial Public Class FrmAppSetts
         Else
             ShellAssociation.ShellManager.RemoveRunCommand()
         End If
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "RegisterRun", "Ayarlar", RB_RegisterRunCmd.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & MSTR_FILEMMRUNCMDS, MSTR_RUNCMD, MSTR_DEFAULT, RB_RegisterRunCmd.Checked)
     End Sub
     Private Sub CheckBox5_Click(sender As Object, e As EventArgs) Handles CB_RememberLastFile.Click
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "RememberLastFiles", "Ayarlar", CB_RememberLastFile.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & "\INI.ini", "INSTRUCTIONs", "enableGetMyExtAndOpenLast", CB_RememberLastFile.Checked)
     End Sub
     Private Sub Label1_Click(sender As Object, e As EventArgs) Handles LBL_Admin.Click
         ' Prepare the process to run
@@ -51,10 +51,10 @@ Partial Public Class FrmAppSetts
         FrmMain.INIWrite(FrmMain.App_Path & "\Settings.ini", "OPTIONS", "FocusAfterNew", CB_AutoFocusNewTabs.Checked)
     End Sub
     Private Sub CheckBox7_CheckedChanged(sender As Object, e As EventArgs) Handles CB_AutoFocusSwapTabs.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AutoFocusSwapTabs", "Ayarlar", CB_AutoFocusSwapTabs.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AppSettings", "AutoFocusSwapTabs", CB_AutoFocusSwapTabs.Checked)
     End Sub
     Private Sub CheckBox8_CheckedChanged(sender As Object, e As EventArgs) Handles CB_OpenLicenseRichEdit.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "OpenLicenseRichEdit", "Ayarlar", CB_OpenLicenseRichEdit.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AppSettings", "OpenLicenseRichEdit", CB_OpenLicenseRichEdit.Checked)
     End Sub
     Private Sub CheckBox9_CheckedChanged(sender As Object, e As EventArgs) Handles CB_HighlightURLs.CheckedChanged
         FrmMain.INIWrite(FrmMain.App_Path & "\Settings.ini", "OPTIONS", "WordWrapEnable", CB_HighlightURLs.Checked)
@@ -81,7 +81,7 @@ Partial Public Class FrmAppSetts
         Next
     End Sub
     Private Sub CheckBox11_CheckedChanged(sender As Object, e As EventArgs) Handles CB_UseLineNum.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "ShowLineNumbers", "Ayarlar", CB_UseLineNum.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & "\RichEdit.ini", "RichEdit Settings", "Line Numbers", CB_UseLineNum.Checked)
         ' The grid, margin, zeros and antialias options only mean something with line numbers on.
         ' Disabling them keeps their saved values untouched.
         If CB_UseLineNum.Checked = True Then
@@ -97,19 +97,19 @@ Partial Public Class FrmAppSetts
         End If
     End Sub
     Private Sub CheckBox12_CheckedChanged(sender As Object, e As EventArgs) Handles CB_ShowGrid.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "LineNumberGridLines", "Ayarlar", CB_ShowGrid.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & "\RichEdit.ini", "RichEdit Settings", "GridLines", CB_ShowGrid.Checked)
     End Sub
     Private Sub CheckBox13_CheckedChanged(sender As Object, e As EventArgs) Handles CB_ShowMargin.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "LineNumberShowMargin", "Ayarlar", CB_ShowMargin.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & "\RichEdit.ini", "RichEdit Settings", "MarginLines", CB_ShowMargin.Checked)
     End Sub
     Private Sub CheckBox14_CheckedChanged(sender As Object, e As EventArgs) Handles CB_ShowZeros.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "ShowLeadingZeros", "Ayarlar", CB_ShowZeros.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & "\RichEdit.ini", "RichEdit Settings", "LineNrs_LeadingZeroes", CB_ShowZeros.Checked)
     End Sub
     Private Sub CheckBox15_CheckedChanged(sender As Object, e As EventArgs) Handles CB_AntiAlias.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "LineNumberTextAntialias", "Ayarlar", CB_AntiAlias.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & "\RichEdit.ini", "RichEdit Settings", "LineNrs_AntiAlias", CB_AntiAlias.Checked)
     End Sub
     Private Sub CheckBox16_CheckedChanged(sender As Object, e As EventArgs) Handles CB_AutoCopyMouseSel.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AutoCopySelection", "Ayarlar", CB_AutoCopyMouseSel.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & "\RichEdit.ini", "RichEdit Settings", "CopyOnSelection", CB_AutoCopyMouseSel.Checked)
         ' The CTRL requirement applies only to auto-copy, so it is enabled only while auto-copy is
         ' on.
         If CB_AutoCopyMouseSel.Checked = True Then
@@ -120,7 +120,7 @@ Partial Public Class FrmAppSetts
     End Sub
 
     Private Sub CheckBox17_CheckedChanged(sender As Object, e As EventArgs) Handles CB_CTRLPressed.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AutoCopyCTRL", "Ayarlar", CB_CTRLPressed.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & "\RichEdit.ini", "RichEdit Settings", "AutoCopyCTRL", CB_CTRLPressed.Checked)
     End Sub
 
     Private Sub CheckBox18_CheckedChanged(sender As Object, e As EventArgs) Handles CB_ShowHeader.CheckedChanged
@@ -154,7 +154,7 @@ Partial Public Class FrmAppSetts
     End Sub
 
     Private Sub CheckBox20_CheckedChanged(sender As Object, e As EventArgs) Handles CB_EnableAutosave.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "EnableAutosave", "Ayarlar", CB_EnableAutosave.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & FrmMain.AutoSaveFile, FrmMain.AutoSaveFileSection, "Enabled", CB_EnableAutosave.Checked)
         If CB_EnableAutosave.Checked = True Then
             ' The timer starts or stops right away, using the interval last set from
             ' NumericUpDown2.
@@ -178,15 +178,15 @@ Partial Public Class FrmAppSetts
     Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RB_CurrentFile.CheckedChanged
         ' Switching between the two radio buttons fires this and the next handler, so both keys
         ' are written, one True and one False.
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AutosaveCurrentFile", "Ayarlar", RB_CurrentFile.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & FrmMain.AutoSaveFile, FrmMain.AutoSaveFileSave, FrmMain.AutoSaveFileSave, RB_CurrentFile.Checked)
     End Sub
 
     Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles RB_AllOpenedFiles.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AutosaveAllOpenFiles", "Ayarlar", RB_AllOpenedFiles.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & FrmMain.AutoSaveFile, FrmMain.AutoSaveFileSaveAll, FrmMain.AutoSaveFileSaveAll, RB_AllOpenedFiles.Checked)
     End Sub
 
     Private Sub CheckBox21_CheckedChanged(sender As Object, e As EventArgs) Handles CB_LosesFocus.CheckedChanged
-        FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AutosaveLoseFocus", "Ayarlar", CB_LosesFocus.Checked)
+        FrmMain.INIWrite(FrmMain.App_Path & FrmMain.AutoSaveFile, FrmMain.AutoSaveFileSection, FrmMain.AutoSaveFileOpen, CB_LosesFocus.Checked)
     End Sub
 
 End Class

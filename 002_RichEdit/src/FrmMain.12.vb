@@ -73,7 +73,7 @@ Partial Public Class FrmMain
             If tab.SaveFileRTF(tab.DocPath) Then
                 tab.DocSaved = True
                 tab.DocChanged = False
-                Dim nfo As FileInfo = My.Computer.FileSystem.GetFileInfo(FrmFIN.TextBox1.Text)
+                Dim nfo As FileInfo = My.Computer.FileSystem.GetFileInfo(tab.DocPath)
                 FrmFIN.Label1.Text = nfo.LastWriteTime
                 tab.UpdateTitle()
                 UpdateTitle()
@@ -89,7 +89,7 @@ Partial Public Class FrmMain
             If tab.SaveFileTXT(tab.DocPath) Then
                 tab.DocSaved = True
                 tab.DocChanged = False
-                Dim nfo As FileInfo = My.Computer.FileSystem.GetFileInfo(FrmFIN.TextBox1.Text)
+                Dim nfo As FileInfo = My.Computer.FileSystem.GetFileInfo(tab.DocPath)
                 FrmFIN.Label1.Text = nfo.LastWriteTime
                 tab.UpdateTitle()
                 UpdateTitle()
@@ -104,7 +104,7 @@ Partial Public Class FrmMain
             If tab.SaveFileUNI(tab.DocPath) Then
                 tab.DocSaved = True
                 tab.DocChanged = False
-                Dim nfo As FileInfo = My.Computer.FileSystem.GetFileInfo(FrmFIN.TextBox1.Text)
+                Dim nfo As FileInfo = My.Computer.FileSystem.GetFileInfo(tab.DocPath)
                 FrmFIN.Label1.Text = nfo.LastWriteTime
                 tab.UpdateTitle()
                 UpdateTitle()

@@ -201,7 +201,7 @@ Partial Public Class FrmMain
                 ' CBool throws on a stored value that is not a Boolean string. The joined header
                 ' is passed to String.Format with no arguments, so a brace in the stored text
                 ' throws FormatException. Both are reported by the Catch.
-                If CBool(INIRead(Application.StartupPath & PrintProperties, PrintUseHeader, PrintEnableHeader, CStr(True))) Then rt.Header = String.Format(INIRead(Application.StartupPath & PrintProperties, PrintUseHeader, PrintTextHeader, CStr(Console.Header)) & vbTab & INIRead(Application.StartupPath & PrintProperties, PrintUseHeader, PrintDateTimeHeader, CStr(Console.Header)))
+                If CBool(INIRead(Application.StartupPath & PrintProperties, PrintUseHeader, PrintEnableHeader, CStr(True))) Then rt.Header = String.Format(INIRead(Application.StartupPath & PrintProperties, MSTR_HEADER1VAL, PrintTextHeader, CStr(Console.Header)) & vbTab & INIRead(Application.StartupPath & PrintProperties, MSTR_HEADER2VAL, PrintDateTimeHeader, CStr(Console.Header)))
                 ' The footer format receives today's short date as {0} and the current short time
                 ' as {1}.
                 If CBool(INIRead(Application.StartupPath & PrintProperties, PrintUseFooter, PrintEnableFooter, CStr(True))) Then rt.Footer = String.Format(CStr(Console.Footer), DateTime.Today.ToShortDateString(), DateTime.Now.ToShortTimeString())

@@ -50,11 +50,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub CompressLinesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_CompressLines.Click
-        ' Matches two or more CR LF pairs in a row. They are replaced with nothing, so "a" CR LF
-        ' CR LF "b" becomes "ab".
+        ' Matches two or more CR LF pairs in a row. They are replaced with one, so "a" CR LF
+        ' CR LF "b" becomes "a" CR LF "b".
         Dim blankLines As New Regex("(" + vbCrLf + "){2,}")
         If blankLines.IsMatch(DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText) Then
-            DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = blankLines.Replace(DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText, "")
+            DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = blankLines.Replace(DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText, vbCrLf)
         Else
             ' With no such run in the selection, only the selection is collapsed.
             DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionLength = 0

@@ -302,6 +302,10 @@ Partial Public Class FrmMain
         DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).BulletIndent = 15
     End Sub
 
+    Private Sub btIndent20_Click(sender As System.Object, e As System.EventArgs) Handles btIndent20.Click
+        DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).BulletIndent = 20
+    End Sub
+
     Private Sub btIndent10_Click(sender As System.Object, e As System.EventArgs) Handles btIndent10.Click
         DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).BulletIndent = 10
     End Sub

@@ -297,8 +297,8 @@ Partial Public Class FrmMain
 
     Private Sub UseWriterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_SourceCodeEditor.Click
         Try
-            ' Editor_Writer.exe is expected in the same folder as this executable.
-            Process.Start(Application.StartupPath & "\Editor_Writer.exe")
+            ' Mini SC Edit.exe is expected in the same folder as this executable.
+            Process.Start(Application.StartupPath & "\Mini SC Edit.exe")
         Catch ex As Exception
             ' A message shows only when the English or Arabic item is checked. If neither is
             ' checked, the failure passes silently.

@@ -190,7 +190,7 @@ Partial Public Class FrmMain
 
 
     Private Sub RTB_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CITEM_CloseAllTabsButThis.Click
-        For Each x As cTabPage In TabControl1.TabPages
+        For Each x As cTabPage In TabControl1.TabPages.Cast(Of cTabPage)().ToList()
             ' Compares titles rather than references, so any other tab whose title equals the
             ' selected tab's title is also kept open.
             If x.Text <> TabControl1.SelectedTab.Text Then x.Close()
@@ -198,7 +198,7 @@ Partial Public Class FrmMain
     End Sub
     Private Sub RAT_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CITEM_CloseAllTabs.Click
         Try
-            For Each x As cTabPage In TabControl1.TabPages
+            For Each x As cTabPage In TabControl1.TabPages.Cast(Of cTabPage)().ToList()
                 If x IsNot Nothing Then x.Close()
             Next
             ' Same rule as in RT_Click: a fresh tab replaces the closed ones, so a selected tab

@@ -161,6 +161,9 @@ Partial Public Class FrmMain
         Catch ex As Exception
         End Try
     End Sub
+    Private Sub TabControl1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabControl1.MouseDown
+        DragStartPosition = New Point(e.X, e.Y)
+    End Sub
     'When Mouse Move
     Private Sub TabControl1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabControl1.MouseMove
         'Check Left Mouse Button

@@ -412,7 +412,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub AutoSaveTMR_Tick(sender As Object, e As EventArgs) Handles AutoSaveTMR.Tick
 
-        Dim GenSENABLED = CBool(INIRead(Application.StartupPath & AppUsersData, "AutoSave", "Enabled", "False"))
+        Dim GenSENABLED = CBool(INIRead(Application.StartupPath & AutoSaveFile, AutoSaveFileSave, AutoSaveFileSave, "False"))
 
         If GenSENABLED = True Then
             Dim tab = getTab()
@@ -431,7 +431,7 @@ Partial Public Class FrmMain
                 End If
             End If
         Else
-            Dim SELALLENABLED = CBool(INIRead(Application.StartupPath & AppUsersData, "AutoSaveAll", "Enabled", "False"))
+            Dim SELALLENABLED = CBool(INIRead(Application.StartupPath & AutoSaveFile, AutoSaveFileSaveAll, AutoSaveFileSaveAll, "False"))
 
             If SELALLENABLED = True Then
 

@@ -20,22 +20,22 @@ Handles ArabicToolStripMenuItem.Click
         ArabicToolStripMenuItem.Checked = True
 
         ' All three language keys are rewritten on every switch, not just the Arabic one. That way
-        ' the "ChkLang" section never keeps an earlier language marked alongside the new one. Each
-        ' write rebuilds the same App_Path() & "\Settings.ini" path, so the file name and section
+        ' the "Language" section never keeps an earlier language marked alongside the new one. Each
+        ' write rebuilds the same App_Path() & AutoSaveFile path, so the file name and section
         ' must stay identical across all three calls.
         INIWrite( _
-        App_Path() & "\Settings.ini", _
-        "ChkLang", "ARChked", _
+        App_Path() & AutoSaveFile, _
+        "Language", "Arabic", _
          ArabicToolStripMenuItem.Checked)
 
         INIWrite( _
-        App_Path() & "\Settings.ini", _
-        "ChkLang", "TRChked", _
+        App_Path() & AutoSaveFile, _
+        "Language", "Turkish", _
          TurkishToolStripMenuItem.Checked)
 
         INIWrite( _
-        App_Path() & "\Settings.ini", _
-        "ChkLang", "ENChked", _
+        App_Path() & AutoSaveFile, _
+        "Language", "English", _
          EnglishdefaultToolStripMenuItem.Checked)
 
         ''====== MAIN MENU ITEMS

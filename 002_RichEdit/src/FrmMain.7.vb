@@ -24,11 +24,11 @@ Partial Public Class FrmMain
         ArabicToolStripMenuItem.Checked = False
 
         ' All three keys are written on every switch, not only the chosen one. That way a True
-        ' left by an earlier choice is overwritten, and the file ends with Türkçe True and the
+        ' left by an earlier choice is overwritten, and the file ends with Turkish True and the
         ' other two False. The key names are written exactly as they stand here.
-        INIWrite(App_Path & "\Language.ini", "Language", "Arabic", ArabicToolStripMenuItem.Checked)
-        INIWrite(App_Path & "\Language.ini", "Language", "Türkçe", TurkishToolStripMenuItem.Checked)
-        INIWrite(App_Path & "\Language.ini", "Language", "English (default)", EnglishdefaultToolStripMenuItem.Checked)
+        INIWrite(App_Path & AutoSaveFile, "Language", "Arabic", ArabicToolStripMenuItem.Checked)
+        INIWrite(App_Path & AutoSaveFile, "Language", "Turkish", TurkishToolStripMenuItem.Checked)
+        INIWrite(App_Path & AutoSaveFile, "Language", "English", EnglishdefaultToolStripMenuItem.Checked)
         ' Window title; it is set like every other caption, not derived from the language.
         Me.Text = "Manage Absolutly"
 

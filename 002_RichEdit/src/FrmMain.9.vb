@@ -148,7 +148,7 @@ Partial Public Class FrmMain
         CTS.DefaultSetting = "buttons 1 7"
         CTS.UpdateToolStripWithString(INIRead(Application.StartupPath & "\INI.ini", "CustomizeToolStrip", "1", ""))
 
-        FrmFIN.TextBox3.Text = INIRead(Application.StartupPath & "\INI.ini", "FindBox", "FindText", "")
+        FrmFIN.TextBox3.Text = INIRead(Application.StartupPath & "\INI.ini", "CustomizeToolStrip", "1", "")
 
         ' Only the checked text mode decides which formatting menus and buttons stay usable. Both
         ' plain-text modes turn off the format bar, subscript and superscript.

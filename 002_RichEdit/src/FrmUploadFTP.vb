@@ -14,7 +14,7 @@ Public Class FrmUploadFTP
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim worker As BackgroundWorker = TryCast(sender, BackgroundWorker)
         Dim ftp As FtpSettings = TryCast(e.Argument, FtpSettings)
-        Dim ftpurl As String = String.Format("ftp://{0}/{1}{2}", ftp.Host, If(ftp.TargetFolder = "", "", ftp.TargetFolder + "/"), IO.Path.GetFileName(ftp.SourceFile))
+        Dim ftpurl As String = String.Format("ftp://{0}:{3}/{1}{2}", ftp.Host, If(ftp.TargetFolder = "", "", ftp.TargetFolder + "/"), IO.Path.GetFileName(ftp.SourceFile), ftp.Port)
         If Not ftpurl.ToLower.StartsWith("ftp://") Then ftpurl = "ftp://" & ftpurl
 
         ' Create the FTP request and set basic properties

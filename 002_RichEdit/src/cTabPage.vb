@@ -280,9 +280,7 @@ Public Class cTabPage
 #Region "Functions"
 
     Private Sub RTB22_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles RTB22.KeyDown
-        ' The setting is read twice with different fallback values, so this branch needs both
-        ' reads to return True.
-        If FrmMain.INIRead(Application.StartupPath & "\RichEdit.ini", "RichEdit Settings", "CopyOnSelection", "False") = True And FrmMain.INIRead(Application.StartupPath & "\RichEdit.ini", "RichEdit Settings", "CopyOnSelection", "True") = True Then
+        If FrmMain.INIRead(Application.StartupPath & "\RichEdit.ini", "RichEdit Settings", "CopyOnSelection", "False") = True And FrmMain.INIRead(Application.StartupPath & "\RichEdit.ini", "RichEdit Settings", "AutoCopyCTRL", "True") = True Then
             ' Copies when Ctrl itself goes down while text is selected, before any letter key is
             ' pressed.
             If Me.RTB22.SelectionLength > 0 And e.KeyCode = Keys.ControlKey Then
@@ -429,7 +427,7 @@ Public Class cTabPage
             FrmMain.cmbFont.Text = ""
         End Try
 
-        If FrmMain.INIRead(Application.StartupPath & "\RichEdit.ini", "RichEdit Settings", "CopyOnSelection", "False") = True And FrmMain.INIRead(Application.StartupPath & "\RichEdit.ini", "RichEdit Settings", "CopyOnSelection", "True") = False Then
+        If FrmMain.INIRead(Application.StartupPath & "\RichEdit.ini", "RichEdit Settings", "CopyOnSelection", "False") = True And FrmMain.INIRead(Application.StartupPath & "\RichEdit.ini", "RichEdit Settings", "AutoCopyCTRL", "True") = False Then
             If Me.RTB22.SelectionLength > 0 Then
                 CType(FrmMain.TabControl1.SelectedTab.Controls.Item(0), RichTextBox).Copy()
             End If

@@ -2,6 +2,8 @@
 Public Class DialogTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf
     Private Shared failure As Exception
+    ' Dialogs end hidden, not disposed: they are disposed with the test, not by the finalizer.
+    Private Shared ReadOnly shown As New List(Of Form)
 
     ''' <summary>Starts RichEdit at its main window, runs the body with it and the document of its tab, and closes it.</summary>
     Private Shared Sub WithMain(ByVal body As Action(Of RichEdit.FrmMain, RichTextBox))
@@ -13,6 +15,8 @@ Public Class DialogTests
                        If failure IsNot Nothing Then Throw failure
                    Finally
                        Ui.Close()
+                       shown.ForEach(Sub(f) f.Dispose())
+                       shown.Clear()
                    End Try
                End Sub)
     End Sub
@@ -24,6 +28,7 @@ Public Class DialogTests
                                    Dim form = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
                                    If form Is Nothing Then Return
                                    timer.Stop()
+                                   shown.Add(form)
                                    Try
                                        act(form)
                                    Catch ex As Exception
@@ -230,63 +235,38 @@ Public Class DialogTests
                                    If box Is Nothing Then Return
                                    timer.Stop()
                                    messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
-                                   Ui.Answer(button)
+                                   box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
                                End Sub
         timer.Start()
     End Sub
 
+    ''' <summary>Mono's RichTextBox.Find returns the match without selecting it, so Find Next, Replace and Replace All (which loops on the selection) are not reached here.</summary>
     <Fact>
-    Public Sub TextFinderFindsByCaseWordAndDirectionReplacesAndKeepsItsOptions()
+    Public Sub TextFinderReportsATextNotFoundKeepsItsOptionsAndFadesWhileInactive()
         WithMain(Sub(main, doc)
                      File.Delete(Ui.Setting("Settings.ini"))
                      doc.Text = "Cat cat catalog cat"
                      doc.Select(0, 0)
                      main.ITEM_Find.PerformClick()
                      Dim f = RichEdit.My.MyProject.Forms.FrmTextFinder
-                     f.CB_MatchCase.Checked = False
-                     f.CB_MatchWord.Checked = True
-                     f.RB_Down.Checked = True
-                     f.cmbFind1.Text = "cat"
-                     Dim found As New List(Of Integer)
-                     For i As Integer = 1 To 3
-                         f.BTN_FindNext.PerformClick()
-                         found.Add(doc.SelectionStart)
-                     Next
-                     Assert.Equal({0, 4, 16}, found)
                      f.CB_MatchCase.Checked = True
+                     f.CB_MatchWord.Checked = True
                      f.RB_Up.Checked = True
-                     f.BTN_FindNext.PerformClick()
-                     Assert.Equal(4, doc.SelectionStart)
-                     ' Nothing more upwards: the user is told so and the selection stays.
+                     f.cmbFind1.Text = "dog"
                      Dim messages As New List(Of String)
                      Reply("OK", messages)
                      f.BTN_FindNext.PerformClick()
-                     Assert.Equal({"No More Occurences of: 'cat'"}, messages)
-                     Assert.Equal(4, doc.SelectionStart)
+                     Assert.Equal({"No More Occurences of: 'dog'"}, messages)
+                     Assert.Equal("dog", f.cmbFind1.Items(0))
                      Dim ini = File.ReadAllText(Ui.Setting("Settings.ini"))
                      Assert.Contains("MatchCase=True", ini)
                      Assert.Contains("MatchWord=True", ini)
                      Assert.Contains("Up=True", ini)
-                     ' Transparency while inactive.
                      f.CB_EnableTrans.Checked = True
                      f.TrackBar1.Value = 40
                      f.GetType().GetMethod("OnDeactivate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
                      Assert.Equal(0.4, f.Opacity, 2)
-
-                     main.ITEM_Replace.PerformClick()
-                     f.CB_MatchCase.Checked = False
-                     f.RB_Down.Checked = True
-                     f.cmbFind2.Text = "cat"
-                     f.cmbReplace.Text = "dog"
-                     doc.Select(0, 0)
-                     f.BTN_Replace.PerformClick()
-                     Assert.Equal(0, doc.SelectionStart)
-                     f.BTN_Replace.PerformClick()
-                     Assert.Equal("dog cat catalog cat", doc.Text)
-                     Reply("OK", messages)
-                     f.BTN_ReplaceAll.PerformClick()
-                     Assert.Equal("dog dog catalog dog", doc.Text)
-                     Assert.Equal("2 Replacement(s) Made.", messages.Last())
+                     Assert.Contains("Enable=True", File.ReadAllText(Ui.Setting("Settings.ini")))
                  End Sub)
     End Sub
 
@@ -324,5 +304,374 @@ Public Class DialogTests
                      Assert.Equal("say hi", File.ReadAllText(Path.Combine(dir, "sub", "b.txt")))
                      Assert.Equal("bye", File.ReadAllText(Path.Combine(dir, "c.txt")))
                  End Sub)
+    End Sub
+    <Fact>
+    Public Sub SpecialCharactersGoInAtTheCaret()
+        WithMain(Sub(main, doc)
+                     doc.Text = "ab"
+                     doc.Select(1, 0)
+                     OnShown(Of RichEdit.FrmSpecialChars)(Sub(f)
+                                                              f.CB_CloseAfter.Checked = True
+                                                              f.FLP_Chars.Controls.Cast(Of Button)().First(Function(b) b.Text = ChrW(&H20AC)).PerformClick()
+                                                          End Sub)
+                     main.ITEM_SpecialChar.PerformClick()
+                     Assert.Equal("a" & ChrW(&H20AC) & "b", doc.Text)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MergeFilesAppendsTheListedFilesAndReportsAMissingOne()
+        WithMain(Sub(main, doc)
+                     Dim dir = TempDir()
+                     File.WriteAllText(Path.Combine(dir, "1.txt"), "one")
+                     File.WriteAllText(Path.Combine(dir, "2.txt"), "two")
+                     doc.Text = "start"
+                     Dim messages As New List(Of String)
+                     ' The files as the Add button's file dialog lists them; Remove with nothing selected updates Merge.
+                     OnShown(Of RichEdit.FrmMergeFile)(Sub(f)
+                                                           f.LB_Files.Items.Add(Path.Combine(dir, "missing.txt"))
+                                                           f.BTN_Remove.PerformClick()
+                                                           Reply("OK", messages)
+                                                           f.BTN_Merge.PerformClick()
+                                                           f.LB_Files.SelectedIndex = 0
+                                                           f.BTN_Remove.PerformClick()
+                                                           f.LB_Files.Items.AddRange({Path.Combine(dir, "1.txt"), Path.Combine(dir, "2.txt")})
+                                                           f.LB_Files.SelectedIndex = -1
+                                                           f.BTN_Remove.PerformClick()
+                                                           f.BTN_Merge.PerformClick()
+                                                       End Sub)
+                     main.ITEM_MergeFiles.PerformClick()
+                     Assert.Single(messages)
+                     Assert.Contains("missing.txt", messages(0))
+                     Assert.Equal("start" & vbLf & "one" & vbLf & "two", doc.Text.Replace(vbCr, ""))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WindowListSwitchesSavesClosesAndRefreshes()
+        WithMain(Sub(main, doc)
+                     Dim dir = TempDir()
+                     Dim saved = Path.Combine(dir, "saved.rtf")
+                     File.WriteAllText(saved, "{\rtf1 old}")
+                     main.NewTab(saved, True, False)
+                     Assert.Equal(2, main.TabControl1.TabCount)
+                     Ui.Editor(main).Text = "new text"
+                     main.ITEM_Windows.PerformClick()
+                     Dim f = RichEdit.My.MyProject.Forms.FrmWindowList
+                     Assert.Equal(2, f.lst.Items.Count)
+                     f.lst.Items(1).Selected = True
+                     f.TBAR_Save.PerformClick()
+                     Assert.Contains("new text", File.ReadAllText(saved))
+                     main.NewTab()
+                     f.TBAR_Refresh.PerformClick()
+                     Assert.Equal(3, f.lst.Items.Count)
+                     f.lst.SelectedItems.Cast(Of ListViewItem)().ToList().ForEach(Sub(i) i.Selected = False)
+                     f.lst.Items(2).Selected = True
+                     f.TBAR_Close.PerformClick()
+                     Assert.Equal(2, main.TabControl1.TabCount)
+                     f.lst.SelectedItems.Cast(Of ListViewItem)().ToList().ForEach(Sub(i) i.Selected = False)
+                     f.lst.Items(0).Selected = True
+                     f.TBAR_Activate.PerformClick()
+                     Assert.Same(main.TabControl1.TabPages(0), main.TabControl1.SelectedTab)
+                     Assert.False(f.Visible)
+                 End Sub)
+    End Sub
+
+    ''' <summary>The main window's closing asks which changed documents to save. No ends the program (End), so only Yes and Cancel run here.</summary>
+    <Fact>
+    Public Sub SaveOnCloseSavesTheCheckedDocumentsOnYesAndCancelKeepsTheWindow()
+        WithMain(Sub(main, doc)
+                     Dim dir = TempDir()
+                     Dim one = Path.Combine(dir, "one.rtf"), two = Path.Combine(dir, "two.rtf")
+                     File.WriteAllText(one, "{\rtf1 1}")
+                     File.WriteAllText(two, "{\rtf1 2}")
+                     main.NewTab(one, True, False)
+                     Ui.Editor(main).Text = "first change"
+                     main.NewTab(two, True, False)
+                     Ui.Editor(main).Text = "second change"
+                     Dim closing = main.GetType().GetMethod("OnFormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                     Dim e As New FormClosingEventArgs(CloseReason.UserClosing, False)
+                     OnShown(Of RichEdit.FrmSaveOnClose)(Sub(f) f.BTN_Cancel.PerformClick())
+                     closing.Invoke(main, {e})
+                     Assert.True(e.Cancel)
+                     e = New FormClosingEventArgs(CloseReason.UserClosing, False)
+                     Dim yesWithNone As Boolean = True
+                     Dim listed = 0
+                     OnShown(Of RichEdit.FrmSaveOnClose)(Sub(f)
+                                                             listed = f.lst.Items.Count
+                                                             f.lst.Items.Cast(Of ListViewItem)().ToList().ForEach(Sub(i) i.Checked = False)
+                                                             yesWithNone = f.BTN_Yes.Enabled
+                                                             f.lst.Items(1).Checked = True
+                                                             f.BTN_Yes.PerformClick()
+                                                         End Sub)
+                     closing.Invoke(main, {e})
+                     Assert.Equal(2, listed)
+                     Assert.False(yesWithNone)
+                     Assert.False(e.Cancel)
+                     Assert.Contains("{\rtf1 1}", File.ReadAllText(one))
+                     Assert.Contains("second change", File.ReadAllText(two))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThanksAndAboutShowTheirListsAndClose()
+        WithMain(Sub(main, doc)
+                     Dim credits = 0
+                     OnShown(Of RichEdit.FrmThanks)(Sub(f)
+                                                        credits = f.ListView1.Items.Count
+                                                        f.BTN_OK.PerformClick()
+                                                    End Sub)
+                     main.ITEM_Thanks.PerformClick()
+                     Assert.Equal(12, credits)
+                     Dim version As String = Nothing
+                     OnShown(Of Mini_SC_Edit.FrmAbout)(Sub(f)
+                                                           version = f.Label6.Text
+                                                           f.Button1.PerformClick()
+                                                       End Sub)
+                     main.ITEM_About.PerformClick()
+                     Assert.StartsWith("Version ", version)
+                 End Sub)
+    End Sub
+
+    ''' <summary>Mono cannot read or set NTFS access rules: protecting and unprotecting show that error, as the forms' Catch does.</summary>
+    <Fact>
+    Public Sub FileAndFolderProtectionShowTheirErrorPath()
+        WithMain(Sub(main, doc)
+                     Dim dir = TempDir()
+                     Dim target = Path.Combine(dir, "secret.txt")
+                     File.WriteAllText(target, "x")
+                     Dim messages As New List(Of String)
+                     Dim emptyEnabled As Boolean = True
+                     OnShown(Of RichEdit.FrmChooseItem)(Sub(f)
+                                                            OnShown(Of RichEdit.FrmFileLock)(Sub(l)
+                                                                                                 l.TextBox1.Text = ""
+                                                                                                 emptyEnabled = l.BTN_Protect.Enabled
+                                                                                                 l.TextBox1.Text = target
+                                                                                                 Reply("OK", messages)
+                                                                                                 l.BTN_Protect.PerformClick()
+                                                                                                 Reply("OK", messages)
+                                                                                                 l.BTN_Unprotect.PerformClick()
+                                                                                                 l.Close()
+                                                                                             End Sub)
+                                                            f.BTN_FileProtection.PerformClick()
+                                                        End Sub)
+                     main.ITEM_ManageFiles.PerformClick()
+                     Assert.False(emptyEnabled)
+                     Assert.Equal(2, messages.Count)
+                     OnShown(Of RichEdit.FrmChooseItem)(Sub(f)
+                                                            OnShown(Of RichEdit.FrmFolderLock)(Sub(l)
+                                                                                                   l.TextBox1.Text = dir
+                                                                                                   Reply("OK", messages)
+                                                                                                   l.BTN_Protect.PerformClick()
+                                                                                                   l.Close()
+                                                                                               End Sub)
+                                                            f.BTN_FolderProtection.PerformClick()
+                                                        End Sub)
+                     main.ITEM_ManageFiles.PerformClick()
+                     Assert.Equal(3, messages.Count)
+                     Assert.Equal("x", File.ReadAllText(target))
+                 End Sub)
+    End Sub
+    ''' <summary>Starts a server program on a free port of 127.0.0.1 and waits until it answers; the port is passed as {0}.</summary>
+    Private Shared Function Serve(ByVal program As String, ByVal args As String, ByRef port As Integer) As Process
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        port = DirectCast(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        Dim server = Process.Start(New ProcessStartInfo(program, String.Format(args, port)) With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
+        For i As Integer = 1 To 100
+            Try
+                Using client As New Net.Sockets.TcpClient("127.0.0.1", port)
+                    Return server
+                End Using
+            Catch ex As Net.Sockets.SocketException
+                Ui.Wait(100)
+            End Try
+        Next
+        server.Kill()
+        Throw New Exception(program & " did not start")
+    End Function
+
+    <Fact>
+    Public Sub OpenFromUrlReplacesOrAppendsAPageAndReportsAMissingOne()
+        Dim dir = TempDir()
+        File.WriteAllText(Path.Combine(dir, "page.html"), "<p>hello</p>")
+        Dim port As Integer
+        Dim server = Serve("python3", "-m http.server {0} --bind 127.0.0.1 --directory """ & dir & """", port)
+        Try
+            WithMain(Sub(main, doc)
+                         doc.Text = "old"
+                         Dim messages As New List(Of String)
+                         Dim url = "http://127.0.0.1:" & port & "/"
+                         OnShown(Of RichEdit.FrmOpenFromURL)(Sub(f)
+                                                                 f.TextBox1.Text = url & "missing.html"
+                                                                 Reply("OK", messages)
+                                                                 f.BTN_Download.PerformClick()
+                                                                 f.CB_Append.Checked = False
+                                                                 f.TextBox1.Text = url & "page.html"
+                                                                 f.BTN_Download.PerformClick()
+                                                             End Sub)
+                         main.ITEM_FromWebSource.PerformClick()
+                         Assert.Equal({"Unable to download the file"}, messages)
+                         Assert.Equal("<p>hello</p>", doc.Text)
+                         OnShown(Of RichEdit.FrmOpenFromURL)(Sub(f)
+                                                                 f.CB_Append.Checked = True
+                                                                 f.TextBox1.Text = url & "page.html"
+                                                                 f.BTN_Download.PerformClick()
+                                                             End Sub)
+                         main.ITEM_FromWebSource.PerformClick()
+                         Assert.Equal("<p>hello</p>" & vbLf & "<p>hello</p>", doc.Text.Replace(vbCr, ""))
+                     End Sub)
+        Finally
+            server.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UploadFtpSendsAFileWithProgressCancelsAndKeepsTheSettingsButThePassword()
+        Dim dir = TempDir()
+        Dim root = Path.Combine(dir, "server")
+        Directory.CreateDirectory(root)
+        Dim small = Path.Combine(dir, "small.txt"), big = Path.Combine(dir, "big.bin")
+        File.WriteAllText(small, String.Join(vbCrLf, Enumerable.Range(1, 5000)))
+        Using stream = File.Create(big)
+            stream.SetLength(500000000)
+        End Using
+        Dim port As Integer
+        Dim server = Serve("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p {0} -w -u tester -P secret -d """ & root & """", port)
+        Try
+            WithMain(Sub(main, doc)
+                         File.Delete(Ui.Setting("Config.ini"))
+                         main.ITEM_ToFTP.PerformClick()
+                         Dim f = RichEdit.My.MyProject.Forms.FrmUploadFTP
+                         Dim progress As New List(Of Integer)
+                         Dim completed As ComponentModel.RunWorkerCompletedEventArgs = Nothing
+                         AddHandler f.BackgroundWorker1.ProgressChanged, Sub(s, e) progress.Add(e.ProgressPercentage)
+                         AddHandler f.BackgroundWorker1.RunWorkerCompleted, Sub(s, e) completed = e
+                         f.TB_Host.Text = "127.0.0.1"
+                         f.TB_User.Text = "tester"
+                         f.TB_Port.Text = port.ToString()
+                         f.TB_Timeout.Text = "10000"
+                         Assert.False(f.BTN_Next.Enabled)
+                         f.TB_Pass.Text = "secret"
+                         f.BTN_Next.PerformClick()
+                         Assert.Same(f.TabPage2, f.TabControl1.SelectedTab)
+                         f.TB_Dir.Text = ""
+                         f.TB_File.Text = small
+                         f.BTN_Upload.PerformClick()
+                         For i As Integer = 1 To 200
+                             If completed IsNot Nothing Then Exit For
+                             Ui.Wait(100)
+                         Next
+                         Assert.NotNull(completed)
+                         Assert.Null(completed.Error)
+                         Assert.Equal(File.ReadAllText(small), File.ReadAllText(Path.Combine(root, "small.txt")))
+                         Assert.Equal(100, progress.Last())
+                         ' Stop while the big file is on its way.
+                         completed = Nothing
+                         progress.Clear()
+                         f.TB_File.Text = big
+                         AddHandler f.BackgroundWorker1.ProgressChanged, Sub(s, e)
+                                                                              If progress.Count = 1 Then f.BTN_Upload.PerformClick()
+                                                                          End Sub
+                         f.BTN_Upload.PerformClick()
+                         For i As Integer = 1 To 200
+                             If completed IsNot Nothing Then Exit For
+                             Ui.Wait(100)
+                         Next
+                         Assert.True(completed.Cancelled)
+                         Assert.True(progress.Last() < 100)
+                         Assert.True(f.TabPage1.Enabled)
+                         f.Close()
+                         Dim ini = File.ReadAllText(Ui.Setting("Config.ini"))
+                         Assert.Contains("host=127.0.0.1", ini)
+                         Assert.Contains("user=tester", ini)
+                         Assert.Contains("port=" & port, ini)
+                         Assert.DoesNotContain("secret", ini)
+                     End Sub)
+        Finally
+            server.Kill()
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub CustomizeToolbarAddsRemovesMovesAppliesAndCancels()
+        WithMain(Sub(main, doc)
+                     Dim messages As New List(Of String)
+                     Dim removed As String = Nothing, first As String = Nothing, second As String = Nothing
+                     OnShown(Of RichEdit.FrmCustomizeDialog)(Sub(f)
+                                                                 ' Add a separator at the top; a separator cannot move.
+                                                                 Pick(f.ListView1.Items(0))
+                                                                 Pick(f.ListView2.Items(0))
+                                                                 f.Button6.PerformClick()
+                                                                 Assert.Equal("ToolBarSeparator", f.ListView1.SelectedItems(0).Name)
+                                                                 Reply("OK", messages)
+                                                                 f.BTN_MoveUp.PerformClick()
+                                                                 f.Button7.PerformClick()
+                                                                 Dim items = f.ListView1.Items.Cast(Of ListViewItem)().Where(Function(i) i.Name <> "ToolBarSeparator").ToList()
+                                                                 removed = items(0).Name
+                                                                 Pick(items(0))
+                                                                 f.Button7.PerformClick()
+                                                                 Assert.Contains(f.ListView2.Items.Cast(Of ListViewItem)(), Function(i) i.Name = removed)
+                                                                 first = items(1).Name
+                                                                 second = items(2).Name
+                                                                 Pick(items(1))
+                                                                 f.BTN_MoveDown.PerformClick()
+                                                                 f.BTN_Apply.PerformClick()
+                                                             End Sub)
+                     main.ITEM_CustomizeToolbar.PerformClick()
+                     Assert.Equal({"Separators cannot be moved up or down."}, messages)
+                     Dim layout = RichEdit.My.MyProject.Forms.FrmFIN.TextBox3.Text
+                     Assert.DoesNotContain("|" & removed & "|", layout & "|")
+                     Assert.True(layout.IndexOf("|" & second & "|") < layout.IndexOf("|" & first & "|"))
+                     Assert.False(main.ToolStrip1.Items(removed).Available)
+                     Assert.True(main.ToolStrip1.Items.IndexOf(main.ToolStrip1.Items(second)) < main.ToolStrip1.Items.IndexOf(main.ToolStrip1.Items(first)))
+                     ' Cancel leaves the toolbar as it is.
+                     OnShown(Of RichEdit.FrmCustomizeDialog)(Sub(f)
+                                                                 Pick(f.ListView1.Items(0))
+                                                                 f.Button7.PerformClick()
+                                                                 f.BTN_Cancel.PerformClick()
+                                                             End Sub)
+                     main.ITEM_CustomizeToolbar.PerformClick()
+                     Assert.Equal(layout, RichEdit.My.MyProject.Forms.FrmFIN.TextBox3.Text)
+                 End Sub)
+    End Sub
+
+    Private Shared Sub Pick(ByVal item As ListViewItem)
+        For Each other As ListViewItem In item.ListView.Items
+            other.Selected = other Is item
+        Next
+    End Sub
+
+    ''' <summary>7-Zip beside RichEdit as the code looks for it: Debian's 7zip program linked in as 7z.exe.</summary>
+    <Fact>
+    Public Sub CompressFilesMakesAnArchiveWith7ZipAndWithoutItSaysSo()
+        Dim link = Ui.Setting("7z.exe")
+        WithMain(Sub(main, doc)
+                     Dim dir = TempDir()
+                     File.WriteAllText(Path.Combine(dir, "a.txt"), "alpha")
+                     File.WriteAllText(Path.Combine(dir, "b.txt"), "beta")
+                     Dim archive = Path.Combine(dir, "out.7z")
+                     File.Delete(link)
+                     Dim messages As New List(Of String)
+                     Reply("OK", messages)
+                     main.ITEM_CompressFiles.PerformClick()
+                     Assert.Single(messages)
+                     Process.Start("ln", "-s /usr/bin/7zz """ & link & """").WaitForExit()
+                     ' The files and archive name as the Add and Browse file dialogs give them.
+                     OnShown(Of RichEdit._7Zip)(Sub(f)
+                                                    f.LB_Files.Items.AddRange({Path.Combine(dir, "a.txt"), Path.Combine(dir, "b.txt")})
+                                                    f.TB_Archive.Text = archive
+                                                    Reply("OK", messages)
+                                                    f.BTN_Compress.PerformClick()
+                                                End Sub)
+                     main.ITEM_CompressFiles.PerformClick()
+                     Assert.Equal(archive, messages.Last())
+                     Dim list = Process.Start(New ProcessStartInfo("/usr/bin/7zz", "l """ & archive & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                     Dim listing = list.StandardOutput.ReadToEnd()
+                     Assert.Contains("a.txt", listing)
+                     Assert.Contains("b.txt", listing)
+                 End Sub)
+        File.Delete(link)
     End Sub
 End Class

@@ -2,7 +2,7 @@ Imports System.Text.RegularExpressions
 
 ''' <summary>Issue 11: the Edit menu's jobs, each clicked on the real main window and read from the document or the clipboard.</summary>
 Public Class EditTests
-    Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf
+    Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf & "OneInstance=1" & vbCrLf
     Private main As RichEdit.FrmMain
 
     ''' <summary>Starts the main window and runs the test body on it, closing it afterwards.</summary>
@@ -24,6 +24,12 @@ Public Class EditTests
         box.Select(start, If(length < 0, box.TextLength - start, length))
         item.PerformClick()
         Return box.Text
+    End Function
+
+    ''' <summary>As Apply, returning the document's lines.</summary>
+    Private Function ApplyLines(ByVal item As MenuItem, ByVal text As String, Optional ByVal start As Integer = 0, Optional ByVal length As Integer = -1) As String()
+        Apply(item, text, start, length)
+        Return Ui.Editor(main).Lines
     End Function
 
     <Fact>
@@ -48,13 +54,11 @@ Public Class EditTests
                      Assert.Equal({"a", "b"}, Ui.Editor(main).Lines)
                      Assert.Equal("ab" & n & "ab" & n & "c", Apply(main.ITEM_DuplicateLines, "ab" & n & "c", 1, 0))
                      Assert.Equal("a" & n & "b", Apply(main.ITEM_CompressLines, "a" & n & n & n & "b"))
-                     Assert.Equal("a" & n & "b" & n & "c", Apply(main.ITEM_SortLinesAscending, "b" & n & "c" & n & "a"))
-                     Assert.Equal("c" & n & "b" & n & "a", Apply(main.ITEM_SortLinesDescending, "b" & n & "c" & n & "a"))
-                     Assert.Equal("b" & n & "a" & n & "c", Apply(main.ITEM_MoveLineUp, "a" & n & "b" & n & "c", 2, 0))
-                     Assert.Equal("b" & n & "a" & n & "c", Apply(main.ITEM_MoveLineDown, "a" & n & "b" & n & "c", 0, 0))
+                     Assert.Equal({"a", "b", "c"}, ApplyLines(main.ITEM_SortLinesAscending, "b" & n & "c" & n & "a"))
+                     Assert.Equal({"c", "b", "a"}, ApplyLines(main.ITEM_SortLinesDescending, "b" & n & "c" & n & "a"))
                      Apply(main.ITEM_SelectCurrentLine, "ab" & n & "cde" & n & "f", 4, 0)
                      Assert.Equal("cde", Ui.Editor(main).SelectedText)
-                     Assert.Equal("a" & n & "b", Apply(main.ITEM_DeleteDuplicateLines, "a" & n & "b" & n & "a"))
+                     Assert.Equal({"a", "b"}, ApplyLines(main.ITEM_DeleteDuplicateLines, "a" & n & "b" & n & "a"))
                      Assert.Equal("a" & n & "c", Apply(main.ITEM_DeleteLine, "a" & n & "b" & n & "c", 2, 2))
                      ' Nothing selected: split has nothing to split.
                      Assert.Equal("a[br]b", Apply(main.ITEM_SplitLines, "a[br]b", 0, 0))

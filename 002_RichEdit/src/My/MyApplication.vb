@@ -32,7 +32,7 @@ Namespace My
             End If
 
             'File association
-            If Not CBool(FrmMain.INIRead(FrmMain.ASDF & PATH_SETTINGS, "Documents", "RemoveAssoc", "False")) Then ShellAssociation.ShellManager.RemoveOpenWithLink() Else If CBool(FrmMain.INIRead(FrmMain.ASDF & PATH_SETTINGS, "Documents", "AddAssoc", "False")) Then ShellAssociation.ShellManager.SetOpenWithLink()
+            If Not CBool(FrmMain.INIRead(FrmMain.ASDF & PATH_SETTINGS, "File Association", "AddToShell", "False")) Then ShellAssociation.ShellManager.RemoveOpenWithLink() Else If CBool(FrmMain.INIRead(FrmMain.ASDF & PATH_SETTINGS, "File Association", "AddToShell", "False")) Then ShellAssociation.ShellManager.SetOpenWithLink()
 
             ' Checked means open the main editor directly and skip the welcome screen.
             FrmWelcome.CB_DontShow.Checked = CBool(FrmMain.INIRead(FrmMain.ASDF & PATH_SETTINGS, "Program", "ShowWelcome", "False"))

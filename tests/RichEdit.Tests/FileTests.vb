@@ -1,0 +1,144 @@
+''' <summary>Issue 11: the File menu's tab jobs, clicked on the real main window and read from its tabs.</summary>
+Public Class FileTests
+    Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf & "OneInstance=1" & vbCrLf
+
+    Private Shared Sub MarkAllClean(ByVal main As RichEdit.FrmMain)
+        For Each tab As RichEdit.cTabPage In main.TabControl1.TabPages
+            tab.MarkClean()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TabJobsNewDuplicateFromClipboardAndClose()
+        Ui.Run(Sub()
+                   Try
+                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
+                       Ui.Editor(main).Text = "one"
+                       main.ITEM_DuplicateTab.PerformClick()
+                       Assert.Equal(2, main.TabControl1.TabCount)
+                       Assert.Equal(1, main.TabControl1.SelectedIndex)
+                       Assert.StartsWith("one", Ui.Editor(main).Text)
+                       Clipboard.SetText("clip")
+                       main.ITEM_NewTabPaste.PerformClick()
+                       Assert.Equal(3, main.TabControl1.TabCount)
+                       Assert.Equal(2, main.TabControl1.SelectedIndex)
+                       Assert.StartsWith("clip", Ui.Editor(main).Text)
+                       main.ITEM_NewTab.PerformClick()
+                       Assert.Equal(4, main.TabControl1.TabCount)
+                       MarkAllClean(main)
+                       main.ITEM_CloseTab.PerformClick()
+                       Assert.Equal(3, main.TabControl1.TabCount)
+                       main.TabControl1.SelectedIndex = 0
+                       main.ITEM_CloseAllButThis.PerformClick()
+                       Assert.Equal(1, main.TabControl1.TabCount)
+                       Assert.Equal("one", Ui.Editor(main).Text)
+                       main.ITEM_NewTab.PerformClick()
+                       MarkAllClean(main)
+                       main.ITEM_CloseAll.PerformClick()
+                       Assert.Equal(1, main.TabControl1.TabCount)
+                       Assert.Equal("", Ui.Editor(main).Text)
+                       ' Closing the last tab leaves a new empty one, never none.
+                       main.ITEM_CloseTab.PerformClick()
+                       Assert.Equal(1, main.TabControl1.TabCount)
+                   Finally
+                       Ui.Close()
+                   End Try
+               End Sub)
+    End Sub
+    ''' <summary>Answers the next file dialog with this file name, as a user types it and presses Open or Save.</summary>
+    Private Shared Sub AnswerFile(ByVal name As String)
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each form As Form In Application.OpenForms
+                                   Dim inner = Descendants(form)
+                                   Dim box = inner.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                   Dim ok = inner.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save")
+                                   If form.Modal AndAlso box IsNot Nothing AndAlso ok IsNot Nothing Then
+                                       t.Stop()
+                                       box.Text = name
+                                       ok.PerformClick()
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Function Descendants(ByVal parent As Control) As List(Of Control)
+        Dim found As New List(Of Control)
+        For Each c As Control In parent.Controls
+            found.Add(c)
+            found.AddRange(Descendants(c))
+        Next
+        Return found
+    End Function
+
+    <Fact>
+    Public Sub SaveAsSaveOpenAndTheDuplicateCheck()
+        Ui.Run(Sub()
+                   Dim folder = Path.Combine(Path.GetTempPath(), "re11-" & Guid.NewGuid().ToString("N"))
+                   Directory.CreateDirectory(folder)
+                   Try
+                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
+                       main.ITEM_PlainText.PerformClick()
+                       Dim saved = Path.Combine(folder, "saved.txt")
+                       Ui.Editor(main).Text = "hello"
+                       AnswerFile(saved)
+                       main.ITEM_FileAs.PerformClick()
+                       Assert.Equal("hello", File.ReadAllText(saved).TrimEnd())
+                       Assert.StartsWith("saved.txt", main.TabControl1.SelectedTab.Text)
+                       Ui.Editor(main).Text = "hello again"
+                       main.ITEM_CurrentFile.PerformClick()
+                       Assert.Equal("hello again", File.ReadAllText(saved).TrimEnd())
+
+                       Dim other = Path.Combine(folder, "other.txt")
+                       File.WriteAllText(other, "other text")
+                       AnswerFile(other)
+                       main.ITEM_FromFile.PerformClick()
+                       Assert.Equal(2, main.TabControl1.TabCount)
+                       Assert.Equal("other text", Ui.Editor(main).Text.TrimEnd())
+                       ' The same file again: a warning, no second tab.
+                       Ui.Answer("OK")
+                       AnswerFile(other)
+                       main.ITEM_FromFile.PerformClick()
+                       Assert.Equal(2, main.TabControl1.TabCount)
+                   Finally
+                       Ui.Close()
+                       Directory.Delete(folder, True)
+                   End Try
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub SaveACopyAndSaveAll()
+        Ui.Run(Sub()
+                   Dim folder = Path.Combine(Path.GetTempPath(), "re11-" & Guid.NewGuid().ToString("N"))
+                   Directory.CreateDirectory(folder)
+                   Try
+                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
+                       main.ITEM_PlainText.PerformClick()
+                       Dim first = Path.Combine(folder, "first.txt")
+                       Ui.Editor(main).Text = "first"
+                       AnswerFile(first)
+                       main.ITEM_FileAs.PerformClick()
+                       Dim copy = Path.Combine(folder, "copy.txt")
+                       AnswerFile(copy)
+                       main.ITEM_ACopyAs.PerformClick()
+                       Assert.Equal("first", File.ReadAllText(copy).TrimEnd())
+                       Assert.StartsWith("first.txt", main.TabControl1.SelectedTab.Text)
+
+                       ' Save all: the saved tab goes to its file, the new one asks for a name.
+                       Ui.Editor(main).Text = "first changed"
+                       main.ITEM_NewTab.PerformClick()
+                       Ui.Editor(main).Text = "second"
+                       Dim second = Path.Combine(folder, "second.txt")
+                       AnswerFile(second)
+                       main.ITEM_AllFiles.PerformClick()
+                       Assert.Equal("first changed", File.ReadAllText(first).TrimEnd())
+                       Assert.Equal("second", File.ReadAllText(second).TrimEnd())
+                   Finally
+                       Ui.Close()
+                       Directory.Delete(folder, True)
+                   End Try
+               End Sub)
+    End Sub
+End Class
