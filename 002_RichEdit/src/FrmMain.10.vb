@@ -449,8 +449,8 @@ Partial Public Class FrmMain
                 If CBool(INIRead(Application.StartupPath & "\Settings.ini", "OPTIONS", "ScrollEnable", "True")) = True Then
                     CType(TabControl1.SelectedTab.Controls(0), RichTextBox).ScrollBars = RichTextBoxScrollBars.ForcedBoth
                 End If
-                ' Stores the path just opened so it can be read back from the MRU section.
-                INIWrite(App_Path() & "/Options.ini", "MRU", "File", mruPath)
+                ' Stores the path just opened so it can be read back at the next start.
+                INIWrite(App_Path() & "\INI.ini", "Last-saved-document-path", "LSD-path", mruPath)
             Else
                 Process.Start(mruPath)
 

@@ -306,7 +306,7 @@ Partial Public Class FrmMain
                 If ofd.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     For Each fl As String In ofd.FileNames
                         ' Hitting one oversized file ends the whole batch: files after it are not
-                        ' opened and LastUsed is not written, while files opened before it stay
+                        ' opened and the last path is not written, while files opened before it stay
                         ' open.
                         If IsFileTooLargeRTF(fl) Then
                             If EnglishdefaultToolStripMenuItem.Checked Then
@@ -334,7 +334,7 @@ Partial Public Class FrmMain
                     Next
                     ' With multiple selection, FileName is the first selected file, and that is
                     ' the one recorded.
-                    INIWrite(App_Path() & "\Settings.ini", "LastUsed", "Ric", ofd.FileName)
+                    INIWrite(App_Path() & "\INI.ini", "Last-saved-document-path", "LSD-path", ofd.FileName)
                 End If
             End Using
         Catch ex As Exception
@@ -414,9 +414,7 @@ Partial Public Class FrmMain
                             CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).ScrollBars = RichTextBoxScrollBars.ForcedBoth
                         End If
                     Next
-                    ' Stored under its own key, so the last rich-text file and the last plain-text
-                    ' file are remembered separately.
-                    INIWrite(App_Path() & "\Settings.ini", "LastUsed", "RTxt", ofd.FileName)
+                    INIWrite(App_Path() & "\INI.ini", "Last-saved-document-path", "LSD-path", ofd.FileName)
                 End If
             End Using
         Catch ex As Exception

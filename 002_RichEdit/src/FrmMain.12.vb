@@ -34,7 +34,7 @@ Partial Public Class FrmMain
                     Next
 
                     'write ini for storing last valid open file location 
-                    INIWrite(App_Path() & "\config.ini", "LOCBACK_BACKUP", "lastopenfile", open_dialog.FileName)
+                    INIWrite(App_Path() & "\INI.ini", "Last-saved-document-path", "LSD-path", open_dialog.FileName)
                 End If
 
             End Using

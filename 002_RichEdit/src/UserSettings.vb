@@ -123,10 +123,9 @@ Public Class UserSettings
             FrmAppSetts.CB_CTRLPressed.Checked = FrmMain.INIRead(Application.StartupPath & "\RichEdit.ini", "RichEdit Settings", "AutoCopyCTRL", "True")
             FrmAppSetts.CB_ShowHeader.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "ShowHeader", "Ayarlar", "True")
             FrmAppSetts.CB_ShowFooter.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "ShowFooter", "Ayarlar", "True")
-            ' This assumes a tab is selected and its first control is a RichTextBox. If not, the
-            ' cast or SelectedTab throws and the last two settings are skipped. The value also
-            ' reaches only the currently selected tab.
-            CType(FrmMain.TabControl1.SelectedTab.Controls.Item(0), RichTextBox).EnableAutoDragDrop = FrmMain.INIRead(Application.StartupPath & "\program.ini", "Other", "EnableAutoDragDrop", "0")
+            ' Applied only when a tab is selected (none is at start). The value reaches only the
+            ' currently selected tab.
+            If FrmMain.TabControl1.SelectedTab IsNot Nothing Then CType(FrmMain.TabControl1.SelectedTab.Controls.Item(0), RichTextBox).EnableAutoDragDrop = FrmMain.INIRead(Application.StartupPath & "\program.ini", "Other", "EnableAutoDragDrop", "0")
             ' The SpeechTTS key holds the CB_CloseAfter check state. It is saved under the same
             ' key below.
             FrmSpecialChars.CB_CloseAfter.Checked = FrmMain.INIRead(Application.StartupPath & "\program.ini", "Other", "SpeechTTS", "0")
@@ -180,6 +179,7 @@ Public Class UserSettings
             FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "Ruler", "RulerVisible", FrmMain.RulerControl1.Visible)
             FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "MainMenu", "MinimizeToTray", FrmMain.ITEM_MinimizeToTray.Checked)
             FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "MainMenu", "CharCounter", FrmMain.ToolStripStatusLabel3.Visible)
+            FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "Ruler", "RulerMouseLocation", FrmMain.ITEM_RulerValue.Checked)
             FrmMain.INIWrite(FrmMain.App_Path() & "\program.ini", "Ruler", "VerticalNumbers", FrmMain.RulerControl1.VerticalNumbers)
             ' The TrackBar position is written as an integer. When read back it must lie within
             ' the TrackBar's range, or the load stops there.

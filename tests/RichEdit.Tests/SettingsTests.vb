@@ -158,9 +158,12 @@ Public Class SettingsTests
                    Try
                        Dim main = Fresh()
                        Assert.True(main.ITEM_Ruler.Checked)
+                       Dim valueShown As Boolean = main.ITEM_RulerValue.Checked
                        main.ITEM_VerticalNumbers.PerformClick()
                        main.ITEM_Ruler.PerformClick()
+                       main.ITEM_RulerValue.PerformClick()
                        main = Restart()
+                       Assert.Equal(Not valueShown, main.ITEM_RulerValue.Checked)
                        Assert.False(main.ITEM_Ruler.Checked)
                        Assert.False(main.RulerControl1.Visible)
                        Assert.True(main.ITEM_VerticalNumbers.Checked)
@@ -277,8 +280,9 @@ Public Class SettingsTests
                                             settings.RB_ExplorereIntegration.Checked = True
                                         End Sub)
                        Assert.NotNull(Microsoft.Win32.Registry.CurrentUser.OpenSubKey(shellKey))
-                       ' Nothing in the program writes the last document's path; it is set here by hand.
-                       File.AppendAllText(Ui.Setting("INI.ini"), vbCrLf & "[Last-saved-document-path]" & vbCrLf & "LSD-path=" & last & vbCrLf)
+                       ' Opening a file from the recent list records it as the last document.
+                       main.mruList.AddItem(last)
+                       main.ITEM_RecentFiles.MenuItems.Cast(Of MenuItem)().First(Function(i) CStr(i.Tag) = last).PerformClick()
                        main = Restart()
                        Assert.Equal("last words", Ui.Editor(main).Text)
                        ' The start kept the Explorer entry the settings asked for.
@@ -437,6 +441,8 @@ Public Class SettingsTests
                        main.ITEM_StatusBar.PerformClick()
                        RichEdit.My.MyProject.Forms.FrmSpecialChars.Dispose()
                        main = Restart()
+                       ' The start itself brings the special characters' choice back.
+                       Assert.True(RichEdit.My.MyProject.Forms.FrmSpecialChars.CB_CloseAfter.Checked)
                        Assert.False(main.ToolStrip1.Items(removed).Available)
                        Assert.True(main.ToolStrip1.Items.Cast(Of ToolStripItem)().Count(Function(i) i.Available) > 1)
 
