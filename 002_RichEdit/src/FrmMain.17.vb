@@ -29,7 +29,8 @@ Partial Public Class FrmMain
             Dim webResp As HttpWebResponse
             Me.Cursor = Cursors.WaitCursor
             Try
-                webReq = WebRequest.Create("https://updates.example/")
+                Dim UpdateAddress As String = INIRead(Application.StartupPath & "\program.ini", "Program", "UpdateAddress", "https://updates.example/")
+                webReq = WebRequest.Create(UpdateAddress)
                 webResp = webReq.GetResponse
                 reader = New StreamReader(webResp.GetResponseStream())
 
@@ -55,6 +56,7 @@ Partial Public Class FrmMain
 
                     ' The Yes/No box can return only these two results.
                     If Result = DialogResult.No Then Exit Sub
+                    FrmDownlaodUpdate.DownloadAddress = UpdateAddress & "RichEdit.exe"
                     If Result = DialogResult.Yes Then FrmDownlaodUpdate.ShowDialog()
 
                 End If

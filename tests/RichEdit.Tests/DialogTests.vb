@@ -143,8 +143,6 @@ Public Class DialogTests
     <Fact>
     Public Sub InsertUrlAtTheCaretOrAppendedKeepsTheChoice()
         WithMain(Sub(main, doc)
-                     ' The options go to a Settings folder, which the INI functions do not make.
-                     Directory.CreateDirectory(Ui.Setting("Settings"))
                      doc.Text = "ab"
                      doc.Select(1, 0)
                      OnShown(Of RichEdit.FrmInsURL)(Sub(f)
@@ -473,7 +471,7 @@ Public Class DialogTests
                  End Sub)
     End Sub
     ''' <summary>Starts a server program on a free port of 127.0.0.1 and waits until it answers; the port is passed as {0}.</summary>
-    Private Shared Function Serve(ByVal program As String, ByVal args As String, ByRef port As Integer) As Process
+    Friend Shared Function Serve(ByVal program As String, ByVal args As String, ByRef port As Integer) As Process
         Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         probe.Start()
         port = DirectCast(probe.LocalEndpoint, Net.IPEndPoint).Port

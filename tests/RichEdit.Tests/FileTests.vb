@@ -141,4 +141,81 @@ Public Class FileTests
                    End Try
                End Sub)
     End Sub
+    <Fact>
+    Public Sub SaveAsZipAndSaveAsPdfStopAtTheirHiddenFilter()
+        Ui.Run(Sub()
+                   Dim folder = Path.Combine(Path.GetTempPath(), "re11-" & Guid.NewGuid().ToString("N"))
+                   Directory.CreateDirectory(folder)
+                   Try
+                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
+                       main.ITEM_PlainText.PerformClick()
+                       Dim doc = Path.Combine(folder, "doc.txt")
+                       File.WriteAllText(doc, "zip me")
+                       AnswerFile(doc)
+                       main.ITEM_FromFile.PerformClick()
+                       ' Both save dialogs take a hidden string as their filter; its stand-in (a number) is no
+                       ' valid filter, so each job stops there before any dialog shows: ZIP in its Catch, PDF out of its handler.
+                       main.ITEM_FileAsZip.PerformClick()
+                       Assert.Throws(Of ArgumentException)(Sub() main.ITEM_FileAsPDF.PerformClick())
+                       Assert.Equal({doc}, Directory.GetFiles(folder))
+                   Finally
+                       Ui.Close()
+                       Directory.Delete(folder, True)
+                   End Try
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub HelpDocumentsOpenAsTabsOrThroughTheShell()
+        Ui.Run(Sub()
+                   Dim settings = Ui.Setting("Settings.ini")
+                   Dim before = If(File.Exists(settings), File.ReadAllText(settings), Nothing)
+                   Try
+                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
+                       ' By default the documents go to the shell, which this Mono cannot start: Contents says so.
+                       Assert.True(main.EnglishdefaultToolStripMenuItem.Checked)
+                       Ui.Answer("OK")
+                       main.ITEM_Contents.PerformClick()
+                       Assert.Throws(Of ComponentModel.Win32Exception)(Sub() main.ITEM_Readme.PerformClick())
+                       ' With EnableRTF each document opens in a tab of its own.
+                       File.WriteAllText(settings, "[Settings]" & vbCrLf & "EnableRTF=True" & vbCrLf)
+                       main.ITEM_Readme.PerformClick()
+                       Assert.StartsWith("RichEdit Readme", Ui.Editor(main).Text)
+                       main.ITEM_License.PerformClick()
+                       Assert.StartsWith("RichEdit License", Ui.Editor(main).Text)
+                       main.ITEM_Changelog.PerformClick()
+                       Assert.StartsWith("RichEdit changes", Ui.Editor(main).Text)
+                       Assert.Equal(4, main.TabControl1.TabCount)
+                   Finally
+                       Ui.Close()
+                       If before Is Nothing Then File.Delete(settings) Else File.WriteAllText(settings, before)
+                   End Try
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub CheckForUpdatesAsksTheSetServerAndDownloads()
+        Dim port As Integer
+        Dim server = DialogTests.Serve("python3", "-m http.server {0} --bind 127.0.0.1 --directory """ & Path.Combine(Application.StartupPath, "UpdateServer") & """", port)
+        Dim folder = Path.Combine(Path.GetTempPath(), "re11-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Try
+            Ui.Run(Sub()
+                       Try
+                           Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome & "UpdateAddress=http://127.0.0.1:" & port & "/" & vbCrLf))
+                           Dim target = Path.Combine(folder, "RichEdit.exe")
+                           ' The page holds another version: Yes, Download..., the file's name, then the closing note.
+                           Ui.Answer("Yes")
+                           Ui.Answer("Download...")
+                           AnswerFile(target)
+                           Ui.Answer("OK")
+                           main.ITEM_CheckUpdates.PerformClick()
+                           Assert.Equal(File.ReadAllText(Path.Combine(Application.StartupPath, "UpdateServer", "RichEdit.exe")), File.ReadAllText(target))
+                       Finally
+                           Ui.Close()
+                       End Try
+                   End Sub)
+        Finally
+            server.Kill()
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class
