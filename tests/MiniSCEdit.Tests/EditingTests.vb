@@ -6,13 +6,6 @@ Public Class EditingTests
 
     Private Shared ReadOnly IniFile As String = Path.Combine(Application.StartupPath, "SCE_Settings.ini")
 
-    Private Shared Sub Pump(Optional ByVal n As Integer = 30)
-        For i As Integer = 1 To n
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Next
-    End Sub
-
     Private Shared Function Txt(ByVal f As FrmMainForm) As String
         Return f.FastColoredTextBox1.Text.Replace(vbCr, "")
     End Function

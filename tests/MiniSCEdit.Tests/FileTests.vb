@@ -3,13 +3,6 @@ Imports Mini_SC_Edit
 ''' <summary>Mini SC Edit's file jobs (File menu, recent files, clipboard, drop, command line, restored state) on real files.</summary>
 Public Class FileTests
 
-    Private Shared Sub Pump()
-        For i As Integer = 1 To 30
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Next
-    End Sub
-
     Private Shared Function NewFolder() As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "sce-files-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)

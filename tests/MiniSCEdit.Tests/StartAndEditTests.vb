@@ -3,13 +3,6 @@ Imports Mini_SC_Edit
 ''' <summary>The start of Mini SC Edit and its basic editing jobs, through the real main form.</summary>
 Public Class StartAndEditTests
 
-    Private Shared Sub Pump()
-        For i As Integer = 1 To 30
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Next
-    End Sub
-
     <Fact>
     Public Sub StartsWithAnEmptyUntitledDocumentAndItsBars()
         Ui.Run(Sub()

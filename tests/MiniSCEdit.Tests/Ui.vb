@@ -5,14 +5,14 @@ Imports System.Threading
 ''' Mini SC Edit's main form from the settings files that ship with it.
 ''' </summary>
 Friend Module Ui
-    Private pump As Control
+    Private uiControl As Control
 
     Sub Run(ByVal action As Action)
-        If pump Is Nothing Then
+        If uiControl Is Nothing Then
             Dim ready As New ManualResetEvent(False)
             Dim t As New Thread(Sub()
-                                    pump = New Control()
-                                    pump.CreateControl()
+                                    uiControl = New Control()
+                                    uiControl.CreateControl()
                                     ready.Set()
                                     Application.Run()
                                 End Sub)
@@ -21,10 +21,10 @@ Friend Module Ui
             t.Start()
             ready.WaitOne()
             ' The runner ends with the tests: the loop ends too, so the process can exit.
-            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() pump.Invoke(Sub() Application.ExitThread())
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() uiControl.Invoke(Sub() Application.ExitThread())
         End If
         Dim failure As Exception = Nothing
-        pump.Invoke(Sub()
+        uiControl.Invoke(Sub()
                         Try
                             action()
                         Catch ex As Exception
@@ -78,6 +78,14 @@ Friend Module Ui
         Next
         Return Nothing
     End Function
+
+    ''' <summary>Lets the message loop run n times 10 ms, so the program's timers and delayed events fire.</summary>
+    Sub Pump(Optional ByVal n As Integer = 30)
+        For i As Integer = 1 To n
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Next
+    End Sub
 
     ''' <summary>Types the text into the control's inner text box, key by key, as a keyboard does.</summary>
     Sub Type(ByVal editor As Control, ByVal text As String)
