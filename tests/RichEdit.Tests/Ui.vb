@@ -36,13 +36,24 @@ Friend Module Ui
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
+    ''' <summary>Starts RichEdit with the given program.ini text, hands its main window to the test and closes it after.</summary>
+    Sub WithMain(ByVal settings As String, ByVal action As Action(Of RichEdit.FrmMain))
+        Run(Sub()
+                Try
+                    action(Assert.IsType(Of RichEdit.FrmMain)(Start(settings)))
+                Finally
+                    Close()
+                End Try
+            End Sub)
+    End Sub
+
     ''' <summary>Answers the next modal dialog that shows a button with this text, as a user would click it.</summary>
     Sub Answer(ByVal buttonText As String)
         Dim t As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each form As Form In Application.OpenForms
                                    Dim button = FindButton(form, buttonText)
-                                   If button IsNot Nothing AndAlso form.Modal Then
+                                   If button IsNot Nothing AndAlso form.Modal AndAlso button.CanSelect Then
                                        t.Stop()
                                        button.PerformClick()
                                        Exit For
