@@ -40,7 +40,7 @@ Public Class EditingTests
                                         tm.Stop()
                                         Dim fld = frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                         into.Add(CStr(fld.GetValue(frm)))
-                                        Ui.Answer(button)
+                                        Dialogs.Answer(button)
                                         Exit For
                                     End If
                                 Next
@@ -84,32 +84,27 @@ Public Class EditingTests
                    Assert.Equal("False", IniValue("HeadBooleans", "LineNum"))
                    ini = File.ReadAllText(IniFile)
                End Sub)
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start(Section(ini, "HeadBooleans"))
-                   Try
-                       Assert.False(f.WordWrapMenuItem.Checked OrElse f.FastColoredTextBox1.WordWrap OrElse f.ToolBarButton15.Pushed)
-                       Assert.False(f.MenuItem17.Checked OrElse f.FastColoredTextBox1.ShowLineNumbers)
-                       f.FastColoredTextBox1.Text = "alpha" & vbLf & "  beta" & vbLf & "gamma"
-                       f.FastColoredTextBox1.Selection.Start = New Place(2, 1)
-                       f.MenuItem29.PerformClick()
-                       f.FastColoredTextBox1.GoHome()
-                       Dim rows As New List(Of String)
-                       WhenShown(Of FrmBookmarks)(Sub(d)
-                                                      For Each it As ListViewItem In d.ListView1.Items
-                                                          rows.Add(it.SubItems(1).Text & ":" & it.SubItems(2).Text)
-                                                      Next
-                                                      d.CheckBox1.Checked = True
-                                                      d.ListView1.Items(0).Selected = True
-                                                      GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.ListView1, {EventArgs.Empty})
-                                                  End Sub)
-                       f.MenuItem172.PerformClick()
-                       Assert.True(f.Enabled)
-                       Assert.Equal({"2:beta"}, rows)
-                       Assert.Equal(1, f.FastColoredTextBox1.Selection.Start.iLine)
-                       Assert.Equal("True", IniValue("BookmarksDLG", "CloseAfter"))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Section(ini, "HeadBooleans"), Sub(f)
+                   Assert.False(f.WordWrapMenuItem.Checked OrElse f.FastColoredTextBox1.WordWrap OrElse f.ToolBarButton15.Pushed)
+                   Assert.False(f.MenuItem17.Checked OrElse f.FastColoredTextBox1.ShowLineNumbers)
+                   f.FastColoredTextBox1.Text = "alpha" & vbLf & "  beta" & vbLf & "gamma"
+                   f.FastColoredTextBox1.Selection.Start = New Place(2, 1)
+                   f.MenuItem29.PerformClick()
+                   f.FastColoredTextBox1.GoHome()
+                   Dim rows As New List(Of String)
+                   WhenShown(Of FrmBookmarks)(Sub(d)
+                                                  For Each it As ListViewItem In d.ListView1.Items
+                                                      rows.Add(it.SubItems(1).Text & ":" & it.SubItems(2).Text)
+                                                  Next
+                                                  d.CheckBox1.Checked = True
+                                                  d.ListView1.Items(0).Selected = True
+                                                  GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.ListView1, {EventArgs.Empty})
+                                              End Sub)
+                   f.MenuItem172.PerformClick()
+                   Assert.True(f.Enabled)
+                   Assert.Equal({"2:beta"}, rows)
+                   Assert.Equal(1, f.FastColoredTextBox1.Selection.Start.iLine)
+                   Assert.Equal("True", IniValue("BookmarksDLG", "CloseAfter"))
                End Sub)
     End Sub
 
@@ -146,537 +141,452 @@ Public Class EditingTests
                    Assert.Equal("True", IniValue("GeneralSettings", "AutoOpenLastFile"))
                    ini = File.ReadAllText(IniFile)
                End Sub)
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start(Section(ini, "HeadBooleans") & Section(ini, "GeneralSettings"))
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       For Each item As MenuItem In {f.MenuItem14, f.MenuItem43, f.MenuItem171, f.MenuItem162, f.MenuItem135}
-                           Assert.True(item.Checked, item.Text)
-                       Next
-                       For Each item As MenuItem In {f.MenuItem48, f.MenuItem50, f.MenuItem146, f.MenuItem73, f.MenuItem157, f.MenuItem161}
-                           Assert.False(item.Checked, item.Text)
-                       Next
-                       Assert.True(f.TopMost AndAlso tb.VirtualSpace AndAlso tb.WideCaret)
-                       Assert.False(tb.ShowFoldingLines OrElse tb.AutoCompleteBrackets OrElse f.ToolBar1.Visible OrElse f.StatusBar1.Visible)
-                       Assert.Equal(Color.Transparent, tb.CurrentLineColor)
-                       Assert.Equal(BracketsHighlightStrategy.Strategy2, tb.BracketsHighlightStrategy)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Section(ini, "HeadBooleans") & Section(ini, "GeneralSettings"), Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   For Each item As MenuItem In {f.MenuItem14, f.MenuItem43, f.MenuItem171, f.MenuItem162, f.MenuItem135}
+                       Assert.True(item.Checked, item.Text)
+                   Next
+                   For Each item As MenuItem In {f.MenuItem48, f.MenuItem50, f.MenuItem146, f.MenuItem73, f.MenuItem157, f.MenuItem161}
+                       Assert.False(item.Checked, item.Text)
+                   Next
+                   Assert.True(f.TopMost AndAlso tb.VirtualSpace AndAlso tb.WideCaret)
+                   Assert.False(tb.ShowFoldingLines OrElse tb.AutoCompleteBrackets OrElse f.ToolBar1.Visible OrElse f.StatusBar1.Visible)
+                   Assert.Equal(Color.Transparent, tb.CurrentLineColor)
+                   Assert.Equal(BracketsHighlightStrategy.Strategy2, tb.BracketsHighlightStrategy)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub CopyAppendAndClearClipboard()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Clipboard.SetText("x")
-                       f.FastColoredTextBox1.Text = "ab cd"
-                       SelectText(f, 0, 0, 0, 2)
-                       f.MenuItem147.PerformClick()
-                       f.MenuItem147.PerformClick()
-                       Assert.Equal("xabab", Clipboard.GetText())
-                       f.ClearClipboardToolStripMenuItem.PerformClick()
-                       Assert.False(Clipboard.ContainsText())
-                       Assert.False(f.PasteToolStripMenuItem2.Enabled OrElse f.ToolBarButton14.Enabled)
-                       ' paste with an empty clipboard leaves the text as it is
-                       f.PasteToolStripMenuItem2.PerformClick()
-                       Assert.Equal("ab cd", Txt(f))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Clipboard.SetText("x")
+                   f.FastColoredTextBox1.Text = "ab cd"
+                   SelectText(f, 0, 0, 0, 2)
+                   f.MenuItem147.PerformClick()
+                   f.MenuItem147.PerformClick()
+                   Assert.Equal("xabab", Clipboard.GetText())
+                   f.ClearClipboardToolStripMenuItem.PerformClick()
+                   Assert.False(Clipboard.ContainsText())
+                   Assert.False(f.PasteToolStripMenuItem2.Enabled OrElse f.ToolBarButton14.Enabled)
+                   ' paste with an empty clipboard leaves the text as it is
+                   f.PasteToolStripMenuItem2.PerformClick()
+                   Assert.Equal("ab cd", Txt(f))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub CaseConversionOfTheSelection()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       f.FastColoredTextBox1.Text = "Hello World"
-                       SelectText(f, 0, 0, 0, 5)
-                       f.MenuItem77.PerformClick()
-                       Assert.Equal("HELLO World", Txt(f))
-                       SelectText(f, 0, 6, 0, 11)
-                       f.MenuItem81.PerformClick()
-                       Assert.Equal("HELLO world", Txt(f))
-                       SelectText(f, 0, 0, 0, 5)
-                       f.MenuItem78.PerformClick()
-                       SelectText(f, 0, 0, 0, 5)
-                       f.MenuItem80.PerformClick()
-                       Assert.Equal("HELLO world", Txt(f))
-                       ' nothing selected: the Edit menu disables the items and the text stays
-                       f.FastColoredTextBox1.GoEnd()
-                       f.MenuItem2.PerformSelect()
-                       GetType(MenuItem).GetMethod("OnPopup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.MenuItem2, {EventArgs.Empty})
-                       Assert.False(f.MenuItem77.Enabled OrElse f.MenuItem78.Enabled)
-                       f.MenuItem77.PerformClick()
-                       Assert.Equal("HELLO world", Txt(f))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   f.FastColoredTextBox1.Text = "Hello World"
+                   SelectText(f, 0, 0, 0, 5)
+                   f.MenuItem77.PerformClick()
+                   Assert.Equal("HELLO World", Txt(f))
+                   SelectText(f, 0, 6, 0, 11)
+                   f.MenuItem81.PerformClick()
+                   Assert.Equal("HELLO world", Txt(f))
+                   SelectText(f, 0, 0, 0, 5)
+                   f.MenuItem78.PerformClick()
+                   SelectText(f, 0, 0, 0, 5)
+                   f.MenuItem80.PerformClick()
+                   Assert.Equal("HELLO world", Txt(f))
+                   ' nothing selected: the Edit menu disables the items and the text stays
+                   f.FastColoredTextBox1.GoEnd()
+                   f.MenuItem2.PerformSelect()
+                   GetType(MenuItem).GetMethod("OnPopup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.MenuItem2, {EventArgs.Empty})
+                   Assert.False(f.MenuItem77.Enabled OrElse f.MenuItem78.Enabled)
+                   f.MenuItem77.PerformClick()
+                   Assert.Equal("HELLO world", Txt(f))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub AsciiConversionsToHexDecBinOctBase64AndBack()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim cases = {Tuple.Create(f.MenuItem113, f.MenuItem114, "48 69 "), Tuple.Create(f.MenuItem116, f.MenuItem117, "72 105 "), Tuple.Create(f.MenuItem119, f.MenuItem120, "0100100001101001"), Tuple.Create(f.MenuItem122, f.MenuItem123, "110 151 "), Tuple.Create(f.MenuItem125, f.MenuItem126, "SGk=")}
-                       For Each c In cases
-                           f.FastColoredTextBox1.Text = "Hi"
-                           f.FastColoredTextBox1.SelectAll()
-                           c.Item1.PerformClick()
-                           Assert.Equal(c.Item3, Txt(f))
-                           f.FastColoredTextBox1.SelectAll()
-                           c.Item2.PerformClick()
-                           Assert.Equal("Hi", Txt(f))
-                       Next
-                       ' text that is no hex number: the error is shown and the text stays
-                       Dim msgs As New List(Of String)
-                       f.FastColoredTextBox1.Text = "zz"
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim cases = {Tuple.Create(f.MenuItem113, f.MenuItem114, "48 69 "), Tuple.Create(f.MenuItem116, f.MenuItem117, "72 105 "), Tuple.Create(f.MenuItem119, f.MenuItem120, "0100100001101001"), Tuple.Create(f.MenuItem122, f.MenuItem123, "110 151 "), Tuple.Create(f.MenuItem125, f.MenuItem126, "SGk=")}
+                   For Each c In cases
+                       f.FastColoredTextBox1.Text = "Hi"
                        f.FastColoredTextBox1.SelectAll()
-                       ReadMessage(msgs)
-                       f.MenuItem114.PerformClick()
-                       Assert.StartsWith("Conversion Error", msgs.Single())
-                       Assert.Equal("zz", Txt(f))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+                       c.Item1.PerformClick()
+                       Assert.Equal(c.Item3, Txt(f))
+                       f.FastColoredTextBox1.SelectAll()
+                       c.Item2.PerformClick()
+                       Assert.Equal("Hi", Txt(f))
+                   Next
+                   ' text that is no hex number: the error is shown and the text stays
+                   Dim msgs As New List(Of String)
+                   f.FastColoredTextBox1.Text = "zz"
+                   f.FastColoredTextBox1.SelectAll()
+                   ReadMessage(msgs)
+                   f.MenuItem114.PerformClick()
+                   Assert.StartsWith("Conversion Error", msgs.Single())
+                   Assert.Equal("zz", Txt(f))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub CommentAndUncommentSelectedLines()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       f.FastColoredTextBox1.Text = "int a;" & vbLf & "int b;"
-                       ' plain text has no comment characters: nothing changes
-                       f.FastColoredTextBox1.SelectAll()
-                       f.MenuItem24.PerformClick()
-                       Assert.Equal("int a;" & vbLf & "int b;", Txt(f))
-                       f.Csharp1.PerformClick()
-                       f.FastColoredTextBox1.SelectAll()
-                       f.MenuItem24.PerformClick()
-                       Assert.Equal("// int a;" & vbLf & "// int b;", Txt(f))
-                       f.FastColoredTextBox1.SelectAll()
-                       f.MenuItem169.PerformClick()
-                       Assert.Equal("int a;" & vbLf & "int b;", Txt(f))
-                       f.VisualBasicMenuItem.PerformClick()
-                       SelectText(f, 1, 0, 1, 0)
-                       f.MenuItem45.PerformClick()
-                       Assert.Equal("int a;" & vbLf & "' int b;", Txt(f))
-                       f.MenuItem170.PerformClick()
-                       Assert.Equal("int a;" & vbLf & "int b;", Txt(f))
-                       f.HtmlMenuItem.PerformClick()
-                       SelectText(f, 0, 0, 0, 6)
-                       f.MenuItem24.PerformClick()
-                       Assert.Equal("<!--" & vbLf & "int a;" & vbLf & "-->" & vbLf & "int b;", Txt(f))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   f.FastColoredTextBox1.Text = "int a;" & vbLf & "int b;"
+                   ' plain text has no comment characters: nothing changes
+                   f.FastColoredTextBox1.SelectAll()
+                   f.MenuItem24.PerformClick()
+                   Assert.Equal("int a;" & vbLf & "int b;", Txt(f))
+                   f.Csharp1.PerformClick()
+                   f.FastColoredTextBox1.SelectAll()
+                   f.MenuItem24.PerformClick()
+                   Assert.Equal("// int a;" & vbLf & "// int b;", Txt(f))
+                   f.FastColoredTextBox1.SelectAll()
+                   f.MenuItem169.PerformClick()
+                   Assert.Equal("int a;" & vbLf & "int b;", Txt(f))
+                   f.VisualBasicMenuItem.PerformClick()
+                   SelectText(f, 1, 0, 1, 0)
+                   f.MenuItem45.PerformClick()
+                   Assert.Equal("int a;" & vbLf & "' int b;", Txt(f))
+                   f.MenuItem170.PerformClick()
+                   Assert.Equal("int a;" & vbLf & "int b;", Txt(f))
+                   f.HtmlMenuItem.PerformClick()
+                   SelectText(f, 0, 0, 0, 6)
+                   f.MenuItem24.PerformClick()
+                   Assert.Equal("<!--" & vbLf & "int a;" & vbLf & "-->" & vbLf & "int b;", Txt(f))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub CloneLineCloneAndCommentDuplicateAndMoveLines()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       f.Csharp1.PerformClick()
-                       f.FastColoredTextBox1.Text = "one" & vbLf & "two"
-                       SelectText(f, 0, 1, 0, 1)
-                       f.MenuItem25.PerformClick()
-                       Assert.Equal("one" & vbLf & "one" & vbLf & "two", Txt(f))
-                       SelectText(f, 2, 0, 2, 0)
-                       f.MenuItem47.PerformClick()
-                       Assert.Equal("one" & vbLf & "one" & vbLf & "// two" & vbLf & vbLf & "two", Txt(f))
-                       f.FastColoredTextBox1.Text = "a" & vbLf & "b" & vbLf & "c"
-                       SelectText(f, 1, 0, 1, 0)
-                       f.MenuItem96.PerformClick()
-                       Assert.Equal("a" & vbLf & "b" & vbLf & vbLf & "b" & vbLf & "c", Txt(f))
-                       f.FastColoredTextBox1.Text = "a" & vbLf & "b" & vbLf & "c"
-                       SelectText(f, 2, 0, 2, 0)
-                       f.MenuItem92.PerformClick()
-                       Assert.Equal("a" & vbLf & "c" & vbLf & "b", Txt(f))
-                       f.MenuItem93.PerformClick()
-                       Assert.Equal("a" & vbLf & "b" & vbLf & "c", Txt(f))
-                       ' the first line cannot move up
-                       SelectText(f, 0, 0, 0, 0)
-                       f.MenuItem92.PerformClick()
-                       Assert.Equal("a" & vbLf & "b" & vbLf & "c", Txt(f))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   f.Csharp1.PerformClick()
+                   f.FastColoredTextBox1.Text = "one" & vbLf & "two"
+                   SelectText(f, 0, 1, 0, 1)
+                   f.MenuItem25.PerformClick()
+                   Assert.Equal("one" & vbLf & "one" & vbLf & "two", Txt(f))
+                   SelectText(f, 2, 0, 2, 0)
+                   f.MenuItem47.PerformClick()
+                   Assert.Equal("one" & vbLf & "one" & vbLf & "// two" & vbLf & vbLf & "two", Txt(f))
+                   f.FastColoredTextBox1.Text = "a" & vbLf & "b" & vbLf & "c"
+                   SelectText(f, 1, 0, 1, 0)
+                   f.MenuItem96.PerformClick()
+                   Assert.Equal("a" & vbLf & "b" & vbLf & vbLf & "b" & vbLf & "c", Txt(f))
+                   f.FastColoredTextBox1.Text = "a" & vbLf & "b" & vbLf & "c"
+                   SelectText(f, 2, 0, 2, 0)
+                   f.MenuItem92.PerformClick()
+                   Assert.Equal("a" & vbLf & "c" & vbLf & "b", Txt(f))
+                   f.MenuItem93.PerformClick()
+                   Assert.Equal("a" & vbLf & "b" & vbLf & "c", Txt(f))
+                   ' the first line cannot move up
+                   SelectText(f, 0, 0, 0, 0)
+                   f.MenuItem92.PerformClick()
+                   Assert.Equal("a" & vbLf & "b" & vbLf & "c", Txt(f))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub TrimLeadingTrailingAndBothInSelectionAndDocument()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim src As String = "  a  " & vbLf & vbTab & "b " & vbLf & "c"
-                       f.FastColoredTextBox1.Text = src
-                       f.MenuItem142.PerformClick()
-                       Assert.Equal("  a" & vbLf & vbTab & "b" & vbLf & "c", Txt(f))
-                       f.FastColoredTextBox1.Text = src
-                       f.MenuItem143.PerformClick()
-                       Assert.Equal("a  " & vbLf & "b " & vbLf & "c", Txt(f))
-                       f.FastColoredTextBox1.Text = src
-                       f.MenuItem153.PerformClick()
-                       Assert.Equal("a" & vbLf & "b" & vbLf & "c", Txt(f))
-                       f.FastColoredTextBox1.Text = src
-                       SelectText(f, 0, 0, 1, 3)
-                       f.MenuItem153.PerformClick()
-                       Assert.Equal("a" & vbLf & "b" & vbLf & "c", Txt(f))
-                       f.FastColoredTextBox1.Text = " x "
-                       f.FastColoredTextBox1.SelectAll()
-                       f.MenuItem142.PerformClick()
-                       Assert.Equal(" x", Txt(f))
-                       ' an empty document: nothing to trim
-                       f.FastColoredTextBox1.Text = ""
-                       f.MenuItem153.PerformClick()
-                       f.MenuItem142.PerformClick()
-                       Assert.Equal("", Txt(f))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim src As String = "  a  " & vbLf & vbTab & "b " & vbLf & "c"
+                   f.FastColoredTextBox1.Text = src
+                   f.MenuItem142.PerformClick()
+                   Assert.Equal("  a" & vbLf & vbTab & "b" & vbLf & "c", Txt(f))
+                   f.FastColoredTextBox1.Text = src
+                   f.MenuItem143.PerformClick()
+                   Assert.Equal("a  " & vbLf & "b " & vbLf & "c", Txt(f))
+                   f.FastColoredTextBox1.Text = src
+                   f.MenuItem153.PerformClick()
+                   Assert.Equal("a" & vbLf & "b" & vbLf & "c", Txt(f))
+                   f.FastColoredTextBox1.Text = src
+                   SelectText(f, 0, 0, 1, 3)
+                   f.MenuItem153.PerformClick()
+                   Assert.Equal("a" & vbLf & "b" & vbLf & "c", Txt(f))
+                   f.FastColoredTextBox1.Text = " x "
+                   f.FastColoredTextBox1.SelectAll()
+                   f.MenuItem142.PerformClick()
+                   Assert.Equal(" x", Txt(f))
+                   ' an empty document: nothing to trim
+                   f.FastColoredTextBox1.Text = ""
+                   f.MenuItem153.PerformClick()
+                   f.MenuItem142.PerformClick()
+                   Assert.Equal("", Txt(f))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub TabSpaceAndNewLineConversions()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       f.FastColoredTextBox1.Text = "a" & vbTab & "b c"
-                       f.MenuItem107.PerformClick()
-                       Assert.Equal("a b c", Txt(f))
-                       f.MenuItem108.PerformClick()
-                       Assert.Equal("a" & vbTab & "b" & vbTab & "c", Txt(f))
-                       f.FastColoredTextBox1.Text = "a b"
-                       f.MenuItem110.PerformClick()
-                       Assert.Equal("a" & vbLf & "b", Txt(f))
-                       f.MenuItem111.PerformClick()
-                       Assert.Equal("a b", Txt(f))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   f.FastColoredTextBox1.Text = "a" & vbTab & "b c"
+                   f.MenuItem107.PerformClick()
+                   Assert.Equal("a b c", Txt(f))
+                   f.MenuItem108.PerformClick()
+                   Assert.Equal("a" & vbTab & "b" & vbTab & "c", Txt(f))
+                   f.FastColoredTextBox1.Text = "a b"
+                   f.MenuItem110.PerformClick()
+                   Assert.Equal("a" & vbLf & "b", Txt(f))
+                   f.MenuItem111.PerformClick()
+                   Assert.Equal("a b", Txt(f))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub BookmarkAndUnbookmarkLines()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       tb.Text = "a" & vbLf & "b" & vbLf & "c"
-                       SelectText(f, 2, 0, 2, 0)
-                       f.MenuItem29.PerformClick()
-                       SelectText(f, 0, 0, 0, 0)
-                       f.MenuItem29.PerformClick()
-                       f.MenuItem29.PerformClick()
-                       Assert.Equal({0, 2}, tb.Bookmarks.Select(Function(b) b.LineIndex).OrderBy(Function(i) i).ToArray())
-                       f.MenuItem30.PerformClick()
-                       ' a line with no bookmark: unbookmarking it changes nothing
-                       SelectText(f, 1, 0, 1, 0)
-                       f.MenuItem30.PerformClick()
-                       Assert.Equal({2}, tb.Bookmarks.Select(Function(b) b.LineIndex).ToArray())
-                       ' the toolbar's two bookmark buttons
-                       f.ToolBar1.GetType().GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar1, {New ToolBarButtonClickEventArgs(f.ToolBar1.Buttons(13))})
-                       Assert.Equal(2, tb.Bookmarks.Count())
-                       f.ToolBar1.GetType().GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar1, {New ToolBarButtonClickEventArgs(f.ToolBar1.Buttons(14))})
-                       Assert.Equal(1, tb.Bookmarks.Count())
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   tb.Text = "a" & vbLf & "b" & vbLf & "c"
+                   SelectText(f, 2, 0, 2, 0)
+                   f.MenuItem29.PerformClick()
+                   SelectText(f, 0, 0, 0, 0)
+                   f.MenuItem29.PerformClick()
+                   f.MenuItem29.PerformClick()
+                   Assert.Equal({0, 2}, tb.Bookmarks.Select(Function(b) b.LineIndex).OrderBy(Function(i) i).ToArray())
+                   f.MenuItem30.PerformClick()
+                   ' a line with no bookmark: unbookmarking it changes nothing
+                   SelectText(f, 1, 0, 1, 0)
+                   f.MenuItem30.PerformClick()
+                   Assert.Equal({2}, tb.Bookmarks.Select(Function(b) b.LineIndex).ToArray())
+                   ' the toolbar's two bookmark buttons
+                   f.ToolBar1.GetType().GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar1, {New ToolBarButtonClickEventArgs(f.ToolBar1.Buttons(13))})
+                   Assert.Equal(2, tb.Bookmarks.Count())
+                   f.ToolBar1.GetType().GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar1, {New ToolBarButtonClickEventArgs(f.ToolBar1.Buttons(14))})
+                   Assert.Equal(1, tb.Bookmarks.Count())
                End Sub)
     End Sub
 
     <Fact>
     Public Sub AutoIndentAndIncreaseDecreaseIndent()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       f.Csharp1.PerformClick()
-                       f.FastColoredTextBox1.Text = "void f() {" & vbLf & "x();" & vbLf & "}"
-                       f.FastColoredTextBox1.SelectAll()
-                       f.MenuItem33.PerformClick()
-                       Assert.Equal("void f() {" & vbLf & "    x();" & vbLf & "}", Txt(f))
-                       SelectText(f, 2, 0, 2, 0)
-                       f.MenuItem34.PerformClick()
-                       Assert.Equal("void f() {" & vbLf & "    x();" & vbLf & "    }", Txt(f))
-                       f.MenuItem35.PerformClick()
-                       ' a line with no indent: decreasing it changes nothing
-                       SelectText(f, 0, 0, 0, 0)
-                       f.MenuItem35.PerformClick()
-                       Assert.Equal("void f() {" & vbLf & "    x();" & vbLf & "}", Txt(f))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   f.Csharp1.PerformClick()
+                   f.FastColoredTextBox1.Text = "void f() {" & vbLf & "x();" & vbLf & "}"
+                   f.FastColoredTextBox1.SelectAll()
+                   f.MenuItem33.PerformClick()
+                   Assert.Equal("void f() {" & vbLf & "    x();" & vbLf & "}", Txt(f))
+                   SelectText(f, 2, 0, 2, 0)
+                   f.MenuItem34.PerformClick()
+                   Assert.Equal("void f() {" & vbLf & "    x();" & vbLf & "    }", Txt(f))
+                   f.MenuItem35.PerformClick()
+                   ' a line with no indent: decreasing it changes nothing
+                   SelectText(f, 0, 0, 0, 0)
+                   f.MenuItem35.PerformClick()
+                   Assert.Equal("void f() {" & vbLf & "    x();" & vbLf & "}", Txt(f))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub CollapseAndExpandAllRegionsAndFoldSelectedText()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       For Each lang In {Tuple.Create(f.VisualBasicMenuItem, "#Region ""R""", "#End Region"), Tuple.Create(f.Csharp1, "#region R", "#endregion")}
-                           tb.Text = lang.Item2 & vbLf & "x" & vbLf & lang.Item3 & vbLf & "y"
-                           lang.Item1.PerformClick()
-                           f.MenuItem56.PerformClick()
-                           Dim box = tb.Controls.OfType(Of RichTextBox)().First()
-                           Assert.True(box.GetPositionFromCharIndex(tb.Text.Replace(vbCr, "").IndexOf("y")).Y - box.GetPositionFromCharIndex(0).Y < 2 * box.Font.Height, lang.Item2)
-                           f.MenuItem55.PerformClick()
-                           Assert.True(box.GetPositionFromCharIndex(tb.Text.Replace(vbCr, "").IndexOf("y")).Y - box.GetPositionFromCharIndex(0).Y >= 3 * box.Font.Height - 2, lang.Item2)
-                       Next
-                       ' plain text knows no regions: Collapse All leaves every line shown
-                       f.Custom1.PerformClick()
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   For Each lang In {Tuple.Create(f.VisualBasicMenuItem, "#Region ""R""", "#End Region"), Tuple.Create(f.Csharp1, "#region R", "#endregion")}
+                       tb.Text = lang.Item2 & vbLf & "x" & vbLf & lang.Item3 & vbLf & "y"
+                       lang.Item1.PerformClick()
                        f.MenuItem56.PerformClick()
-                       Dim b2 = tb.Controls.OfType(Of RichTextBox)().First()
-                       Assert.True(b2.GetPositionFromCharIndex(Txt(f).IndexOf("y")).Y - b2.GetPositionFromCharIndex(0).Y >= 3 * b2.Font.Height - 2)
-                       ' right-click Fold Selected Text hides the lines after the first
-                       SelectText(f, 0, 0, 2, 0)
-                       f.MenuItem90.PerformClick()
-                       Assert.True(b2.GetPositionFromCharIndex(Txt(f).IndexOf("y")).Y - b2.GetPositionFromCharIndex(0).Y < 2 * b2.Font.Height)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+                       Dim box = tb.Controls.OfType(Of RichTextBox)().First()
+                       Assert.True(box.GetPositionFromCharIndex(tb.Text.Replace(vbCr, "").IndexOf("y")).Y - box.GetPositionFromCharIndex(0).Y < 2 * box.Font.Height, lang.Item2)
+                       f.MenuItem55.PerformClick()
+                       Assert.True(box.GetPositionFromCharIndex(tb.Text.Replace(vbCr, "").IndexOf("y")).Y - box.GetPositionFromCharIndex(0).Y >= 3 * box.Font.Height - 2, lang.Item2)
+                   Next
+                   ' plain text knows no regions: Collapse All leaves every line shown
+                   f.Custom1.PerformClick()
+                   f.MenuItem56.PerformClick()
+                   Dim b2 = tb.Controls.OfType(Of RichTextBox)().First()
+                   Assert.True(b2.GetPositionFromCharIndex(Txt(f).IndexOf("y")).Y - b2.GetPositionFromCharIndex(0).Y >= 3 * b2.Font.Height - 2)
+                   ' right-click Fold Selected Text hides the lines after the first
+                   SelectText(f, 0, 0, 2, 0)
+                   f.MenuItem90.PerformClick()
+                   Assert.True(b2.GetPositionFromCharIndex(Txt(f).IndexOf("y")).Y - b2.GetPositionFromCharIndex(0).Y < 2 * b2.Font.Height)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub FindReplaceAndGoToLine()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       tb.Text = "red green" & vbLf & "blue red"
-                       tb.GoHome()
-                       f.MenuItem20.PerformClick()
-                       Dim find = Application.OpenForms.OfType(Of Form)().First(Function(x) x.Name = "FindForm")
-                       find.Controls("tbFind").Text = "red"
-                       DirectCast(find.Controls("btFindNext"), Button).PerformClick()
-                       Assert.Equal(0, tb.Selection.Start.iLine)
-                       DirectCast(find.Controls("btFindNext"), Button).PerformClick()
-                       Assert.Equal("red", tb.SelectedText)
-                       Assert.Equal(1, tb.Selection.Start.iLine)
-                       Dim msgs As New List(Of String)
-                       find.Controls("tbFind").Text = "purple"
-                       ReadMessage(msgs)
-                       DirectCast(find.Controls("btFindNext"), Button).PerformClick()
-                       Assert.Contains("purple", msgs.Single())
-                       DirectCast(find.Controls("btClose"), Button).PerformClick()
-                       f.MenuItem67.PerformClick()
-                       Dim rep = Application.OpenForms.OfType(Of Form)().First(Function(x) x.Name = "ReplaceForm")
-                       rep.Controls("tbFind").Text = "red"
-                       rep.Controls("tbReplace").Text = "pink"
-                       ReadMessage(msgs)
-                       DirectCast(rep.Controls("btReplaceAll"), Button).PerformClick()
-                       Assert.Equal("pink green" & vbLf & "blue pink", Txt(f))
-                       Assert.Contains("2", msgs(1))
-                       DirectCast(rep.Controls("btClose"), Button).PerformClick()
-                       tb.GoHome()
-                       WhenShown(Of Form)(Sub(d)
-                                              d.Controls("tbLineNumber").Text = "2"
-                                              DirectCast(d.Controls("btOk"), Button).PerformClick()
-                                          End Sub, "GoToForm")
-                       f.MenuItem68.PerformClick()
-                       Assert.Equal(1, tb.Selection.Start.iLine)
-                       ' a line number past the end goes to the last line
-                       tb.GoHome()
-                       WhenShown(Of Form)(Sub(d)
-                                              d.Controls("tbLineNumber").Text = "99"
-                                              DirectCast(d.Controls("btOk"), Button).PerformClick()
-                                          End Sub, "GoToForm")
-                       f.MenuItem68.PerformClick()
-                       Assert.Equal(1, tb.Selection.Start.iLine)
-                       f.MenuItem129.PerformClick()
-                       Assert.Equal(New Place(0, 0), tb.Selection.Start)
-                       f.MenuItem130.PerformClick()
-                       Assert.Equal(New Place(9, 1), tb.Selection.Start)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   tb.Text = "red green" & vbLf & "blue red"
+                   tb.GoHome()
+                   f.MenuItem20.PerformClick()
+                   Dim find = Application.OpenForms.OfType(Of Form)().First(Function(x) x.Name = "FindForm")
+                   find.Controls("tbFind").Text = "red"
+                   DirectCast(find.Controls("btFindNext"), Button).PerformClick()
+                   Assert.Equal(0, tb.Selection.Start.iLine)
+                   DirectCast(find.Controls("btFindNext"), Button).PerformClick()
+                   Assert.Equal("red", tb.SelectedText)
+                   Assert.Equal(1, tb.Selection.Start.iLine)
+                   Dim msgs As New List(Of String)
+                   find.Controls("tbFind").Text = "purple"
+                   ReadMessage(msgs)
+                   DirectCast(find.Controls("btFindNext"), Button).PerformClick()
+                   Assert.Contains("purple", msgs.Single())
+                   DirectCast(find.Controls("btClose"), Button).PerformClick()
+                   f.MenuItem67.PerformClick()
+                   Dim rep = Application.OpenForms.OfType(Of Form)().First(Function(x) x.Name = "ReplaceForm")
+                   rep.Controls("tbFind").Text = "red"
+                   rep.Controls("tbReplace").Text = "pink"
+                   ReadMessage(msgs)
+                   DirectCast(rep.Controls("btReplaceAll"), Button).PerformClick()
+                   Assert.Equal("pink green" & vbLf & "blue pink", Txt(f))
+                   Assert.Contains("2", msgs(1))
+                   DirectCast(rep.Controls("btClose"), Button).PerformClick()
+                   tb.GoHome()
+                   WhenShown(Of Form)(Sub(d)
+                                          d.Controls("tbLineNumber").Text = "2"
+                                          DirectCast(d.Controls("btOk"), Button).PerformClick()
+                                      End Sub, "GoToForm")
+                   f.MenuItem68.PerformClick()
+                   Assert.Equal(1, tb.Selection.Start.iLine)
+                   ' a line number past the end goes to the last line
+                   tb.GoHome()
+                   WhenShown(Of Form)(Sub(d)
+                                          d.Controls("tbLineNumber").Text = "99"
+                                          DirectCast(d.Controls("btOk"), Button).PerformClick()
+                                      End Sub, "GoToForm")
+                   f.MenuItem68.PerformClick()
+                   Assert.Equal(1, tb.Selection.Start.iLine)
+                   f.MenuItem129.PerformClick()
+                   Assert.Equal(New Place(0, 0), tb.Selection.Start)
+                   f.MenuItem130.PerformClick()
+                   Assert.Equal(New Place(9, 1), tb.Selection.Start)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub MacrosRecordExecuteAndClear()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       tb.Text = ""
-                       f.MenuItem39.PerformClick()
-                       Assert.True(tb.MacrosManager.IsRecording)
-                       Ui.Type(tb, "ab")
-                       f.MenuItem39.PerformClick()
-                       Assert.False(tb.MacrosManager.IsRecording)
-                       f.MenuItem40.PerformClick()
-                       Assert.Equal("abab", Txt(f))
-                       f.MenuItem87.PerformClick()
-                       ' nothing recorded: executing does nothing
-                       f.MenuItem40.PerformClick()
-                       Assert.Equal("abab", Txt(f))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   tb.Text = ""
+                   f.MenuItem39.PerformClick()
+                   Assert.True(tb.MacrosManager.IsRecording)
+                   Ui.Type(tb, "ab")
+                   f.MenuItem39.PerformClick()
+                   Assert.False(tb.MacrosManager.IsRecording)
+                   f.MenuItem40.PerformClick()
+                   Assert.Equal("abab", Txt(f))
+                   f.MenuItem87.PerformClick()
+                   ' nothing recorded: executing does nothing
+                   f.MenuItem40.PerformClick()
+                   Assert.Equal("abab", Txt(f))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub ReadOnlyDocumentAndReadOnlySelection()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       tb.Text = "abc def"
-                       tb.GoEnd()
-                       f.MenuItem37.PerformClick()
-                       Assert.True(tb.ReadOnly AndAlso f.MenuItem37.Checked AndAlso f.ToolBarButton16.Pushed)
-                       Ui.Type(tb, "x")
-                       Assert.Equal("abc def", Txt(f))
-                       f.MenuItem37.PerformClick()
-                       Assert.False(tb.ReadOnly OrElse f.ToolBarButton16.Pushed)
-                       Ui.Type(tb, "x")
-                       Assert.Equal("abc defx", Txt(f))
-                       ' right-click Read Only [selected text]
-                       SelectText(f, 0, 0, 0, 3)
-                       f.MenuItem59.PerformClick()
-                       Assert.True(f.MenuItem59.Checked)
-                       tb.InsertText("zzz")
-                       Assert.Equal("abc defx", Txt(f))
-                       SelectText(f, 0, 0, 0, 3)
-                       f.MenuItem59.PerformClick()
-                       tb.InsertText("zzz")
-                       Assert.Equal("zzz defx", Txt(f))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   tb.Text = "abc def"
+                   tb.GoEnd()
+                   f.MenuItem37.PerformClick()
+                   Assert.True(tb.ReadOnly AndAlso f.MenuItem37.Checked AndAlso f.ToolBarButton16.Pushed)
+                   Ui.Type(tb, "x")
+                   Assert.Equal("abc def", Txt(f))
+                   f.MenuItem37.PerformClick()
+                   Assert.False(tb.ReadOnly OrElse f.ToolBarButton16.Pushed)
+                   Ui.Type(tb, "x")
+                   Assert.Equal("abc defx", Txt(f))
+                   ' right-click Read Only [selected text]
+                   SelectText(f, 0, 0, 0, 3)
+                   f.MenuItem59.PerformClick()
+                   Assert.True(f.MenuItem59.Checked)
+                   tb.InsertText("zzz")
+                   Assert.Equal("abc defx", Txt(f))
+                   SelectText(f, 0, 0, 0, 3)
+                   f.MenuItem59.PerformClick()
+                   tb.InsertText("zzz")
+                   Assert.Equal("zzz defx", Txt(f))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub FormatWideCaretVirtualSpaceAndBrackets()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       Assert.True(tb.AutoCompleteBrackets, f.MenuItem146.Checked & " " & IniValue("HeadBooleans", "AutoCompleteBrackets") & " " & f.Visible & tb.Text)
-                       tb.Text = ""
-                       Ui.Type(tb, "f(")
-                       Assert.Equal("f()", Txt(f))
-                       f.MenuItem146.PerformClick()
-                       tb.Text = ""
-                       Ui.Type(tb, "f(")
-                       Assert.Equal("f(", Txt(f))
-                       f.MenuItem171.PerformClick()
-                       Assert.True(tb.WideCaret)
-                       f.MenuItem171.PerformClick()
-                       Assert.False(tb.WideCaret)
-                       f.MenuItem43.PerformClick()
-                       Assert.True(tb.VirtualSpace)
-                       tb.Text = "ab"
-                       tb.GoEnd()
-                       Dim box = tb.Controls.OfType(Of RichTextBox)().First()
-                       box.Focus()
-                       For i As Integer = 1 To 2
-                           GetType(Control).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New Message(), Keys.Right})
-                       Next
-                       Ui.Type(tb, "c")
-                       Assert.Equal("ab  c", Txt(f))
-                       f.MenuItem161.PerformClick()
-                       Assert.Equal(BracketsHighlightStrategy.Strategy1, tb.BracketsHighlightStrategy)
-                       f.MenuItem162.PerformClick()
-                       Assert.Equal(BracketsHighlightStrategy.Strategy2, tb.BracketsHighlightStrategy)
-                       Assert.Equal("True", IniValue("GeneralSettings", "BracketsHighlightOutside"))
-                       f.MenuItem161.PerformClick()
-                       Assert.Equal(BracketsHighlightStrategy.Strategy1, tb.BracketsHighlightStrategy)
-                       Assert.Equal("True", IniValue("GeneralSettings", "BracketsHighlightInside"))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   Assert.True(tb.AutoCompleteBrackets, f.MenuItem146.Checked & " " & IniValue("HeadBooleans", "AutoCompleteBrackets") & " " & f.Visible & tb.Text)
+                   tb.Text = ""
+                   Ui.Type(tb, "f(")
+                   Assert.Equal("f()", Txt(f))
+                   f.MenuItem146.PerformClick()
+                   tb.Text = ""
+                   Ui.Type(tb, "f(")
+                   Assert.Equal("f(", Txt(f))
+                   f.MenuItem171.PerformClick()
+                   Assert.True(tb.WideCaret)
+                   f.MenuItem171.PerformClick()
+                   Assert.False(tb.WideCaret)
+                   f.MenuItem43.PerformClick()
+                   Assert.True(tb.VirtualSpace)
+                   tb.Text = "ab"
+                   tb.GoEnd()
+                   Dim box = tb.Controls.OfType(Of RichTextBox)().First()
+                   box.Focus()
+                   For i As Integer = 1 To 2
+                       GetType(Control).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New Message(), Keys.Right})
+                   Next
+                   Ui.Type(tb, "c")
+                   Assert.Equal("ab  c", Txt(f))
+                   f.MenuItem161.PerformClick()
+                   Assert.Equal(BracketsHighlightStrategy.Strategy1, tb.BracketsHighlightStrategy)
+                   f.MenuItem162.PerformClick()
+                   Assert.Equal(BracketsHighlightStrategy.Strategy2, tb.BracketsHighlightStrategy)
+                   Assert.Equal("True", IniValue("GeneralSettings", "BracketsHighlightOutside"))
+                   f.MenuItem161.PerformClick()
+                   Assert.Equal(BracketsHighlightStrategy.Strategy1, tb.BracketsHighlightStrategy)
+                   Assert.Equal("True", IniValue("GeneralSettings", "BracketsHighlightInside"))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub ViewWindowBarsMarginsDocumentMapAndZoom()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       f.MenuItem14.PerformClick()
-                       Assert.True(f.TopMost)
-                       f.MenuItem14.PerformClick()
-                       Assert.False(f.TopMost)
-                       f.MenuItem15.PerformClick()
-                       Assert.True(f.FormBorderStyle = FormBorderStyle.None AndAlso f.TopMost AndAlso f.Location = Point.Empty, f.Location.ToString() & f.TopMost)
-                       Assert.Equal(SystemInformation.PrimaryMonitorSize, f.Size)
-                       f.MenuItem15.PerformClick()
-                       Assert.True(f.FormBorderStyle = FormBorderStyle.Sizable AndAlso Not f.TopMost)
-                       f.MenuItem72.PerformClick()
-                       Dim wa = Screen.PrimaryScreen.WorkingArea
-                       Assert.Equal(New Point(wa.Width - f.Width, wa.Height - f.Height), f.Location)
-                       f.MenuItem73.PerformClick()
-                       f.MenuItem157.PerformClick()
-                       Assert.False(f.ToolBar1.Visible OrElse f.StatusBar1.Visible)
-                       f.MenuItem73.PerformClick()
-                       f.MenuItem157.PerformClick()
-                       Assert.True(f.ToolBar1.Visible AndAlso f.StatusBar1.Visible)
-                       f.MenuItem17.PerformClick()
-                       f.MenuItem48.PerformClick()
-                       Assert.False(tb.ShowLineNumbers OrElse tb.ShowFoldingLines)
-                       f.MenuItem17.PerformClick()
-                       f.MenuItem48.PerformClick()
-                       Assert.True(tb.ShowLineNumbers AndAlso tb.ShowFoldingLines)
-                       f.MenuItem50.PerformClick()
-                       Assert.Equal(Color.Transparent, tb.CurrentLineColor)
-                       f.MenuItem50.PerformClick()
-                       Assert.Equal(Color.DimGray, tb.CurrentLineColor)
-                       f.MenuItem137.PerformClick()
-                       Dim map = f.SplitContainer1.Panel2.Controls.OfType(Of DocumentMap)().Single()
-                       Assert.Same(tb, map.Target)
-                       Assert.False(f.SplitContainer1.Panel2Collapsed)
-                       f.MenuItem137.PerformClick()
-                       Assert.True(f.SplitContainer1.Panel2Collapsed)
-                       Assert.Empty(f.SplitContainer1.Panel2.Controls)
-                       f.MenuItem98.PerformClick()
-                       Assert.Equal(110, tb.Zoom)
-                       Assert.Equal("Zoom: 110%", f.StatusBarPanel3.Text)
-                       f.MenuItem99.PerformClick()
-                       f.MenuItem99.PerformClick()
-                       Assert.Equal("Zoom: 90%", f.StatusBarPanel3.Text)
-                       f.MenuItem101.PerformClick()
-                       Assert.Equal("Zoom: 100%", f.StatusBarPanel3.Text)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   f.MenuItem14.PerformClick()
+                   Assert.True(f.TopMost)
+                   f.MenuItem14.PerformClick()
+                   Assert.False(f.TopMost)
+                   f.MenuItem15.PerformClick()
+                   Assert.True(f.FormBorderStyle = FormBorderStyle.None AndAlso f.TopMost AndAlso f.Location = Point.Empty, f.Location.ToString() & f.TopMost)
+                   Assert.Equal(SystemInformation.PrimaryMonitorSize, f.Size)
+                   f.MenuItem15.PerformClick()
+                   Assert.True(f.FormBorderStyle = FormBorderStyle.Sizable AndAlso Not f.TopMost)
+                   f.MenuItem72.PerformClick()
+                   Dim wa = Screen.PrimaryScreen.WorkingArea
+                   Assert.Equal(New Point(wa.Width - f.Width, wa.Height - f.Height), f.Location)
+                   f.MenuItem73.PerformClick()
+                   f.MenuItem157.PerformClick()
+                   Assert.False(f.ToolBar1.Visible OrElse f.StatusBar1.Visible)
+                   f.MenuItem73.PerformClick()
+                   f.MenuItem157.PerformClick()
+                   Assert.True(f.ToolBar1.Visible AndAlso f.StatusBar1.Visible)
+                   f.MenuItem17.PerformClick()
+                   f.MenuItem48.PerformClick()
+                   Assert.False(tb.ShowLineNumbers OrElse tb.ShowFoldingLines)
+                   f.MenuItem17.PerformClick()
+                   f.MenuItem48.PerformClick()
+                   Assert.True(tb.ShowLineNumbers AndAlso tb.ShowFoldingLines)
+                   f.MenuItem50.PerformClick()
+                   Assert.Equal(Color.Transparent, tb.CurrentLineColor)
+                   f.MenuItem50.PerformClick()
+                   Assert.Equal(Color.DimGray, tb.CurrentLineColor)
+                   f.MenuItem137.PerformClick()
+                   Dim map = f.SplitContainer1.Panel2.Controls.OfType(Of DocumentMap)().Single()
+                   Assert.Same(tb, map.Target)
+                   Assert.False(f.SplitContainer1.Panel2Collapsed)
+                   f.MenuItem137.PerformClick()
+                   Assert.True(f.SplitContainer1.Panel2Collapsed)
+                   Assert.Empty(f.SplitContainer1.Panel2.Controls)
+                   f.MenuItem98.PerformClick()
+                   Assert.Equal(110, tb.Zoom)
+                   Assert.Equal("Zoom: 110%", f.StatusBarPanel3.Text)
+                   f.MenuItem99.PerformClick()
+                   f.MenuItem99.PerformClick()
+                   Assert.Equal("Zoom: 90%", f.StatusBarPanel3.Text)
+                   f.MenuItem101.PerformClick()
+                   Assert.Equal("Zoom: 100%", f.StatusBarPanel3.Text)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub FileSummaryCountsLinesWordsAndLetters()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       f.FastColoredTextBox1.Text = "one two" & vbLf & "three"
-                       SelectText(f, 0, 0, 0, 3)
-                       Dim msgs As New List(Of String)
-                       ReadMessage(msgs)
-                       f.MenuItem131.PerformClick()
-                       Dim m As String = msgs.Single().Replace(vbCr, "")
-                       Assert.Contains("Total Lines: 2" & vbLf & "Total Words : 3" & vbLf & "Total Letters: 13" & vbLf & "Selected Characters: 3 / 13", m)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   f.FastColoredTextBox1.Text = "one two" & vbLf & "three"
+                   SelectText(f, 0, 0, 0, 3)
+                   Dim msgs As New List(Of String)
+                   ReadMessage(msgs)
+                   f.MenuItem131.PerformClick()
+                   Dim m As String = msgs.Single().Replace(vbCr, "")
+                   Assert.Contains("Total Lines: 2" & vbLf & "Total Words : 3" & vbLf & "Total Letters: 13" & vbLf & "Selected Characters: 3 / 13", m)
                End Sub)
     End Sub
 
@@ -729,35 +639,30 @@ Public Class EditingTests
 
     <Fact>
     Public Sub EveryLanguageSetsTheStatusBarAndColoursAKeyword()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       Dim samples = New Dictionary(Of MenuItem, String()) From {
-                           {f.Custom1, {"TXT", "if x"}}, {f.AdaSyntaxMenuItem, {"Ada", "begin x"}}, {f.AsmSyntaxMenuItem, {"Assembly", "mov x"}},
-                           {f.AUTOIT1, {"AutoIt", "Func x"}}, {f.Batch1, {"Batch", "echo x"}}, {f.Csharp1, {"C#", "class x"}}, {f.CppMenuItem, {"C++", "class x"}},
-                           {f.CSS1, {"CSS", "color: red;"}}, {f.EIFFEL1, {"Eiffel", "class x"}}, {f.HASKELL1, {"Haskell", "where x"}}, {f.HtmlMenuItem, {"HTML", "<b> x"}},
-                           {f.InfSyntaxMenuItem, {"INF", "[x] y"}}, {f.IniMenuItem, {"INI", "[x] y"}}, {f.JavaScriptMenuItem, {"JS", "var x"}}, {f.LISP1, {"LISP", "defun x"}},
-                           {f.LuaMenuItem, {"Lua", "local x"}}, {f.ObjectiveCMenuItem, {"Obj-C", "self x"}}, {f.PASCAL1, {"Pascal", "begin x"}}, {f.PERL1, {"Perl", "my x"}},
-                           {f.PhpMenuItem, {"PHP", "echo x"}}, {f.PYTHON1, {"Python", "def x"}}, {f.SCALA1, {"Scala", "val x"}}, {f.SHELL1, {"Shell", "echo x"}},
-                           {f.SQL1, {"SQL", "select x"}}, {f.VisualBasicMenuItem, {"VB", "Dim x"}}, {f.VhdlSyntaxMenuItem, {"VHDL", "begin x"}}, {f.XML1, {"XML", "<b> x"}}}
-                       Assert.Equal(27, samples.Count)
-                       For Each kv In samples
-                           tb.Text = kv.Value(1)
-                           kv.Key.PerformClick()
-                           Assert.Equal("Syntax: " & kv.Value(0), f.StatusBarPanel2.Text)
-                           Assert.True(kv.Key.Checked, kv.Value(0))
-                           Dim colour As Color = ColorAt(f, 1)
-                           If kv.Key Is f.Custom1 Then
-                               Assert.Equal(tb.ForeColor.ToArgb(), colour.ToArgb())
-                           Else
-                               Assert.True(colour.ToArgb() <> tb.ForeColor.ToArgb(), kv.Value(0))
-                           End If
-                           Assert.True(tb.ForeColor.ToArgb() = ColorAt(f, kv.Value(1).Length - 1).ToArgb(), kv.Value(0) & ColorAt(f, kv.Value(1).Length - 1).ToString() & colour.ToString())
-                       Next
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   Dim samples = New Dictionary(Of MenuItem, String()) From {
+                       {f.Custom1, {"TXT", "if x"}}, {f.AdaSyntaxMenuItem, {"Ada", "begin x"}}, {f.AsmSyntaxMenuItem, {"Assembly", "mov x"}},
+                       {f.AUTOIT1, {"AutoIt", "Func x"}}, {f.Batch1, {"Batch", "echo x"}}, {f.Csharp1, {"C#", "class x"}}, {f.CppMenuItem, {"C++", "class x"}},
+                       {f.CSS1, {"CSS", "color: red;"}}, {f.EIFFEL1, {"Eiffel", "class x"}}, {f.HASKELL1, {"Haskell", "where x"}}, {f.HtmlMenuItem, {"HTML", "<b> x"}},
+                       {f.InfSyntaxMenuItem, {"INF", "[x] y"}}, {f.IniMenuItem, {"INI", "[x] y"}}, {f.JavaScriptMenuItem, {"JS", "var x"}}, {f.LISP1, {"LISP", "defun x"}},
+                       {f.LuaMenuItem, {"Lua", "local x"}}, {f.ObjectiveCMenuItem, {"Obj-C", "self x"}}, {f.PASCAL1, {"Pascal", "begin x"}}, {f.PERL1, {"Perl", "my x"}},
+                       {f.PhpMenuItem, {"PHP", "echo x"}}, {f.PYTHON1, {"Python", "def x"}}, {f.SCALA1, {"Scala", "val x"}}, {f.SHELL1, {"Shell", "echo x"}},
+                       {f.SQL1, {"SQL", "select x"}}, {f.VisualBasicMenuItem, {"VB", "Dim x"}}, {f.VhdlSyntaxMenuItem, {"VHDL", "begin x"}}, {f.XML1, {"XML", "<b> x"}}}
+                   Assert.Equal(27, samples.Count)
+                   For Each kv In samples
+                       tb.Text = kv.Value(1)
+                       kv.Key.PerformClick()
+                       Assert.Equal("Syntax: " & kv.Value(0), f.StatusBarPanel2.Text)
+                       Assert.True(kv.Key.Checked, kv.Value(0))
+                       Dim colour As Color = ColorAt(f, 1)
+                       If kv.Key Is f.Custom1 Then
+                           Assert.Equal(tb.ForeColor.ToArgb(), colour.ToArgb())
+                       Else
+                           Assert.True(colour.ToArgb() <> tb.ForeColor.ToArgb(), kv.Value(0))
+                       End If
+                       Assert.True(tb.ForeColor.ToArgb() = ColorAt(f, kv.Value(1).Length - 1).ToArgb(), kv.Value(0) & ColorAt(f, kv.Value(1).Length - 1).ToString() & colour.ToString())
+                   Next
                End Sub)
     End Sub
 
@@ -780,104 +685,89 @@ Public Class EditingTests
 
     <Fact>
     Public Sub StatusBarShowsLengthLinesPlaceSyntaxAndZoom()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Pump()
-                       Assert.Equal("Length: 0 Lines: 1", f.StatusBarPanel1.Text)
-                       Assert.Equal("Syntax: TXT", f.StatusBarPanel2.Text)
-                       Assert.Equal("Zoom: 100%", f.StatusBarPanel3.Text)
-                       f.FastColoredTextBox1.Text = "ab" & vbLf & "cde"
-                       SelectText(f, 1, 2, 1, 2)
-                       Pump()
-                       Assert.Equal("Length: " & f.FastColoredTextBox1.Text.Length & " Lines: 2", f.StatusBarPanel1.Text)
-                       Assert.Equal("Ln 2 Col 3", f.StatusBarPanel4.Text)
-                       f.PYTHON1.PerformClick()
-                       Assert.Equal("Syntax: Python", f.StatusBarPanel2.Text)
-                       f.FastColoredTextBox1.Zoom = 150
-                       Assert.Equal("Zoom: 150%", f.StatusBarPanel3.Text)
-                       ' selection-dependent buttons follow the selection
-                       Assert.False(f.ToolBarButton12.Enabled)
-                       SelectText(f, 0, 0, 0, 2)
-                       Assert.True(f.ToolBarButton12.Enabled AndAlso f.ToolBarButton13.Enabled)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Pump()
+                   Assert.Equal("Length: 0 Lines: 1", f.StatusBarPanel1.Text)
+                   Assert.Equal("Syntax: TXT", f.StatusBarPanel2.Text)
+                   Assert.Equal("Zoom: 100%", f.StatusBarPanel3.Text)
+                   f.FastColoredTextBox1.Text = "ab" & vbLf & "cde"
+                   SelectText(f, 1, 2, 1, 2)
+                   Pump()
+                   Assert.Equal("Length: " & f.FastColoredTextBox1.Text.Length & " Lines: 2", f.StatusBarPanel1.Text)
+                   Assert.Equal("Ln 2 Col 3", f.StatusBarPanel4.Text)
+                   f.PYTHON1.PerformClick()
+                   Assert.Equal("Syntax: Python", f.StatusBarPanel2.Text)
+                   f.FastColoredTextBox1.Zoom = 150
+                   Assert.Equal("Zoom: 150%", f.StatusBarPanel3.Text)
+                   ' selection-dependent buttons follow the selection
+                   Assert.False(f.ToolBarButton12.Enabled)
+                   SelectText(f, 0, 0, 0, 2)
+                   Assert.True(f.ToolBarButton12.Enabled AndAlso f.ToolBarButton13.Enabled)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub ToolbarButtonsDoTheirMenuJobs()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       tb.Text = "abc"
-                       SelectText(f, 0, 0, 0, 1)
-                       ClickButton(f, 7)
-                       Assert.Equal("a", Clipboard.GetText())
-                       ClickButton(f, 6)
-                       Assert.Equal("bc", Txt(f))
-                       tb.GoEnd()
-                       ClickButton(f, 8)
-                       Assert.Equal("bca", Txt(f))
-                       Assert.True(f.ToolBarButton6.Enabled)
-                       ClickButton(f, 10)
-                       Assert.Equal("bc", Txt(f))
-                       Assert.True(f.ToolBarButton7.Enabled)
-                       ClickButton(f, 11)
-                       Assert.Equal("bca", Txt(f))
-                       ClickButton(f, 13)
-                       Assert.Single(tb.Bookmarks)
-                       ClickButton(f, 14)
-                       Assert.Empty(tb.Bookmarks)
-                       ClickButton(f, 16)
-                       Assert.False(tb.WordWrap OrElse f.ToolBarButton15.Pushed)
-                       ClickButton(f, 17)
-                       Assert.True(tb.ReadOnly AndAlso f.ToolBarButton16.Pushed)
-                       ClickButton(f, 17)
-                       ' buttons without a job (separators) change nothing
-                       For Each i As Integer In {0, 5, 9, 12, 15}
-                           ClickButton(f, i)
-                       Next
-                       Assert.Equal("bca", Txt(f))
-                       Ui.Answer("No")
-                       ClickButton(f, 1)
-                       Assert.Equal("", Txt(f))
-                       Assert.Equal("Untitled", f.FaTabStripItem1.Title)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   tb.Text = "abc"
+                   SelectText(f, 0, 0, 0, 1)
+                   ClickButton(f, 7)
+                   Assert.Equal("a", Clipboard.GetText())
+                   ClickButton(f, 6)
+                   Assert.Equal("bc", Txt(f))
+                   tb.GoEnd()
+                   ClickButton(f, 8)
+                   Assert.Equal("bca", Txt(f))
+                   Assert.True(f.ToolBarButton6.Enabled)
+                   ClickButton(f, 10)
+                   Assert.Equal("bc", Txt(f))
+                   Assert.True(f.ToolBarButton7.Enabled)
+                   ClickButton(f, 11)
+                   Assert.Equal("bca", Txt(f))
+                   ClickButton(f, 13)
+                   Assert.Single(tb.Bookmarks)
+                   ClickButton(f, 14)
+                   Assert.Empty(tb.Bookmarks)
+                   ClickButton(f, 16)
+                   Assert.False(tb.WordWrap OrElse f.ToolBarButton15.Pushed)
+                   ClickButton(f, 17)
+                   Assert.True(tb.ReadOnly AndAlso f.ToolBarButton16.Pushed)
+                   ClickButton(f, 17)
+                   ' buttons without a job (separators) change nothing
+                   For Each i As Integer In {0, 5, 9, 12, 15}
+                       ClickButton(f, i)
+                   Next
+                   Assert.Equal("bca", Txt(f))
+                   Dialogs.Answer("No")
+                   ClickButton(f, 1)
+                   Assert.Equal("", Txt(f))
+                   Assert.Equal("Untitled", f.FaTabStripItem1.Title)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub RightClickMenuClearLineAndLineMarkers()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       ' an empty document: Select All and Clear Current Line are disabled
-                       Popup(f.ContextMenu1)
-                       Assert.False(f.SelectAllToolStripMenuItem1.Enabled OrElse f.MenuItem168.Enabled OrElse f.MenuItem90.Enabled)
-                       tb.Text = "a" & vbLf & "b" & vbLf & "c"
-                       SelectText(f, 0, 0, 0, 1)
-                       Popup(f.ContextMenu1)
-                       Assert.True(f.SelectAllToolStripMenuItem1.Enabled AndAlso f.MenuItem168.Enabled AndAlso f.MenuItem90.Enabled AndAlso f.MenuItem59.Enabled)
-                       Dim marks = New Dictionary(Of MenuItem, Color) From {{f.MenuItem62, Color.LightCoral}, {f.MenuItem63, Color.Yellow}, {f.MenuItem31, Color.Violet}, {f.MenuItem64, Color.LightGreen}, {f.MenuItem70, Color.FromArgb(153, 180, 209)}, {f.MenuItem136, Color.LightGray}, {f.MenuItem60, Color.Transparent}}
-                       For Each kv In marks
-                           SelectText(f, 1, 0, 1, 0)
-                           kv.Key.PerformClick()
-                           Assert.Equal(kv.Value.ToArgb(), DirectCast(tb(1).BackgroundBrush, SolidBrush).Color.ToArgb())
-                       Next
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   ' an empty document: Select All and Clear Current Line are disabled
+                   Popup(f.ContextMenu1)
+                   Assert.False(f.SelectAllToolStripMenuItem1.Enabled OrElse f.MenuItem168.Enabled OrElse f.MenuItem90.Enabled)
+                   tb.Text = "a" & vbLf & "b" & vbLf & "c"
+                   SelectText(f, 0, 0, 0, 1)
+                   Popup(f.ContextMenu1)
+                   Assert.True(f.SelectAllToolStripMenuItem1.Enabled AndAlso f.MenuItem168.Enabled AndAlso f.MenuItem90.Enabled AndAlso f.MenuItem59.Enabled)
+                   Dim marks = New Dictionary(Of MenuItem, Color) From {{f.MenuItem62, Color.LightCoral}, {f.MenuItem63, Color.Yellow}, {f.MenuItem31, Color.Violet}, {f.MenuItem64, Color.LightGreen}, {f.MenuItem70, Color.FromArgb(153, 180, 209)}, {f.MenuItem136, Color.LightGray}, {f.MenuItem60, Color.Transparent}}
+                   For Each kv In marks
                        SelectText(f, 1, 0, 1, 0)
-                       f.MenuItem168.PerformClick()
-                       Assert.Equal("a" & vbLf & "c", Txt(f))
-                       f.SelectAllToolStripMenuItem1.PerformClick()
-                       Assert.Equal(Txt(f), tb.SelectedText.Replace(vbCr, ""))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+                       kv.Key.PerformClick()
+                       Assert.Equal(kv.Value.ToArgb(), DirectCast(tb(1).BackgroundBrush, SolidBrush).Color.ToArgb())
+                   Next
+                   SelectText(f, 1, 0, 1, 0)
+                   f.MenuItem168.PerformClick()
+                   Assert.Equal("a" & vbLf & "c", Txt(f))
+                   f.SelectAllToolStripMenuItem1.PerformClick()
+                   Assert.Equal(Txt(f), tb.SelectedText.Replace(vbCr, ""))
                End Sub)
     End Sub
 
@@ -927,7 +817,7 @@ Public Class EditingTests
                        ReadMessage(msgs)
                        f.MenuItem71.PerformClick()
                        Assert.StartsWith("File must be saved", msgs.Single())
-                       Ui.AnswerFile(file)
+                       Dialogs.AnswerFile(file)
                        f.MenuItem23.PerformClick()
                        Assert.Equal(file, f.FaTabStripItem1.Tag)
                        f.MenuItem71.PerformClick()
@@ -941,59 +831,44 @@ Public Class EditingTests
 
     <Fact>
     Public Sub ScreenshotOfTheTextAreaIsSavedAsAnImage()
-        Ui.Run(Sub()
-                   Dim file As String = Path.Combine(Path.GetTempPath(), "sce-shot-" & Guid.NewGuid().ToString("N") & ".png")
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       f.FastColoredTextBox1.Text = "shot"
-                       Ui.AnswerFile(file)
-                       f.MenuItem103.PerformClick()
-                       Using img As Image = Image.FromFile(file)
-                           Assert.Equal(f.FastColoredTextBox1.Size, img.Size)
-                       End Using
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Dim file As String = Path.Combine(Path.GetTempPath(), "sce-shot-" & Guid.NewGuid().ToString("N") & ".png")
+        Ui.WithForm(Nothing, Sub(f)
+                   f.FastColoredTextBox1.Text = "shot"
+                   Dialogs.AnswerFile(file)
+                   f.MenuItem103.PerformClick()
+                   Using img As Image = Image.FromFile(file)
+                       Assert.Equal(f.FastColoredTextBox1.Size, img.Size)
+                   End Using
                End Sub)
     End Sub
 
     <Fact>
     Public Sub WinContextMenuIntegrationWritesAndRemovesTheRegistryKeys()
-        Ui.Run(Sub()
-                   Const key As String = "Software\Classes\*\shell\Edit with Mini SC Edit"
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       f.MenuItem74.PerformClick()
-                       Assert.True(f.MenuItem74.Checked)
-                       Using k = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(key & "\command")
-                           Assert.EndsWith("Mini SC Edit.exe ""%1""", CStr(k.GetValue("")))
-                       End Using
-                       Assert.Equal("True", IniValue("GeneralSettings", "WindowsIntegration"))
-                       f.MenuItem74.PerformClick()
-                       Assert.Null(Microsoft.Win32.Registry.CurrentUser.OpenSubKey(key))
-                       Assert.Equal("False", IniValue("GeneralSettings", "WindowsIntegration"))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Const key As String = "Software\Classes\*\shell\Edit with Mini SC Edit"
+        Ui.WithForm(Nothing, Sub(f)
+                   f.MenuItem74.PerformClick()
+                   Assert.True(f.MenuItem74.Checked)
+                   Using k = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(key & "\command")
+                       Assert.EndsWith("Mini SC Edit.exe ""%1""", CStr(k.GetValue("")))
+                   End Using
+                   Assert.Equal("True", IniValue("GeneralSettings", "WindowsIntegration"))
+                   f.MenuItem74.PerformClick()
+                   Assert.Null(Microsoft.Win32.Registry.CurrentUser.OpenSubKey(key))
+                   Assert.Equal("False", IniValue("GeneralSettings", "WindowsIntegration"))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub AboutShowsTheVersion()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim version As String = Nothing
-                       WhenShown(Of FrmAbout)(Sub(d)
-                                                  version = d.Label6.Text
-                                                  d.Button1.PerformClick()
-                                              End Sub)
-                       f.MenuItem42.PerformClick()
-                       Assert.StartsWith("Version ", version)
-                       Assert.True(f.Enabled)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim version As String = Nothing
+                   WhenShown(Of FrmAbout)(Sub(d)
+                                              version = d.Label6.Text
+                                              d.Button1.PerformClick()
+                                          End Sub)
+                   f.MenuItem42.PerformClick()
+                   Assert.StartsWith("Version ", version)
+                   Assert.True(f.Enabled)
                End Sub)
     End Sub
 

@@ -21,7 +21,7 @@ Public Class FileTests
 
     ''' <summary>Opens the file through File > Open..., answering the dialog as a user would.</summary>
     Private Shared Sub OpenByMenu(f As FrmMainForm, file As String)
-        Ui.AnswerFile(file)
+        Dialogs.AnswerFile(file)
         f.MenuItem23.PerformClick()
     End Sub
 
@@ -61,21 +61,16 @@ Public Class FileTests
 
     <Fact>
     Public Sub NewDocumentAsksToSaveAndClears()
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       f.FastColoredTextBox1.Text = "draft"
-                       Ui.Answer("Cancel")
-                       f.MenuItem66.PerformClick()
-                       Assert.Equal("draft", f.FastColoredTextBox1.Text)
-                       Ui.Answer("No")
-                       f.MenuItem66.PerformClick()
-                       Assert.Equal("", f.FastColoredTextBox1.Text)
-                       Assert.Equal("Untitled", f.FaTabStripItem1.Title)
-                       Assert.False(f.FastColoredTextBox1.IsChanged)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   f.FastColoredTextBox1.Text = "draft"
+                   Dialogs.Answer("Cancel")
+                   f.MenuItem66.PerformClick()
+                   Assert.Equal("draft", f.FastColoredTextBox1.Text)
+                   Dialogs.Answer("No")
+                   f.MenuItem66.PerformClick()
+                   Assert.Equal("", f.FastColoredTextBox1.Text)
+                   Assert.Equal("Untitled", f.FaTabStripItem1.Title)
+                   Assert.False(f.FastColoredTextBox1.IsChanged)
                End Sub)
     End Sub
 
@@ -100,171 +95,141 @@ Public Class FileTests
 
     <Fact>
     Public Sub OpenPicksTheSyntaxAndReloadReadsTheDiskAgain()
-        Ui.Run(Sub()
-                   Dim dir As String = NewFolder()
-                   Dim file As String = NewFile(dir, "prog.cs", "class A { }")
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Ui.Answer("Cancel")
-                       f.MenuItem23.PerformClick()
-                       Assert.Equal("Untitled", f.FaTabStripItem1.Title)
-                       OpenByMenu(f, file)
-                       Pump()
-                       Assert.Equal("class A { }", f.FastColoredTextBox1.Text)
-                       Assert.Equal("prog.cs", f.FaTabStripItem1.Title)
-                       Assert.Equal(file, f.FaTabStripItem1.Tag)
-                       Assert.True(f.Csharp1.Checked)
-                       Assert.Equal("Syntax: C#", f.StatusBarPanel2.Text)
-                       Assert.False(f.FastColoredTextBox1.IsChanged)
-                       Assert.Equal(file, Ini(f, "MISC", "LastOpenedFile"))
-                       Assert.Equal(file, f.MenuItem127.MenuItems(0).Tag)
-                       ' The same file again: a warning, nothing reopened.
-                       f.FastColoredTextBox1.Text = "edited"
-                       Ui.Answer("OK")
-                       OpenByMenu(f, file)
-                       Pump()
-                       Assert.Equal("edited", f.FastColoredTextBox1.Text)
-                       IO.File.WriteAllText(file, "class B { }")
-                       Ui.Answer("No")
-                       f.MenuItem89.PerformClick()
-                       Assert.Equal("edited", f.FastColoredTextBox1.Text)
-                       Ui.Answer("Yes")
-                       f.MenuItem89.PerformClick()
-                       Assert.Equal("class B { }", f.FastColoredTextBox1.Text)
-                       Assert.False(f.FastColoredTextBox1.IsChanged)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Dim dir As String = NewFolder()
+        Dim file As String = NewFile(dir, "prog.cs", "class A { }")
+        Ui.WithForm(Nothing, Sub(f)
+                   Dialogs.Answer("Cancel")
+                   f.MenuItem23.PerformClick()
+                   Assert.Equal("Untitled", f.FaTabStripItem1.Title)
+                   OpenByMenu(f, file)
+                   Pump()
+                   Assert.Equal("class A { }", f.FastColoredTextBox1.Text)
+                   Assert.Equal("prog.cs", f.FaTabStripItem1.Title)
+                   Assert.Equal(file, f.FaTabStripItem1.Tag)
+                   Assert.True(f.Csharp1.Checked)
+                   Assert.Equal("Syntax: C#", f.StatusBarPanel2.Text)
+                   Assert.False(f.FastColoredTextBox1.IsChanged)
+                   Assert.Equal(file, Ini(f, "MISC", "LastOpenedFile"))
+                   Assert.Equal(file, f.MenuItem127.MenuItems(0).Tag)
+                   ' The same file again: a warning, nothing reopened.
+                   f.FastColoredTextBox1.Text = "edited"
+                   Dialogs.Answer("OK")
+                   OpenByMenu(f, file)
+                   Pump()
+                   Assert.Equal("edited", f.FastColoredTextBox1.Text)
+                   IO.File.WriteAllText(file, "class B { }")
+                   Dialogs.Answer("No")
+                   f.MenuItem89.PerformClick()
+                   Assert.Equal("edited", f.FastColoredTextBox1.Text)
+                   Dialogs.Answer("Yes")
+                   f.MenuItem89.PerformClick()
+                   Assert.Equal("class B { }", f.FastColoredTextBox1.Text)
+                   Assert.False(f.FastColoredTextBox1.IsChanged)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub SaveWritesTheFileAndSaveAsMovesTheDocument()
-        Ui.Run(Sub()
-                   Dim dir As String = NewFolder()
-                   Dim first As String = Path.Combine(dir, "first.txt"), second As String = Path.Combine(dir, "second.txt")
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       f.FastColoredTextBox1.Text = "one"
-                       Ui.AnswerFile(first)
-                       f.MenuItem7.PerformClick()
-                       Assert.Equal("one", IO.File.ReadAllText(first))
-                       Assert.Equal("first.txt", f.FaTabStripItem1.Title)
-                       Assert.False(f.FastColoredTextBox1.IsChanged)
-                       f.FastColoredTextBox1.Text = "two"
-                       f.MenuItem7.PerformClick()
-                       Assert.Equal("two", IO.File.ReadAllText(first))
-                       ' Save As cancelled: the document keeps its file.
-                       Ui.Answer("Cancel")
-                       f.MenuItem5.PerformClick()
-                       Assert.Equal(first, f.FaTabStripItem1.Tag)
-                       Assert.Equal("first.txt", f.FaTabStripItem1.Title)
-                       f.FastColoredTextBox1.Text = "three"
-                       Ui.AnswerFile(second)
-                       f.MenuItem5.PerformClick()
-                       Assert.Equal("three", IO.File.ReadAllText(second))
-                       Assert.Equal("two", IO.File.ReadAllText(first))
-                       Assert.Equal(second, f.FaTabStripItem1.Tag)
-                       Assert.Equal("second.txt", f.FaTabStripItem1.Title)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Dim dir As String = NewFolder()
+        Dim first As String = Path.Combine(dir, "first.txt"), second As String = Path.Combine(dir, "second.txt")
+        Ui.WithForm(Nothing, Sub(f)
+                   f.FastColoredTextBox1.Text = "one"
+                   Dialogs.AnswerFile(first)
+                   f.MenuItem7.PerformClick()
+                   Assert.Equal("one", IO.File.ReadAllText(first))
+                   Assert.Equal("first.txt", f.FaTabStripItem1.Title)
+                   Assert.False(f.FastColoredTextBox1.IsChanged)
+                   f.FastColoredTextBox1.Text = "two"
+                   f.MenuItem7.PerformClick()
+                   Assert.Equal("two", IO.File.ReadAllText(first))
+                   ' Save As cancelled: the document keeps its file.
+                   Dialogs.Answer("Cancel")
+                   f.MenuItem5.PerformClick()
+                   Assert.Equal(first, f.FaTabStripItem1.Tag)
+                   Assert.Equal("first.txt", f.FaTabStripItem1.Title)
+                   f.FastColoredTextBox1.Text = "three"
+                   Dialogs.AnswerFile(second)
+                   f.MenuItem5.PerformClick()
+                   Assert.Equal("three", IO.File.ReadAllText(second))
+                   Assert.Equal("two", IO.File.ReadAllText(first))
+                   Assert.Equal(second, f.FaTabStripItem1.Tag)
+                   Assert.Equal("second.txt", f.FaTabStripItem1.Title)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub CloseDocumentAsksAndResets()
-        Ui.Run(Sub()
-                   Dim dir As String = NewFolder()
-                   Dim file As String = NewFile(dir, "note.txt", "kept")
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       OpenByMenu(f, file)
-                       f.FastColoredTextBox1.Text = "changed"
-                       Ui.Answer("Cancel")
-                       f.MenuItem145.PerformClick()
-                       Assert.Equal("note.txt", f.FaTabStripItem1.Title)
-                       Ui.Answer("Yes")
-                       f.MenuItem145.PerformClick()
-                       Assert.Equal("changed", IO.File.ReadAllText(file))
-                       Assert.Equal("Untitled", f.FaTabStripItem1.Title)
-                       Assert.Null(f.FaTabStripItem1.Tag)
-                       Assert.Equal("", f.FastColoredTextBox1.Text)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Dim dir As String = NewFolder()
+        Dim file As String = NewFile(dir, "note.txt", "kept")
+        Ui.WithForm(Nothing, Sub(f)
+                   OpenByMenu(f, file)
+                   f.FastColoredTextBox1.Text = "changed"
+                   Dialogs.Answer("Cancel")
+                   f.MenuItem145.PerformClick()
+                   Assert.Equal("note.txt", f.FaTabStripItem1.Title)
+                   Dialogs.Answer("Yes")
+                   f.MenuItem145.PerformClick()
+                   Assert.Equal("changed", IO.File.ReadAllText(file))
+                   Assert.Equal("Untitled", f.FaTabStripItem1.Title)
+                   Assert.Null(f.FaTabStripItem1.Tag)
+                   Assert.Equal("", f.FastColoredTextBox1.Text)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub MoveToRecycleBinRemovesTheFileAndClosesIt()
-        Ui.Run(Sub()
-                   Dim dir As String = NewFolder()
-                   Dim file As String = NewFile(dir, "old.txt", "bin me")
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       OpenByMenu(f, file)
-                       Ui.Answer("No")
-                       f.MenuItem132.PerformClick()
-                       Assert.True(IO.File.Exists(file))
-                       Assert.Equal("old.txt", f.FaTabStripItem1.Title)
-                       Ui.Answer("Yes")
-                       f.MenuItem132.PerformClick()
-                       Assert.False(IO.File.Exists(file))
-                       Assert.Equal("Untitled", f.FaTabStripItem1.Title)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Dim dir As String = NewFolder()
+        Dim file As String = NewFile(dir, "old.txt", "bin me")
+        Ui.WithForm(Nothing, Sub(f)
+                   OpenByMenu(f, file)
+                   Dialogs.Answer("No")
+                   f.MenuItem132.PerformClick()
+                   Assert.True(IO.File.Exists(file))
+                   Assert.Equal("old.txt", f.FaTabStripItem1.Title)
+                   Dialogs.Answer("Yes")
+                   f.MenuItem132.PerformClick()
+                   Assert.False(IO.File.Exists(file))
+                   Assert.Equal("Untitled", f.FaTabStripItem1.Title)
                End Sub)
     End Sub
 
     <Fact(Skip:="Mono 6.8 (Debian) never runs xdg-open for Process.Start of a folder: it finds the handler on PATH and then returns 'Cannot find the specified file'")>
     Public Sub OpenContainingFolderHandsTheFolderToTheFileManager()
-        Ui.Run(Sub()
-                   Dim dir As String = NewFolder()
-                   Dim file As String = NewFile(dir, "here.txt", "x")
-                   Dim log As String = Path.Combine(Path.GetTempPath(), "stubs-bin.log")
-                   IO.File.Delete(log)
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       OpenByMenu(f, file)
-                       f.MenuItem88.PerformClick()
-                       Threading.Thread.Sleep(500)
-                       Assert.Contains("xdg-open " & dir, IO.File.ReadAllText(log))
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Dim dir As String = NewFolder()
+        Dim file As String = NewFile(dir, "here.txt", "x")
+        Dim log As String = Path.Combine(Path.GetTempPath(), "stubs-bin.log")
+        IO.File.Delete(log)
+        Ui.WithForm(Nothing, Sub(f)
+                   OpenByMenu(f, file)
+                   f.MenuItem88.PerformClick()
+                   Threading.Thread.Sleep(500)
+                   Assert.Contains("xdg-open " & dir, IO.File.ReadAllText(log))
                End Sub)
     End Sub
 
     <Fact>
     Public Sub ExportWritesHtmlAndRtfWithTheSyntaxColours()
-        Ui.Run(Sub()
-                   Dim dir As String = NewFolder()
-                   Dim file As String = NewFile(dir, "show.cs", "public class Shown { }")
-                   Dim html As String = Path.Combine(dir, "out.html"), rtf As String = Path.Combine(dir, "out.rtf")
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       OpenByMenu(f, file)
-                       Pump()
-                       Ui.Answer("Cancel")
-                       f.MenuItem8.PerformClick()
-                       Assert.Empty(Directory.GetFiles(dir, "*.html"))
-                       Ui.AnswerFile(html)
-                       f.MenuItem8.PerformClick()
-                       Dim h As String = IO.File.ReadAllText(html)
-                       Assert.Contains("Shown", h)
-                       Assert.Contains("<span class=""fctb", h)
-                       Assert.Contains("color:", h)
-                       Ui.AnswerFile(rtf)
-                       f.MenuItem54.PerformClick()
-                       Dim r As String = IO.File.ReadAllText(rtf)
-                       Assert.StartsWith("{\rtf1", r)
-                       Assert.Contains("Shown", r)
-                       Assert.Contains("\cf2", r)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Dim dir As String = NewFolder()
+        Dim file As String = NewFile(dir, "show.cs", "public class Shown { }")
+        Dim html As String = Path.Combine(dir, "out.html"), rtf As String = Path.Combine(dir, "out.rtf")
+        Ui.WithForm(Nothing, Sub(f)
+                   OpenByMenu(f, file)
+                   Pump()
+                   Dialogs.Answer("Cancel")
+                   f.MenuItem8.PerformClick()
+                   Assert.Empty(Directory.GetFiles(dir, "*.html"))
+                   Dialogs.AnswerFile(html)
+                   f.MenuItem8.PerformClick()
+                   Dim h As String = IO.File.ReadAllText(html)
+                   Assert.Contains("Shown", h)
+                   Assert.Contains("<span class=""fctb", h)
+                   Assert.Contains("color:", h)
+                   Dialogs.AnswerFile(rtf)
+                   f.MenuItem54.PerformClick()
+                   Dim r As String = IO.File.ReadAllText(rtf)
+                   Assert.StartsWith("{\rtf1", r)
+                   Assert.Contains("Shown", r)
+                   Assert.Contains("\cf2", r)
                End Sub)
     End Sub
 
@@ -297,37 +262,32 @@ Public Class FileTests
 
     <Fact>
     Public Sub RecentFilesOpenMoreAndClear()
-        Ui.Run(Sub()
-                   Dim dir As String = NewFolder()
-                   Dim files = Enumerable.Range(1, 11).Select(Function(i) NewFile(dir, "r" & i & ".txt", "text " & i)).ToList()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       For Each file In files
-                           OpenByMenu(f, file)
-                       Next
-                       Pump()
-                       Dim items = f.MenuItem127.MenuItems
-                       Assert.Equal(files(10), items(0).Tag)
-                       Assert.Equal(10 + 3, items.Count)
-                       items(4).PerformClick()
-                       Assert.Equal("text 7", f.FastColoredTextBox1.Text)
-                       Assert.Equal("r7.txt", f.FaTabStripItem1.Title)
-                       ' More... lists all eleven; Open takes the selected (first) one.
-                       Dim more = items.Cast(Of MenuItem)().First(Function(m) m.Text.StartsWith("More"))
-                       Ui.Answer("Open")
-                       more.PerformClick()
-                       Assert.Equal("text 11", f.FastColoredTextBox1.Text)
-                       Dim clear = items.Cast(Of MenuItem)().First(Function(m) m.Text = "Clear Recent Files")
-                       Ui.Answer("No")
-                       clear.PerformClick()
-                       Assert.True(f.MenuItem127.Enabled)
-                       Ui.Answer("Yes")
-                       clear.PerformClick()
-                       Assert.Equal(0, f.MenuItem127.MenuItems.Count)
-                       Assert.False(f.MenuItem127.Enabled)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Dim dir As String = NewFolder()
+        Dim files = Enumerable.Range(1, 11).Select(Function(i) NewFile(dir, "r" & i & ".txt", "text " & i)).ToList()
+        Ui.WithForm(Nothing, Sub(f)
+                   For Each file In files
+                       OpenByMenu(f, file)
+                   Next
+                   Pump()
+                   Dim items = f.MenuItem127.MenuItems
+                   Assert.Equal(files(10), items(0).Tag)
+                   Assert.Equal(10 + 3, items.Count)
+                   items(4).PerformClick()
+                   Assert.Equal("text 7", f.FastColoredTextBox1.Text)
+                   Assert.Equal("r7.txt", f.FaTabStripItem1.Title)
+                   ' More... lists all eleven; Open takes the selected (first) one.
+                   Dim more = items.Cast(Of MenuItem)().First(Function(m) m.Text.StartsWith("More"))
+                   Dialogs.Answer("Open")
+                   more.PerformClick()
+                   Assert.Equal("text 11", f.FastColoredTextBox1.Text)
+                   Dim clear = items.Cast(Of MenuItem)().First(Function(m) m.Text = "Clear Recent Files")
+                   Dialogs.Answer("No")
+                   clear.PerformClick()
+                   Assert.True(f.MenuItem127.Enabled)
+                   Dialogs.Answer("Yes")
+                   clear.PerformClick()
+                   Assert.Equal(0, f.MenuItem127.MenuItems.Count)
+                   Assert.False(f.MenuItem127.Enabled)
                End Sub)
     End Sub
 
@@ -378,20 +338,15 @@ Public Class FileTests
         If Environment.GetEnvironmentVariable("SCE_EXIT_CHILD") = "1" Then
             Ui.Run(Sub()
                        Dim child As FrmMainForm = Ui.Start()
-                       Ui.Answer("Yes")
+                       Dialogs.Answer("Yes")
                        child.MenuItem12.PerformClick()
                    End Sub)
             Return
         End If
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Ui.Answer("No")
-                       f.MenuItem12.PerformClick()
-                       Assert.True(f.Visible)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Ui.WithForm(Nothing, Sub(f)
+                   Dialogs.Answer("No")
+                   f.MenuItem12.PerformClick()
+                   Assert.True(f.Visible)
                End Sub)
         Dim info As New ProcessStartInfo("mono", "xunit.console.exe MiniSCEdit.Tests.dll -noappdomain -noshadow -method MiniSCEdit.Tests.FileTests.ExitAsksAndEndsTheProgram") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Application.StartupPath}
         info.EnvironmentVariables("SCE_EXIT_CHILD") = "1"
@@ -406,52 +361,42 @@ Public Class FileTests
 
     <Fact>
     Public Sub CopyToClipboardFileNamePathDirectoryAndRtf()
-        Ui.Run(Sub()
-                   Dim dir As String = NewFolder()
-                   Dim file As String = NewFile(dir, "clip.txt", "clip text")
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       OpenByMenu(f, file)
-                       f.MenuItem139.PerformClick()
-                       Assert.Equal("clip.txt", Clipboard.GetText())
-                       f.MenuItem140.PerformClick()
-                       Assert.Equal(file, Clipboard.GetText())
-                       f.MenuItem141.PerformClick()
-                       Assert.Equal(dir, Clipboard.GetText())
-                       f.MenuItem133.PerformClick()
-                       Assert.StartsWith("{\rtf1", Clipboard.GetText())
-                       Assert.Contains("clip text", Clipboard.GetText())
-                       ' An untitled document has no path: the clipboard is left as it was.
-                       f.MenuItem66.PerformClick()
-                       f.MenuItem140.PerformClick()
-                       Assert.StartsWith("{\rtf1", Clipboard.GetText())
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Dim dir As String = NewFolder()
+        Dim file As String = NewFile(dir, "clip.txt", "clip text")
+        Ui.WithForm(Nothing, Sub(f)
+                   OpenByMenu(f, file)
+                   f.MenuItem139.PerformClick()
+                   Assert.Equal("clip.txt", Clipboard.GetText())
+                   f.MenuItem140.PerformClick()
+                   Assert.Equal(file, Clipboard.GetText())
+                   f.MenuItem141.PerformClick()
+                   Assert.Equal(dir, Clipboard.GetText())
+                   f.MenuItem133.PerformClick()
+                   Assert.StartsWith("{\rtf1", Clipboard.GetText())
+                   Assert.Contains("clip text", Clipboard.GetText())
+                   ' An untitled document has no path: the clipboard is left as it was.
+                   f.MenuItem66.PerformClick()
+                   f.MenuItem140.PerformClick()
+                   Assert.StartsWith("{\rtf1", Clipboard.GetText())
                End Sub)
     End Sub
 
     <Fact>
     Public Sub DroppedFileOpens()
-        Ui.Run(Sub()
-                   Dim dir As String = NewFolder()
-                   Dim file As String = NewFile(dir, "drop.py", "print(1)")
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim onDrop = GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                       ' A drop without files opens nothing.
-                       onDrop.Invoke(f.FastColoredTextBox1, {New DragEventArgs(New DataObject(DataFormats.Text, "just text"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
-                       Pump()
-                       Assert.Equal("Untitled", f.FaTabStripItem1.Title)
-                       Dim data As New DataObject(DataFormats.FileDrop, New String() {file})
-                       onDrop.Invoke(f.FastColoredTextBox1, {New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
-                       Pump()
-                       Assert.Equal("print(1)", f.FastColoredTextBox1.Text)
-                       Assert.Equal("drop.py", f.FaTabStripItem1.Title)
-                       Assert.True(f.PYTHON1.Checked)
-                   Finally
-                       Ui.Close(f)
-                   End Try
+        Dim dir As String = NewFolder()
+        Dim file As String = NewFile(dir, "drop.py", "print(1)")
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim onDrop = GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   ' A drop without files opens nothing.
+                   onDrop.Invoke(f.FastColoredTextBox1, {New DragEventArgs(New DataObject(DataFormats.Text, "just text"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+                   Pump()
+                   Assert.Equal("Untitled", f.FaTabStripItem1.Title)
+                   Dim data As New DataObject(DataFormats.FileDrop, New String() {file})
+                   onDrop.Invoke(f.FastColoredTextBox1, {New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+                   Pump()
+                   Assert.Equal("print(1)", f.FastColoredTextBox1.Text)
+                   Assert.Equal("drop.py", f.FaTabStripItem1.Title)
+                   Assert.True(f.PYTHON1.Checked)
                End Sub)
     End Sub
 

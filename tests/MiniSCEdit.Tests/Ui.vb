@@ -34,51 +34,6 @@ Friend Module Ui
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
-    ''' <summary>
-    ''' Answers the next modal dialog that shows a button with this text, as a user would click it.
-    ''' </summary>
-    Sub Answer(ByVal buttonText As String)
-        Dim t As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each form As Form In Application.OpenForms
-                                   Dim button = FindButton(form, buttonText)
-                                   If button IsNot Nothing AndAlso form.Modal Then
-                                       t.Stop()
-                                       button.PerformClick()
-                                       Exit For
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-    End Sub
-
-    ''' <summary>Answers the next file dialog as a user would: types the file name into its name box and clicks Open or Save.</summary>
-    Sub AnswerFile(ByVal fileName As String)
-        Dim t As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each form As Form In Application.OpenForms
-                                   Dim box = form.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-                                   Dim button = If(FindButton(form, "Open"), FindButton(form, "Save"))
-                                   If box IsNot Nothing AndAlso button IsNot Nothing AndAlso form.Modal Then
-                                       t.Stop()
-                                       box.Text = fileName
-                                       button.PerformClick()
-                                       Exit For
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-    End Sub
-
-    Private Function FindButton(ByVal parent As Control, ByVal text As String) As Button
-        For Each c As Control In parent.Controls
-            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text Then Return DirectCast(c, Button)
-            Dim inner = FindButton(c, text)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
-    End Function
-
     ''' <summary>Lets the message loop run n times 10 ms, so the program's timers and delayed events fire.</summary>
     Sub Pump(Optional ByVal n As Integer = 30)
         For i As Integer = 1 To n
@@ -100,6 +55,18 @@ Friend Module Ui
             send.Invoke(Nothing, {box.Handle, [Enum].ToObject(msg, &H101), key, IntPtr.Zero})
         Next
         Application.DoEvents()
+    End Sub
+
+    ''' <summary>Shows the main form from the shipped settings (and those given), hands it to the test and closes it after.</summary>
+    Sub WithForm(ByVal settings As String, ByVal action As Action(Of Mini_SC_Edit.FrmMainForm))
+        Run(Sub()
+                Dim form = Start(settings)
+                Try
+                    action(form)
+                Finally
+                    Close(form)
+                End Try
+            End Sub)
     End Sub
 
     ''' <summary>Closes the main form without the save prompt.</summary>

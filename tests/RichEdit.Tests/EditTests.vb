@@ -7,14 +7,10 @@ Public Class EditTests
 
     ''' <summary>Starts the main window and runs the test body on it, closing it afterwards.</summary>
     Private Sub WithMain(ByVal body As Action)
-        Ui.Run(Sub()
-                   Try
-                       main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
-                       body()
-                   Finally
-                       Ui.Close()
-                   End Try
-               End Sub)
+        Ui.WithMain(NoWelcome, Sub(m)
+                                   main = m
+                                   body()
+                               End Sub)
     End Sub
 
     ''' <summary>Puts the text into the editor, selects from start for length, clicks the item and returns the document.</summary>
@@ -111,7 +107,7 @@ Public Class EditTests
                      Assert.Equal("Hi", Apply(main.Base64ASCIIToolStripMenuItem, "SGk="))
                      Assert.Equal("Uryyb, 1!", Apply(main.MenuItem27, "Hello, 1!"))
                      ' Not hex: the conversion error is shown and the text stays.
-                     Ui.Answer("OK")
+                     Dialogs.Answer("OK")
                      Assert.Equal("zz", Apply(main.HEXASCIIToolStripMenuItem, "zz"))
                  End Sub)
     End Sub
@@ -138,7 +134,7 @@ Public Class EditTests
                      main.ITEM_ClearClipboard.PerformClick()
                      Assert.False(Clipboard.ContainsText())
                      ' Nothing on the clipboard to swap with: a message, the text stays.
-                     Ui.Answer("OK")
+                     Dialogs.Answer("OK")
                      Assert.Equal("ab", Apply(main.ITEM_SwapWithClipborad, "ab", 0, 1))
                  End Sub)
     End Sub

@@ -10,158 +10,101 @@ Public Class FileTests
 
     <Fact>
     Public Sub TabJobsNewDuplicateFromClipboardAndClose()
-        Ui.Run(Sub()
-                   Try
-                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
-                       Ui.Editor(main).Text = "one"
-                       main.ITEM_DuplicateTab.PerformClick()
-                       Assert.Equal(2, main.TabControl1.TabCount)
-                       Assert.Equal(1, main.TabControl1.SelectedIndex)
-                       Assert.StartsWith("one", Ui.Editor(main).Text)
-                       Clipboard.SetText("clip")
-                       main.ITEM_NewTabPaste.PerformClick()
-                       Assert.Equal(3, main.TabControl1.TabCount)
-                       Assert.Equal(2, main.TabControl1.SelectedIndex)
-                       Assert.StartsWith("clip", Ui.Editor(main).Text)
-                       main.ITEM_NewTab.PerformClick()
-                       Assert.Equal(4, main.TabControl1.TabCount)
-                       MarkAllClean(main)
-                       main.ITEM_CloseTab.PerformClick()
-                       Assert.Equal(3, main.TabControl1.TabCount)
-                       main.TabControl1.SelectedIndex = 0
-                       main.ITEM_CloseAllButThis.PerformClick()
-                       Assert.Equal(1, main.TabControl1.TabCount)
-                       Assert.Equal("one", Ui.Editor(main).Text)
-                       main.ITEM_NewTab.PerformClick()
-                       MarkAllClean(main)
-                       main.ITEM_CloseAll.PerformClick()
-                       Assert.Equal(1, main.TabControl1.TabCount)
-                       Assert.Equal("", Ui.Editor(main).Text)
-                       ' Closing the last tab leaves a new empty one, never none.
-                       main.ITEM_CloseTab.PerformClick()
-                       Assert.Equal(1, main.TabControl1.TabCount)
-                   Finally
-                       Ui.Close()
-                   End Try
+        Ui.WithMain(NoWelcome, Sub(main)
+                   Ui.Editor(main).Text = "one"
+                   main.ITEM_DuplicateTab.PerformClick()
+                   Assert.Equal(2, main.TabControl1.TabCount)
+                   Assert.Equal(1, main.TabControl1.SelectedIndex)
+                   Assert.StartsWith("one", Ui.Editor(main).Text)
+                   Clipboard.SetText("clip")
+                   main.ITEM_NewTabPaste.PerformClick()
+                   Assert.Equal(3, main.TabControl1.TabCount)
+                   Assert.Equal(2, main.TabControl1.SelectedIndex)
+                   Assert.StartsWith("clip", Ui.Editor(main).Text)
+                   main.ITEM_NewTab.PerformClick()
+                   Assert.Equal(4, main.TabControl1.TabCount)
+                   MarkAllClean(main)
+                   main.ITEM_CloseTab.PerformClick()
+                   Assert.Equal(3, main.TabControl1.TabCount)
+                   main.TabControl1.SelectedIndex = 0
+                   main.ITEM_CloseAllButThis.PerformClick()
+                   Assert.Equal(1, main.TabControl1.TabCount)
+                   Assert.Equal("one", Ui.Editor(main).Text)
+                   main.ITEM_NewTab.PerformClick()
+                   MarkAllClean(main)
+                   main.ITEM_CloseAll.PerformClick()
+                   Assert.Equal(1, main.TabControl1.TabCount)
+                   Assert.Equal("", Ui.Editor(main).Text)
+                   ' Closing the last tab leaves a new empty one, never none.
+                   main.ITEM_CloseTab.PerformClick()
+                   Assert.Equal(1, main.TabControl1.TabCount)
                End Sub)
     End Sub
-    ''' <summary>Answers the next file dialog with this file name, as a user types it and presses Open or Save.</summary>
-    Private Shared Sub AnswerFile(ByVal name As String)
-        Dim t As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each form As Form In Application.OpenForms
-                                   Dim inner = Descendants(form)
-                                   Dim box = inner.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                   Dim ok = inner.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save")
-                                   If form.Modal AndAlso box IsNot Nothing AndAlso ok IsNot Nothing Then
-                                       t.Stop()
-                                       box.Text = name
-                                       ok.PerformClick()
-                                       Exit For
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-    End Sub
-
-    Private Shared Function Descendants(ByVal parent As Control) As List(Of Control)
-        Dim found As New List(Of Control)
-        For Each c As Control In parent.Controls
-            found.Add(c)
-            found.AddRange(Descendants(c))
-        Next
-        Return found
-    End Function
-
     <Fact>
     Public Sub SaveAsSaveOpenAndTheDuplicateCheck()
-        Ui.Run(Sub()
-                   Dim folder = Path.Combine(Path.GetTempPath(), "re11-" & Guid.NewGuid().ToString("N"))
-                   Directory.CreateDirectory(folder)
-                   Try
-                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
-                       main.ITEM_PlainText.PerformClick()
-                       Dim saved = Path.Combine(folder, "saved.txt")
-                       Ui.Editor(main).Text = "hello"
-                       AnswerFile(saved)
-                       main.ITEM_FileAs.PerformClick()
-                       Assert.Equal("hello", File.ReadAllText(saved).TrimEnd())
-                       Assert.StartsWith("saved.txt", main.TabControl1.SelectedTab.Text)
-                       Ui.Editor(main).Text = "hello again"
-                       main.ITEM_CurrentFile.PerformClick()
-                       Assert.Equal("hello again", File.ReadAllText(saved).TrimEnd())
+        Ui.WithMainIn(NoWelcome, Sub(main, folder)
+                   main.ITEM_PlainText.PerformClick()
+                   Dim saved = Path.Combine(folder, "saved.txt")
+                   Ui.Editor(main).Text = "hello"
+                   Dialogs.AnswerFile(saved)
+                   main.ITEM_FileAs.PerformClick()
+                   Assert.Equal("hello", File.ReadAllText(saved).TrimEnd())
+                   Assert.StartsWith("saved.txt", main.TabControl1.SelectedTab.Text)
+                   Ui.Editor(main).Text = "hello again"
+                   main.ITEM_CurrentFile.PerformClick()
+                   Assert.Equal("hello again", File.ReadAllText(saved).TrimEnd())
 
-                       Dim other = Path.Combine(folder, "other.txt")
-                       File.WriteAllText(other, "other text")
-                       AnswerFile(other)
-                       main.ITEM_FromFile.PerformClick()
-                       Assert.Equal(2, main.TabControl1.TabCount)
-                       Assert.Equal("other text", Ui.Editor(main).Text.TrimEnd())
-                       ' The same file again: a warning, no second tab.
-                       Ui.Answer("OK")
-                       AnswerFile(other)
-                       main.ITEM_FromFile.PerformClick()
-                       Assert.Equal(2, main.TabControl1.TabCount)
-                   Finally
-                       Ui.Close()
-                       Directory.Delete(folder, True)
-                   End Try
+                   Dim other = Path.Combine(folder, "other.txt")
+                   File.WriteAllText(other, "other text")
+                   Dialogs.AnswerFile(other)
+                   main.ITEM_FromFile.PerformClick()
+                   Assert.Equal(2, main.TabControl1.TabCount)
+                   Assert.Equal("other text", Ui.Editor(main).Text.TrimEnd())
+                   ' The same file again: a warning, no second tab.
+                   Dialogs.Answer("OK")
+                   Dialogs.AnswerFile(other)
+                   main.ITEM_FromFile.PerformClick()
+                   Assert.Equal(2, main.TabControl1.TabCount)
                End Sub)
     End Sub
     <Fact>
     Public Sub SaveACopyAndSaveAll()
-        Ui.Run(Sub()
-                   Dim folder = Path.Combine(Path.GetTempPath(), "re11-" & Guid.NewGuid().ToString("N"))
-                   Directory.CreateDirectory(folder)
-                   Try
-                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
-                       main.ITEM_PlainText.PerformClick()
-                       Dim first = Path.Combine(folder, "first.txt")
-                       Ui.Editor(main).Text = "first"
-                       AnswerFile(first)
-                       main.ITEM_FileAs.PerformClick()
-                       Dim copy = Path.Combine(folder, "copy.txt")
-                       AnswerFile(copy)
-                       main.ITEM_ACopyAs.PerformClick()
-                       Assert.Equal("first", File.ReadAllText(copy).TrimEnd())
-                       Assert.StartsWith("first.txt", main.TabControl1.SelectedTab.Text)
+        Ui.WithMainIn(NoWelcome, Sub(main, folder)
+                   main.ITEM_PlainText.PerformClick()
+                   Dim first = Path.Combine(folder, "first.txt")
+                   Ui.Editor(main).Text = "first"
+                   Dialogs.AnswerFile(first)
+                   main.ITEM_FileAs.PerformClick()
+                   Dim copy = Path.Combine(folder, "copy.txt")
+                   Dialogs.AnswerFile(copy)
+                   main.ITEM_ACopyAs.PerformClick()
+                   Assert.Equal("first", File.ReadAllText(copy).TrimEnd())
+                   Assert.StartsWith("first.txt", main.TabControl1.SelectedTab.Text)
 
-                       ' Save all: the saved tab goes to its file, the new one asks for a name.
-                       Ui.Editor(main).Text = "first changed"
-                       main.ITEM_NewTab.PerformClick()
-                       Ui.Editor(main).Text = "second"
-                       Dim second = Path.Combine(folder, "second.txt")
-                       AnswerFile(second)
-                       main.ITEM_AllFiles.PerformClick()
-                       Assert.Equal("first changed", File.ReadAllText(first).TrimEnd())
-                       Assert.Equal("second", File.ReadAllText(second).TrimEnd())
-                   Finally
-                       Ui.Close()
-                       Directory.Delete(folder, True)
-                   End Try
+                   ' Save all: the saved tab goes to its file, the new one asks for a name.
+                   Ui.Editor(main).Text = "first changed"
+                   main.ITEM_NewTab.PerformClick()
+                   Ui.Editor(main).Text = "second"
+                   Dim second = Path.Combine(folder, "second.txt")
+                   Dialogs.AnswerFile(second)
+                   main.ITEM_AllFiles.PerformClick()
+                   Assert.Equal("first changed", File.ReadAllText(first).TrimEnd())
+                   Assert.Equal("second", File.ReadAllText(second).TrimEnd())
                End Sub)
     End Sub
     <Fact>
     Public Sub SaveAsZipAndSaveAsPdfStopAtTheirHiddenFilter()
-        Ui.Run(Sub()
-                   Dim folder = Path.Combine(Path.GetTempPath(), "re11-" & Guid.NewGuid().ToString("N"))
-                   Directory.CreateDirectory(folder)
-                   Try
-                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
-                       main.ITEM_PlainText.PerformClick()
-                       Dim doc = Path.Combine(folder, "doc.txt")
-                       File.WriteAllText(doc, "zip me")
-                       AnswerFile(doc)
-                       main.ITEM_FromFile.PerformClick()
-                       ' Both save dialogs take a hidden string as their filter; its stand-in (a number) is no
-                       ' valid filter, so each job stops there before any dialog shows: ZIP in its Catch, PDF out of its handler.
-                       main.ITEM_FileAsZip.PerformClick()
-                       Assert.Throws(Of ArgumentException)(Sub() main.ITEM_FileAsPDF.PerformClick())
-                       Assert.Equal({doc}, Directory.GetFiles(folder))
-                   Finally
-                       Ui.Close()
-                       Directory.Delete(folder, True)
-                   End Try
+        Ui.WithMainIn(NoWelcome, Sub(main, folder)
+                   main.ITEM_PlainText.PerformClick()
+                   Dim doc = Path.Combine(folder, "doc.txt")
+                   File.WriteAllText(doc, "zip me")
+                   Dialogs.AnswerFile(doc)
+                   main.ITEM_FromFile.PerformClick()
+                   ' Both save dialogs take a hidden string as their filter; its stand-in (a number) is no
+                   ' valid filter, so each job stops there before any dialog shows: ZIP in its Catch, PDF out of its handler.
+                   main.ITEM_FileAsZip.PerformClick()
+                   Assert.Throws(Of ArgumentException)(Sub() main.ITEM_FileAsPDF.PerformClick())
+                   Assert.Equal({doc}, Directory.GetFiles(folder))
                End Sub)
     End Sub
     <Fact>
@@ -173,7 +116,7 @@ Public Class FileTests
                        Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
                        ' By default the documents go to the shell, which this Mono cannot start: Contents says so.
                        Assert.True(main.EnglishdefaultToolStripMenuItem.Checked)
-                       Ui.Answer("OK")
+                       Dialogs.Answer("OK")
                        main.ITEM_Contents.PerformClick()
                        Assert.Throws(Of ComponentModel.Win32Exception)(Sub() main.ITEM_Readme.PerformClick())
                        ' With EnableRTF each document opens in a tab of its own.
@@ -198,20 +141,15 @@ Public Class FileTests
         Dim folder = Path.Combine(Path.GetTempPath(), "re11-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Try
-            Ui.Run(Sub()
-                       Try
-                           Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome & "UpdateAddress=http://127.0.0.1:" & port & "/" & vbCrLf))
-                           Dim target = Path.Combine(folder, "RichEdit.exe")
-                           ' The page holds another version: Yes, Download..., the file's name, then the closing note.
-                           Ui.Answer("Yes")
-                           Ui.Answer("Download...")
-                           AnswerFile(target)
-                           Ui.Answer("OK")
-                           main.ITEM_CheckUpdates.PerformClick()
-                           Assert.Equal(File.ReadAllText(Path.Combine(Application.StartupPath, "UpdateServer", "RichEdit.exe")), File.ReadAllText(target))
-                       Finally
-                           Ui.Close()
-                       End Try
+            Ui.WithMain(NoWelcome & "UpdateAddress=http://127.0.0.1:" & port & "/" & vbCrLf, Sub(main)
+                       Dim target = Path.Combine(folder, "RichEdit.exe")
+                       ' The page holds another version: Yes, Download..., the file's name, then the closing note.
+                       Dialogs.Answer("Yes")
+                       Dialogs.Answer("Download...")
+                       Dialogs.AnswerFile(target)
+                       Dialogs.Answer("OK")
+                       main.ITEM_CheckUpdates.PerformClick()
+                       Assert.Equal(File.ReadAllText(Path.Combine(Application.StartupPath, "UpdateServer", "RichEdit.exe")), File.ReadAllText(target))
                    End Sub)
         Finally
             server.Kill()

@@ -77,39 +77,29 @@ Public Class StartTests
 
     <Fact>
     Public Sub FileNewTabOpensAnEmptySelectedTab()
-        Ui.Run(Sub()
-                   Try
-                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
-                       Ui.Type(Ui.Editor(main), "first")
-                       For count As Integer = 2 To 3
-                           main.ITEM_NewTab.PerformClick()
-                           Assert.Equal(count, main.TabControl1.TabCount)
-                           Assert.Equal(count - 1, main.TabControl1.SelectedIndex)
-                           Assert.Equal("", Ui.Editor(main).Text)
-                           Assert.StartsWith(main.TabControl1.SelectedTab.Text, main.Text)
-                       Next
-                       Assert.Equal("first", DirectCast(main.TabControl1.TabPages(0).Controls(0), RichTextBox).Text)
-                   Finally
-                       Ui.Close()
-                   End Try
+        Ui.WithMain(NoWelcome, Sub(main)
+                   Ui.Type(Ui.Editor(main), "first")
+                   For count As Integer = 2 To 3
+                       main.ITEM_NewTab.PerformClick()
+                       Assert.Equal(count, main.TabControl1.TabCount)
+                       Assert.Equal(count - 1, main.TabControl1.SelectedIndex)
+                       Assert.Equal("", Ui.Editor(main).Text)
+                       Assert.StartsWith(main.TabControl1.SelectedTab.Text, main.Text)
+                   Next
+                   Assert.Equal("first", DirectCast(main.TabControl1.TabPages(0).Controls(0), RichTextBox).Text)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub TypingMarksTheTabChanged()
-        Ui.Run(Sub()
-                   Try
-                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
-                       Dim tab = DirectCast(main.TabControl1.SelectedTab, RichEdit.cTabPage)
-                       Assert.False(tab.DocChanged)
-                       Ui.Type(Ui.Editor(main), "Hello world")
-                       Assert.Equal("Hello world", Ui.Editor(main).Text)
-                       Assert.True(tab.DocChanged)
-                       Assert.EndsWith("  *", tab.Text)
-                       Assert.True(main.ITEM_Undo.Enabled)
-                   Finally
-                       Ui.Close()
-                   End Try
+        Ui.WithMain(NoWelcome, Sub(main)
+                   Dim tab = DirectCast(main.TabControl1.SelectedTab, RichEdit.cTabPage)
+                   Assert.False(tab.DocChanged)
+                   Ui.Type(Ui.Editor(main), "Hello world")
+                   Assert.Equal("Hello world", Ui.Editor(main).Text)
+                   Assert.True(tab.DocChanged)
+                   Assert.EndsWith("  *", tab.Text)
+                   Assert.True(main.ITEM_Undo.Enabled)
                End Sub)
     End Sub
 
@@ -146,24 +136,19 @@ Public Class StartTests
 
     <Fact>
     Public Sub StatusBarShowsLineColumnAndCounts()
-        Ui.Run(Sub()
-                   Try
-                       Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.Start(NoWelcome))
-                       Ui.Type(Ui.Editor(main), "ab 12" & vbCr & "cd, 3")
-                       Ui.Wait(400)
-                       Assert.Equal("Line #: 2", main.lblLineInfo.Text)
-                       Assert.Equal("Ch #: 5", main.lbChInfo.Text)
-                       Assert.Equal("Numbers: 3", main.lblnum.Text)
-                       Assert.Equal("Spaces: 2", main.lblspcchar.Text)
+        Ui.WithMain(NoWelcome, Sub(main)
+                   Ui.Type(Ui.Editor(main), "ab 12" & vbCr & "cd, 3")
+                   Ui.Wait(400)
+                   Assert.Equal("Line #: 2", main.lblLineInfo.Text)
+                   Assert.Equal("Ch #: 5", main.lbChInfo.Text)
+                   Assert.Equal("Numbers: 3", main.lblnum.Text)
+                   Assert.Equal("Spaces: 2", main.lblspcchar.Text)
 
-                       ' Back at the start of the text the caret is on line 1, column 0.
-                       Ui.Editor(main).SelectionStart = 0
-                       Ui.Wait(400)
-                       Assert.Equal("Line #: 1", main.lblLineInfo.Text)
-                       Assert.Equal("Ch #: 0", main.lbChInfo.Text)
-                   Finally
-                       Ui.Close()
-                   End Try
+                   ' Back at the start of the text the caret is on line 1, column 0.
+                   Ui.Editor(main).SelectionStart = 0
+                   Ui.Wait(400)
+                   Assert.Equal("Line #: 1", main.lblLineInfo.Text)
+                   Assert.Equal("Ch #: 0", main.lbChInfo.Text)
                End Sub)
     End Sub
 End Class

@@ -47,30 +47,16 @@ Friend Module Ui
             End Sub)
     End Sub
 
-    ''' <summary>Answers the next modal dialog that shows a button with this text, as a user would click it.</summary>
-    Sub Answer(ByVal buttonText As String)
-        Dim t As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each form As Form In Application.OpenForms
-                                   Dim button = FindButton(form, buttonText)
-                                   If button IsNot Nothing AndAlso form.Modal AndAlso button.CanSelect Then
-                                       t.Stop()
-                                       button.PerformClick()
-                                       Exit For
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
+    ''' <summary>As WithMain, with a new temporary folder for the test's files, deleted after.</summary>
+    Sub WithMainIn(ByVal settings As String, ByVal action As Action(Of RichEdit.FrmMain, String))
+        Dim folder = Path.Combine(Path.GetTempPath(), "re-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Try
+            WithMain(settings, Sub(main) action(main, folder))
+        Finally
+            Directory.Delete(folder, True)
+        End Try
     End Sub
-
-    Private Function FindButton(ByVal parent As Control, ByVal text As String) As Button
-        For Each c As Control In parent.Controls
-            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text Then Return DirectCast(c, Button)
-            Dim inner = FindButton(c, text)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
-    End Function
 
     ''' <summary>Types the text into the box key by key, as a keyboard does; "{ESC}" presses Escape.</summary>
     Sub Type(ByVal box As Control, ByVal text As String)
