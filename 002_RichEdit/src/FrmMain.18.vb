@@ -218,7 +218,7 @@ Partial Public Class FrmMain
         Dim selectionLength = currentPageTextBox.SelectionLength
 
         ' A selection ending in a line break would otherwise be counted as reaching the next line.
-        If currentPageTextBox.SelectedText.EndsWith(vbCrLf) Then selectionLength -= 1
+        If currentPageTextBox.SelectedText.EndsWith(vbLf) Then selectionLength -= 1
 
         maximum = Math.Abs(ReadRTBLineFromCharIndex(form, currentPageTextBox.SelectionStart + selectionLength) - (currentPageTextBox.Lines.Length - 1))
 
@@ -229,12 +229,12 @@ Partial Public Class FrmMain
     Friend Shared Function ReadRTBLineFromCharIndex(ByVal form As FrmMain, ByVal charIndex As Integer) As Integer
 
         Dim lines = DirectCast(My.Forms.FrmMain.TabControl1.SelectedTab.Controls.Item(0), RichTextBox).Text _
-                                .Split(New String() {vbCrLf}, StringSplitOptions.None)
+                                .Split(New String() {vbLf}, StringSplitOptions.None)
 
         Dim currentCharIndex As Integer = 0
 
         For i As Integer = 0 To lines.Length - 1
-            currentCharIndex += (lines(i).Length + vbCrLf.Length)
+            currentCharIndex += (lines(i).Length + vbLf.Length)
             If currentCharIndex > charIndex Then Return i
         Next
 
@@ -268,10 +268,10 @@ Partial Public Class FrmMain
         ' selection reaches back over the preceding break, so no empty line is left behind.
         If Not lineWasSelected Then
 
-            selectedText &= vbCrLf
+            selectedText &= vbLf
 
             With DirectCast(My.Forms.FrmMain.TabControl1.SelectedTab.Controls.Item(0), RichTextBox)
-                .SelectionStart -= vbCrLf.Length
+                .SelectionStart -= vbLf.Length
                 .SelectionLength += 1
 
             End With
@@ -323,7 +323,7 @@ Partial Public Class FrmMain
         ' moved text is dropped, so the line count stays the same.
         If DirectCast(My.Forms.FrmMain.TabControl1.SelectedTab.Controls.Item(0), RichTextBox).Lines.Length < currentCharIndex + 1 Then
 
-            DirectCast(My.Forms.FrmMain.TabControl1.SelectedTab.Controls.Item(0), RichTextBox).AppendText(vbCrLf)
+            DirectCast(My.Forms.FrmMain.TabControl1.SelectedTab.Controls.Item(0), RichTextBox).AppendText(vbLf)
 
             selectedText = selectedText.Substring(0, selectedText.Length - 1)
 
@@ -339,12 +339,12 @@ Partial Public Class FrmMain
     Friend Shared Function ReadRTBFirstCharIndexFromLine(ByVal form As FrmMain, ByVal line As Integer) As Integer
 
         Dim lines = DirectCast(My.Forms.FrmMain.TabControl1.SelectedTab.Controls.Item(0), RichTextBox).Text _
-                                .Split(New String() {vbCrLf}, StringSplitOptions.None)
+                                .Split(New String() {vbLf}, StringSplitOptions.None)
 
         Dim currentCharIndex As Integer = 0
 
         For i As Integer = 0 To line - 1
-            currentCharIndex += lines(i).Length + vbCrLf.Length
+            currentCharIndex += lines(i).Length + vbLf.Length
         Next
 
         Return currentCharIndex
@@ -370,7 +370,7 @@ Partial Public Class FrmMain
 
         ' Takes in the line break after the last selected line so that cutting removes the line
         ' completely.
-        If isSelectedLine AndAlso Not pageTextBox.SelectedText.EndsWith(vbCrLf) Then
+        If isSelectedLine AndAlso Not pageTextBox.SelectedText.EndsWith(vbLf) Then
 
             pageTextBox.SelectionLength += 1
 

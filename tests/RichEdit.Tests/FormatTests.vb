@@ -1,0 +1,339 @@
+Imports System.Reflection
+
+''' <summary>Issue 11: the Edit menu's paragraph jobs, the Format menu, the format bar and the editor's links and line numbers, clicked on the real main window.</summary>
+Public Class FormatTests
+    Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf & "OneInstance=1" & vbCrLf
+    Private main As RichEdit.FrmMain
+    Private box As RichTextBox
+
+    Private Sub WithMain(ByVal body As Action)
+        Ui.WithMain(NoWelcome, Sub(m)
+                                   main = m
+                                   box = Ui.Editor(m)
+                                   body()
+                               End Sub)
+    End Sub
+
+    ''' <summary>Acts on the next modal window with this title (and button) once it shows; call BEFORE the action that opens it. Stop the timer it returns if it may not show.</summary>
+    Private Shared Function OnDialog(ByVal title As String, ByVal act As Action(Of Form), Optional ByVal button As String = "") As Windows.Forms.Timer
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x.Text = title AndAlso Inner(x).Any(Function(b) TypeOf b Is Button AndAlso b.Text.Replace("&", "").StartsWith(button)))
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               act(f)
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    Private Shared Function Inner(ByVal parent As Control) As List(Of Control)
+        Dim found As New List(Of Control)
+        For Each c As Control In parent.Controls
+            found.Add(c)
+            found.AddRange(Inner(c))
+        Next
+        Return found
+    End Function
+
+    ''' <summary>What a dialog shows: its controls' texts, or a message box's message.</summary>
+    Private Shared Function Shows(ByVal f As Form) As String
+        Dim message = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(message IsNot Nothing, CStr(message.GetValue(f)), String.Join(" ", Inner(f).Select(Function(c) c.Text)))
+    End Function
+
+    Private Shared Sub Press(ByVal f As Form, ByVal button As String)
+        Inner(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
+    End Sub
+
+    ''' <summary>Answers the colour dialog by clicking one of its base colours, then OK.</summary>
+    Private Shared Sub PickColour()
+        OnDialog("Color", Sub(f)
+                              Dim swatch = Inner(f).First(Function(c) c.GetType().Name = "SmallColorControl" AndAlso c.Parent.Controls.IndexOf(c) = 21)
+                              GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(swatch, {EventArgs.Empty})
+                              Press(f, "OK")
+                          End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ParagraphJobsAlignmentIndentsBulletsAndProtection()
+        WithMain(Sub()
+                     box.Text = "one" & vbLf & "two"
+                     box.Select(0, 3)
+                     main.ITEM_AlignCenter.PerformClick()
+                     Assert.Equal(HorizontalAlignment.Center, box.SelectionAlignment)
+                     main.ITEM_AlignRight.PerformClick()
+                     Assert.Equal(HorizontalAlignment.Right, box.SelectionAlignment)
+                     Assert.True(main.TBAR_AlignRight.Checked And Not main.TBAR_AlignCenter.Checked)
+                     main.ITEM_AlignLeft.PerformClick()
+                     Assert.Equal(HorizontalAlignment.Left, box.SelectionAlignment)
+                     main.TBAR_AlignCenter.PerformClick()
+                     Assert.Equal(HorizontalAlignment.Center, box.SelectionAlignment)
+                     Assert.False(main.TBAR_AlignLeft.Checked)
+                     ' Bullet indent presets and the Format menu's +/- steps of 5.
+                     Dim presets = {main.btIndent5, main.btIndent10, main.btIndent15, main.btIndent20, main.btIndent25}
+                     For i = 0 To 4
+                         presets(i).PerformClick()
+                         Assert.Equal(5 * (i + 1), box.BulletIndent)
+                     Next
+                     main.ITEM_IncreaseIndent2.PerformClick()
+                     Assert.Equal(30, box.BulletIndent)
+                     main.ITEM_DecreaseIndent2.PerformClick()
+                     Assert.Equal(25, box.BulletIndent)
+                     main.ITEM_IndentNone2.PerformClick()
+                     Assert.Equal(0, box.BulletIndent)
+                     ' Mono's RichTextBox keeps no paragraph indent, bullet or protection: the clicks run, only the marks can be read.
+                     For Each preset In {main.mnuIndent5, main.mnuIndent10, main.mnuIndent15, main.mnuIndent20, main.mnuIndent25, main.ITEM_IndentNone, main.ITEM_IncreaseIndent, main.ITEM_DecreaseIndent}
+                         preset.PerformClick()
+                     Next
+                     main.ITEM_BulletStyle.PerformClick()
+                     Assert.True(main.ITEM_BulletStyle.Checked And main.TBAR_BulletPoints.Checked)
+                     main.TBAR_BulletPoints.PerformClick()
+                     Assert.False(main.ITEM_BulletStyle.Checked)
+                     main.ITEM_ProtectSelectedText.PerformClick()
+                     Assert.True(main.ITEM_ProtectSelectedText.Checked)
+                     main.ITEM_ProtectSelectedText.PerformClick()
+                     Assert.False(main.ITEM_ProtectSelectedText.Checked)
+                     Assert.Equal("one" & vbLf & "two", box.Text)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FormatBarStylesFontsColoursAndOffsets()
+        WithMain(Sub()
+                     box.Text = "word"
+                     box.Select(0, 4)
+                     For Each pair In {Tuple.Create(main.TBAR_Bold, FontStyle.Bold), Tuple.Create(main.TBAR_Italic, FontStyle.Italic),
+                                       Tuple.Create(main.TBAR_Underline, FontStyle.Underline), Tuple.Create(main.TBAR_Strikeout, FontStyle.Strikeout)}
+                         pair.Item1.PerformClick()
+                         Assert.True(box.SelectionFont.Style.HasFlag(pair.Item2))
+                         pair.Item1.PerformClick()
+                         Assert.False(box.SelectionFont.Style.HasFlag(pair.Item2))
+                     Next
+                     ' Font name typed with Enter; size picked from the list while the box has the focus.
+                     main.cmbFont.Text = "DejaVu Serif"
+                     Ui.Type(main.cmbFont.ComboBox, vbCr)
+                     Assert.Equal("DejaVu Serif", box.SelectionFont.Name)
+                     box.Select(0, 4)
+                     main.cmbFontSize.Focus()
+                     main.cmbFontSize.SelectedItem = "20"
+                     Assert.Equal(20.0F, box.SelectionFont.Size)
+                     Assert.Contains("Size=20", File.ReadAllText(Ui.Setting("INI.ini")))
+                     PickColour()
+                     main.TBAR_SelFontColor.PerformClick()
+                     Dim text = box.SelectionColor
+                     Assert.Equal(Color.FromArgb(64, 128, 128).ToArgb(), text.ToArgb())
+                     PickColour()
+                     main.TBAR_SelBackColor.PerformClick()
+                     Assert.Equal(text.ToArgb(), box.SelectionBackColor.ToArgb())
+                     ' Cancelled: the colour stays.
+                     OnDialog("Color", Sub(f) Press(f, "Cancel"))
+                     main.TBAR_SelFontColor.PerformClick()
+                     Assert.Equal(text, box.SelectionColor)
+                     ' Mono keeps no character offset; super- and subscript rule each other out.
+                     main.TBAR_Superscript.PerformClick()
+                     main.TBAR_Subscript.PerformClick()
+                     Assert.True(main.TBAR_Subscript.Checked And Not main.TBAR_Superscript.Checked)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FormatMenuCursorWordWrapAndFont()
+        WithMain(Sub()
+                     main.CrossToolStripMenuItem.PerformClick()
+                     Assert.Equal(Cursors.Cross, box.Cursor)
+                     main.IBeamToolStripMenuItem.PerformClick()
+                     Assert.Equal(Cursors.IBeam, box.Cursor)
+                     Dim wrap = box.WordWrap
+                     main.ITEM_WordWrap.PerformClick()
+                     Assert.NotEqual(wrap, box.WordWrap)
+                     main.TBAR_WordWrap.PerformClick()
+                     Assert.Equal(wrap, box.WordWrap)
+                     OnDialog("Font", Sub(f)
+                                          Dim sizes = Inner(f).OfType(Of ListBox)().First(Function(l) l.Items.Contains("20"))
+                                          sizes.SelectedItem = "20"
+                                          Press(f, "OK")
+                                      End Sub)
+                     main.ITEM_Font.PerformClick()
+                     Assert.Equal(20.0F, box.Font.Size)
+                     ' Cancelled from the format bar's font button: the font stays.
+                     OnDialog("Font", Sub(f) Press(f, "Cancel"))
+                     main.TBAR_SelFont.PerformClick()
+                     Assert.Equal(20.0F, box.Font.Size)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReadAloudSpeaksThroughEspeakAndStops()
+        WithMain(Sub()
+                     Dim wav = Path.Combine(Path.GetTempPath(), "SpeechSynthesizer.wav")
+                     File.Delete(wav)
+                     box.Text = String.Join(" ", Enumerable.Repeat("Reading this text aloud.", 300))
+                     Ui.Wait(500)
+                     Assert.Equal("&Read Text Aloud", main.ITEM_ReadText.Text)
+                     main.ITEM_ReadText.PerformClick()
+                     Ui.Wait(500)
+                     Assert.Equal("&Stop Read Aloud", main.ITEM_ReadText.Text)
+                     Assert.True(File.Exists(wav))
+                     main.ITEM_ReadText.PerformClick()
+                     Ui.Wait(500)
+                     Assert.Equal("&Read Text Aloud", main.ITEM_ReadText.Text)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SpellCheckReplacesAMisspeltWordAndReportsAMissingDictionary()
+        WithMain(Sub()
+                     box.Text = "speling is fine"
+                     OnDialog("Spell Check", Sub(f)
+                                                 Inner(f).OfType(Of ListBox)().First().SelectedItem = "spelling"
+                                                 Press(f, "Replace")
+                                             End Sub, "Replace")
+                     Dim complete = OnDialog("Spell Check", Sub(f) Press(f, "OK"), "OK")
+                     main.ITEM_SpellCheck.PerformClick()
+                     complete.Stop()
+                     Assert.Equal("spelling is fine", box.Text)
+                     Dim dic = Ui.Setting("En-US.dic")
+                     File.Move(dic, dic & ".away")
+                     Try
+                         Dim shown As String = Nothing
+                         OnDialog("Spell Check", Sub(f)
+                                                     shown = Shows(f)
+                                                     Press(f, "OK")
+                                                 End Sub)
+                         main.ITEM_SpellCheck.PerformClick()
+                         Assert.Contains("En-US.dic was not found", shown)
+                     Finally
+                         File.Move(dic & ".away", dic)
+                     End Try
+                 End Sub)
+    End Sub
+
+    ''' <summary>Mono's RichTextBox.Find returns the match without selecting it, so Find Next and Replace go no further than this.</summary>
+    <Fact>
+    Public Sub FindAndReplaceOpenTheFinderWithTheSelection()
+        WithMain(Sub()
+                     box.Text = "a cat sat"
+                     box.Select(2, 3)
+                     main.ITEM_Find.PerformClick()
+                     Dim finder = RichEdit.My.MyProject.Forms.FrmTextFinder
+                     Assert.True(finder.Visible)
+                     Assert.Equal(0, finder.TabControl1.SelectedIndex)
+                     Assert.Equal("cat", finder.cmbFind1.Text)
+                     main.TBAR_Replace.PerformClick()
+                     Assert.Equal(1, finder.TabControl1.SelectedIndex)
+                     Assert.Equal("cat", finder.cmbFind2.Text)
+                     ' Nothing selected: an empty search, which cannot be started.
+                     box.Select(0, 0)
+                     main.TBAR_Find.PerformClick()
+                     Assert.Equal("", finder.cmbFind1.Text)
+                     Assert.False(finder.BTN_FindNext.Enabled)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScrollToCaretBringsTheCaretBackIntoView()
+        WithMain(Sub()
+                     box.Text = String.Join(vbLf, Enumerable.Range(1, 200).Select(Function(i) "line" & i))
+                     box.SelectionStart = box.TextLength
+                     Ui.Wait(100)
+                     Dim atEnd = box.GetCharIndexFromPosition(New Point(1, 1))
+                     For i = 1 To 5
+                         GetType(Control).GetMethod("OnMouseWheel", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New MouseEventArgs(MouseButtons.None, 0, 5, 5, 120)})
+                     Next
+                     Assert.True(box.GetCharIndexFromPosition(New Point(1, 1)) < atEnd)
+                     main.ITEM_ScrollToCaret.PerformClick()
+                     Ui.Wait(100)
+                     Assert.Equal(atEnd, box.GetCharIndexFromPosition(New Point(1, 1)))
+                 End Sub)
+    End Sub
+
+    ''' <summary>The picture goes in through the clipboard, which under Mono takes no image, so the document stays as it is.</summary>
+    <Fact>
+    Public Sub ImageIsReadFromTheChosenFileAndAFileThatIsNoImageIsSkipped()
+        WithMain(Sub()
+                     Dim folder = Path.Combine(Path.GetTempPath(), "re11f-" & Guid.NewGuid().ToString("N"))
+                     Directory.CreateDirectory(folder)
+                     Try
+                         Dim png = Path.Combine(folder, "dot.png")
+                         Using b As New Bitmap(4, 4)
+                             b.Save(png, Imaging.ImageFormat.Png)
+                         End Using
+                         Dim bad = Path.Combine(folder, "bad.png")
+                         File.WriteAllText(bad, "no image")
+                         box.Text = "ab"
+                         For Each name In {bad, png}
+                             Clipboard.SetText("kept")
+                             OnDialog("Insert Image", Sub(f)
+                                                          Inner(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = name
+                                                          Press(f, "Open")
+                                                      End Sub)
+                             main.ITEM_Image.PerformClick()
+                             Assert.Equal(name = bad, Clipboard.ContainsText())
+                         Next
+                         Assert.Equal("ab", box.Text)
+                     Finally
+                         Directory.Delete(folder, True)
+                     End Try
+                 End Sub)
+    End Sub
+
+    ''' <summary>Mono's Process.Start of a URL finds no handler, so following a link ends in its error path.</summary>
+    <Fact>
+    Public Sub LinksAskBeforeFollowingAndLineNumbersFollowTheLines()
+        Dim ini = Ui.Setting("RichEdit.ini")
+        File.WriteAllText(ini, "[RichEdit Settings]" & vbCrLf & "Line Numbers=True" & vbCrLf)
+        Try
+            WithMain(Sub()
+                         main.ITEM_NewTab.PerformClick()
+                         box = Ui.Editor(main)
+                         Dim numbers = main.TabControl1.SelectedTab.Controls.OfType(Of RichEdit.LineNumbers_For_RichTextBox)().Single()
+                         Assert.Same(box, numbers.ParentRichTextBox)
+                         box.Text = String.Join(vbLf, Enumerable.Range(1, 9))
+                         Dim narrow = numbers.Width
+                         box.AppendText(vbLf & "10")
+                         Assert.True(numbers.Width > narrow)
+                         Assert.Equal(box.Top, numbers.Top)
+                         Dim click = GetType(RichTextBox).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
+                         Dim asked As String = Nothing
+                         OnDialog("Browse Link", Sub(f)
+                                                     asked = Shows(f)
+                                                     Press(f, "Yes")
+                                                 End Sub)
+                         Dim url = "http://example.test/" & Guid.NewGuid().ToString("N")
+                         click.Invoke(box, {New LinkClickedEventArgs(url)})
+                         Assert.Contains("browse to " & url, asked)
+                         Dim opened = If(Environment.GetEnvironmentVariable("STUBS_BIN_LOG"), Path.Combine(If(Environment.GetEnvironmentVariable("TMPDIR"), "/tmp"), "stubs-bin.log"))
+                         Assert.False(File.Exists(opened) AndAlso File.ReadAllText(opened).Contains(url))
+                         ' Not a link it may browse to: nothing is asked.
+                         asked = Nothing
+                         Dim again = OnDialog("Browse Link", Sub(f) asked = Shows(f))
+                         click.Invoke(box, {New LinkClickedEventArgs("file:///etc/passwd")})
+                         Ui.Wait(300)
+                         again.Stop()
+                         Assert.Null(asked)
+                     End Sub)
+        Finally
+            File.Delete(ini)
+        End Try
+    End Sub
+
+    ''' <summary>A line break counts one character, as in the RichTextBox's text. Mono loses a selection across a break after such an edit, so repeated moves are not tested.</summary>
+    <Fact>
+    Public Sub MoveLineUpAndDownSwapWithTheNeighbour()
+        WithMain(Sub()
+                     Ui.Type(box, "one" & vbCr & "two" & vbCr & "three")
+                     box.Select(5, 0)
+                     main.ITEM_MoveLineUp.PerformClick()
+                     Assert.Equal({"two", "one", "three"}, box.Lines)
+                     box.Text = "a" & vbLf & "b" & vbLf & "c"
+                     box.Select(0, 0)
+                     main.ITEM_MoveLineDown.PerformClick()
+                     Assert.Equal("b" & vbLf & "a" & vbLf & "c", box.Text)
+                     ' The first line has nothing above it: nothing moves.
+                     box.Select(0, 0)
+                     main.ITEM_MoveLineUp.PerformClick()
+                     Assert.Equal("b" & vbLf & "a" & vbLf & "c", box.Text)
+                 End Sub)
+    End Sub
+End Class
