@@ -298,7 +298,7 @@ Partial Public Class FrmMain
     Private Sub UseWriterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_SourceCodeEditor.Click
         Try
             ' Mini SC Edit.exe is expected in the same folder as this executable.
-            Process.Start(Application.StartupPath & "\Mini SC Edit.exe")
+            Process.Start(IO.Path.Combine(Application.StartupPath, "Mini SC Edit.exe"))
         Catch ex As Exception
             ' A message shows only when the English or Arabic item is checked. If neither is
             ' checked, the failure passes silently.
