@@ -7,18 +7,16 @@ Public Class DialogTests
 
     ''' <summary>Starts RichEdit at its main window, runs the body with it and the document of its tab, and closes it.</summary>
     Private Shared Sub WithMain(ByVal body As Action(Of RichEdit.FrmMain, RichTextBox))
-        Ui.Run(Sub()
-                   Try
-                       failure = Nothing
-                       Dim main = DirectCast(Ui.Start(NoWelcome), RichEdit.FrmMain)
-                       body(main, Ui.Editor(main))
-                       If failure IsNot Nothing Then Throw failure
-                   Finally
-                       Ui.Close()
-                       shown.ForEach(Sub(f) f.Dispose())
-                       shown.Clear()
-                   End Try
-               End Sub)
+        Ui.WithMain(NoWelcome, Sub(main)
+                                   Try
+                                       failure = Nothing
+                                       body(main, Ui.Editor(main))
+                                       If failure IsNot Nothing Then Throw failure
+                                   Finally
+                                       shown.ForEach(Sub(f) f.Dispose())
+                                       shown.Clear()
+                                   End Try
+                               End Sub)
     End Sub
 
     ''' <summary>Acts on the next form of type T once it shows (as a user would on a modal dialog); call BEFORE the action that opens it.</summary>
@@ -225,41 +223,74 @@ Public Class DialogTests
                      Assert.Equal("clip" & vbLf & "clip", doc.Text.Replace(vbCr, ""))
                  End Sub)
     End Sub
-    ''' <summary>Answers the next modal message box with the button, keeping its message in the list; call BEFORE the action.</summary>
-    Private Shared Sub Reply(ByVal button As String, ByVal messages As List(Of String))
+    ''' <summary>Answers the next modal message box (each one, if kept on, until the timer is stopped) with the button, keeping its message in the list; call BEFORE the action.</summary>
+    Private Shared Function Reply(ByVal button As String, ByVal messages As List(Of String), Optional ByVal keep As Boolean = False) As Windows.Forms.Timer
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+        Dim last As Form = Nothing
         AddHandler timer.Tick, Sub()
                                    Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.GetType().Name = "MessageBoxForm")
-                                   If box Is Nothing Then Return
-                                   timer.Stop()
+                                   If box Is Nothing OrElse box Is last Then Return
+                                   last = box
+                                   If Not keep Then timer.Stop()
                                    messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
                                    box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
                                End Sub
         timer.Start()
-    End Sub
+        Return timer
+    End Function
 
-    ''' <summary>Mono's RichTextBox.Find returns the match without selecting it, so Find Next, Replace and Replace All (which loops on the selection) are not reached here.</summary>
+    ''' <summary>
+    ''' Mono's RichTextBox.Find returns the match's index but never selects it, so Find Next shows only found or not found
+    ''' (the caret stays), Replace replaces a match the user selected, and Replace All is not run: it would insert for ever at the caret.
+    ''' </summary>
     <Fact>
-    Public Sub TextFinderReportsATextNotFoundKeepsItsOptionsAndFadesWhileInactive()
+    Public Sub TextFinderFindsWithItsOptionsReplacesTheSelectedMatchKeepsItsOptionsAndFadesWhileInactive()
         WithMain(Sub(main, doc)
                      File.Delete(Ui.Setting("Settings.ini"))
                      doc.Text = "Cat cat catalog cat"
                      doc.Select(0, 0)
                      main.ITEM_Find.PerformClick()
                      Dim f = RichEdit.My.MyProject.Forms.FrmTextFinder
-                     f.CB_MatchCase.Checked = True
-                     f.CB_MatchWord.Checked = True
-                     f.RB_Up.Checked = True
-                     f.cmbFind1.Text = "dog"
                      Dim messages As New List(Of String)
-                     Reply("OK", messages)
-                     f.BTN_FindNext.PerformClick()
+                     Dim answering = Reply("OK", messages, True)
+                     Dim found = Function(text As String, matchCase As Boolean, word As Boolean, up As Boolean) As Boolean
+                                     f.CB_MatchCase.Checked = matchCase
+                                     f.CB_MatchWord.Checked = word
+                                     f.RB_Up.Checked = up
+                                     f.RB_Down.Checked = Not up
+                                     f.cmbFind1.Text = text
+                                     Dim before = messages.Count
+                                     f.BTN_FindNext.PerformClick()
+                                     Return messages.Count = before
+                                 End Function
+                     Assert.False(found("dog", True, True, True))
                      Assert.Equal({"No More Occurences of: 'dog'"}, messages)
                      Assert.Equal("dog", f.cmbFind1.Items(0))
                      Dim ini = File.ReadAllText(Ui.Setting("Settings.ini"))
                      Assert.Contains("MatchCase=True", ini)
                      Assert.Contains("MatchWord=True", ini)
                      Assert.Contains("Up=True", ini)
+                     ' Each text differs from the earlier ones but in case: the box would take a listed one's case.
+                     Assert.True(found("Cat", True, True, False))
+                     Assert.False(found("CATA", True, False, False))
+                     Assert.True(found("cAtAl", False, False, False))
+                     Assert.False(found("catalo", False, True, False))
+                     Assert.False(found("at", False, False, True))
+                     doc.Select(doc.TextLength, 0)
+                     Assert.True(found("catalog", True, True, True))
+                     ' Replace: a selection that is not the text (Match Case) is left; the selected match is replaced.
+                     doc.Select(0, 3)
+                     main.ITEM_Replace.PerformClick()
+                     f.cmbFind2.Text = "cat"
+                     f.cmbReplace.Text = "dog"
+                     f.RB_Down.Checked = True
+                     f.BTN_Replace.PerformClick()
+                     Assert.Equal("Cat cat catalog cat", doc.Text)
+                     doc.Select(4, 3)
+                     f.BTN_Replace.PerformClick()
+                     Assert.Equal("Cat dog catalog cat", doc.Text)
+                     answering.Stop()
+                     Assert.Equal(4, messages.Count)
                      f.CB_EnableTrans.Checked = True
                      f.TrackBar1.Value = 40
                      f.GetType().GetMethod("OnDeactivate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
@@ -409,6 +440,55 @@ Public Class DialogTests
                      Assert.Contains("{\rtf1 1}", File.ReadAllText(one))
                      Assert.Contains("second change", File.ReadAllText(two))
                  End Sub)
+    End Sub
+
+    ''' <summary>No ends the program (End) without saving: the test runs it in a test runner of its own, which End stops before its summary.</summary>
+    <Fact>
+    Public Sub SaveOnCloseNoEndsTheProgramWithoutSaving()
+        Dim target = Environment.GetEnvironmentVariable("RE12_NO")
+        If target IsNot Nothing Then
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Console.WriteLine("Program ended")
+            Ui.WithMain(NoWelcome & "OneInstance=1" & vbCrLf, Sub(main)
+                                                                 main.NewTab(target, True, False)
+                                                                 Ui.Editor(main).Text = "change"
+                                                                 Dialogs.Answer("No")
+                                                                 main.GetType().GetMethod("OnFormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {New FormClosingEventArgs(CloseReason.UserClosing, False)})
+                                                             End Sub)
+            Assert.True(False, "No did not end the program")
+        End If
+        target = Path.Combine(TempDir(), "one.rtf")
+        File.WriteAllText(target, "{\rtf1 1}")
+        Dim info As New ProcessStartInfo("mono", "xunit.console.exe RichEdit.Tests.dll -noappdomain -noshadow -method RichEdit.Tests.DialogTests.SaveOnCloseNoEndsTheProgramWithoutSaving") With {.WorkingDirectory = Application.StartupPath, .UseShellExecute = False, .RedirectStandardOutput = True}
+        info.EnvironmentVariables("RE12_NO") = target
+        ' Mono can take long to shut down after End: the runner is stopped once the program has ended.
+        Dim output As New Text.StringBuilder, ended As New Threading.ManualResetEvent(False)
+        Using runner As New Process With {.StartInfo = info}
+            AddHandler runner.OutputDataReceived, Sub(s, e)
+                                                      output.AppendLine(e.Data)
+                                                      If e.Data Is Nothing OrElse e.Data = "Program ended" Then ended.Set()
+                                                  End Sub
+            runner.Start()
+            runner.BeginOutputReadLine()
+            ended.WaitOne(120000)
+            If Not runner.HasExited Then runner.Kill()
+        End Using
+        Assert.Contains("Program ended", output.ToString())
+        Assert.DoesNotContain("Finished:", output.ToString())
+        Assert.Equal("{\rtf1 1}", File.ReadAllText(target))
+    End Sub
+
+    <Fact>
+    Public Sub WelcomeClosedByTheUserKeepsItsDontShowChoice()
+        Ui.Run(Sub()
+                   Try
+                       Dim welcome = Assert.IsType(Of RichEdit.FrmWelcome)(Ui.Start())
+                       welcome.CB_DontShow.Checked = True
+                       welcome.Close()
+                       Assert.Contains("ShowWelcome=True", File.ReadAllText(Ui.Setting("program.ini")))
+                   Finally
+                       Ui.Close()
+                   End Try
+               End Sub)
     End Sub
 
     <Fact>
