@@ -45,6 +45,15 @@ Public Class FrmTextFinder
     End Sub
 #End Region
 #Region "UID 544 - 623"
+    ''' <summary>
+    ''' RichTextBox.Find, selecting the match it returns as the callers expect: Mono's Find returns the
+    ''' match without selecting it.
+    ''' </summary>
+    Private Shared Function FindAndSelect(ByVal box As RichTextBox, ByVal text As String, ByVal start As Integer, ByVal [end] As Integer, ByVal options As RichTextBoxFinds) As Integer
+        Dim found As Integer = box.Find(text, start, [end], options)
+        If found <> -1 Then box.Select(found, text.Length)
+        Return found
+    End Function
     Private Sub btnFind1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_FindNext.Click
         Try
             Dim StartPosition As Long
@@ -76,7 +85,7 @@ Public Class FrmTextFinder
                 End If
                 ' Find selects the match it returns. That selection is the start point of the next
                 ' click and is what Replace compares against.
-                If CType(FrmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Find(cmbFind1.Text, StartPosition, StartEnd, Options) = -1 Then
+                If FindAndSelect(CType(FrmMain.TabControl1.SelectedTab.Controls(0), RichTextBox), cmbFind1.Text, StartPosition, StartEnd, Options) = -1 Then
                     Me.Focus()
                     If FrmMain.EnglishdefaultToolStripMenuItem.Checked = True Then
                         MsgBox("No More Occurences of: '" & cmbFind1.Text & "'", MsgBoxStyle.Information)
@@ -131,7 +140,7 @@ Public Class FrmTextFinder
                     StartEnd = CType(FrmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).TextLength
                     CType(FrmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Focus()
                 End If
-                If CType(FrmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).Find(cmbFind2.Text, StartPosition, StartEnd, Options) = -1 Then
+                If FindAndSelect(CType(FrmMain.TabControl1.SelectedTab.Controls(0), RichTextBox), cmbFind2.Text, StartPosition, StartEnd, Options) = -1 Then
                     Me.Focus()
                     If FrmMain.EnglishdefaultToolStripMenuItem.Checked = True Then
                         MsgBox("No More Occurences of: '" & cmbFind2.Text & "'", MsgBoxStyle.Information)
@@ -229,7 +238,7 @@ Public Class FrmTextFinder
                 ' Setting SelectedText leaves the caret after the inserted text, so each Find
                 ' starts past the last replacement. Text.Length is read again each pass because
                 ' replacements change it.
-                While TB.Find(cmbFind2.Text, TB.SelectionStart, TB.Text.Length, MyOptions) <> -1
+                While FindAndSelect(TB, cmbFind2.Text, TB.SelectionStart, TB.Text.Length, MyOptions) <> -1
                     ' Lets the window process its messages during a long run of replacements.
                     Application.DoEvents()
                     TB.SelectedText = cmbReplace.Text

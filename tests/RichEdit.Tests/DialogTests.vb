@@ -239,12 +239,8 @@ Public Class DialogTests
         Return timer
     End Function
 
-    ''' <summary>
-    ''' Mono's RichTextBox.Find returns the match's index but never selects it, so Find Next shows only found or not found
-    ''' (the caret stays), Replace replaces a match the user selected, and Replace All is not run: it would insert for ever at the caret.
-    ''' </summary>
     <Fact>
-    Public Sub TextFinderFindsWithItsOptionsReplacesTheSelectedMatchKeepsItsOptionsAndFadesWhileInactive()
+    Public Sub TextFinderFindsWithItsOptionsReplacesKeepsItsOptionsAndFadesWhileInactive()
         WithMain(Sub(main, doc)
                      File.Delete(Ui.Setting("Settings.ini"))
                      doc.Text = "Cat cat catalog cat"
@@ -253,44 +249,48 @@ Public Class DialogTests
                      Dim f = RichEdit.My.MyProject.Forms.FrmTextFinder
                      Dim messages As New List(Of String)
                      Dim answering = Reply("OK", messages, True)
-                     Dim found = Function(text As String, matchCase As Boolean, word As Boolean, up As Boolean) As Boolean
-                                     f.CB_MatchCase.Checked = matchCase
-                                     f.CB_MatchWord.Checked = word
-                                     f.RB_Up.Checked = up
-                                     f.RB_Down.Checked = Not up
-                                     f.cmbFind1.Text = text
-                                     Dim before = messages.Count
-                                     f.BTN_FindNext.PerformClick()
-                                     Return messages.Count = before
-                                 End Function
-                     Assert.False(found("dog", True, True, True))
+                     ' Where Find Next selects the match, or -1 when it says there is none.
+                     Dim find = Function(text As String, matchCase As Boolean, word As Boolean, up As Boolean) As Integer
+                                    f.CB_MatchCase.Checked = matchCase
+                                    f.CB_MatchWord.Checked = word
+                                    f.RB_Up.Checked = up
+                                    f.RB_Down.Checked = Not up
+                                    f.cmbFind1.Text = text
+                                    Dim before = messages.Count
+                                    f.BTN_FindNext.PerformClick()
+                                    Return If(messages.Count = before, doc.SelectionStart, -1)
+                                End Function
+                     Assert.Equal(-1, find("dog", True, True, True))
                      Assert.Equal({"No More Occurences of: 'dog'"}, messages)
                      Assert.Equal("dog", f.cmbFind1.Items(0))
                      Dim ini = File.ReadAllText(Ui.Setting("Settings.ini"))
                      Assert.Contains("MatchCase=True", ini)
                      Assert.Contains("MatchWord=True", ini)
                      Assert.Contains("Up=True", ini)
-                     ' Each text differs from the earlier ones but in case: the box would take a listed one's case.
-                     Assert.True(found("Cat", True, True, False))
-                     Assert.False(found("CATA", True, False, False))
-                     Assert.True(found("cAtAl", False, False, False))
-                     Assert.False(found("catalo", False, True, False))
-                     Assert.False(found("at", False, False, True))
-                     doc.Select(doc.TextLength, 0)
-                     Assert.True(found("catalog", True, True, True))
-                     ' Replace: a selection that is not the text (Match Case) is left; the selected match is replaced.
-                     doc.Select(0, 3)
+                     doc.Select(0, 0)
+                     Assert.Equal(4, find("cat", True, True, False))
+                     Assert.Equal(16, find("cat", True, True, False))
+                     Assert.Equal(-1, find("cat", True, True, False))
+                     Assert.Equal(8, find("catalog", False, True, True))
+                     Assert.Equal(7, doc.SelectionLength)
+                     ' Replace: a selection that is not the text (Match Case) only finds the next match; a match is replaced and the next one found.
                      main.ITEM_Replace.PerformClick()
                      f.cmbFind2.Text = "cat"
                      f.cmbReplace.Text = "dog"
+                     f.CB_MatchCase.Checked = True
                      f.RB_Down.Checked = True
+                     doc.Select(0, 3)
                      f.BTN_Replace.PerformClick()
                      Assert.Equal("Cat cat catalog cat", doc.Text)
-                     doc.Select(4, 3)
+                     Assert.Equal(4, doc.SelectionStart)
                      f.BTN_Replace.PerformClick()
                      Assert.Equal("Cat dog catalog cat", doc.Text)
+                     Assert.Equal(16, doc.SelectionStart)
+                     f.CB_MatchWord.Checked = False
+                     f.BTN_ReplaceAll.PerformClick()
+                     Assert.Equal("Cat dog dogalog dog", doc.Text)
+                     Assert.Equal("2 Replacement(s) Made.", messages.Last())
                      answering.Stop()
-                     Assert.Equal(4, messages.Count)
                      f.CB_EnableTrans.Checked = True
                      f.TrackBar1.Value = 40
                      f.GetType().GetMethod("OnDeactivate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})

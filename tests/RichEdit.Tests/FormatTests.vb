@@ -209,7 +209,7 @@ Public Class FormatTests
                  End Sub)
     End Sub
 
-    ''' <summary>Mono's RichTextBox.Find returns the match without selecting it, so Find Next and Replace go no further than this.</summary>
+    ''' <summary>Find and Replace open the finder on their page with the selected text; its searches are tested with the dialogs.</summary>
     <Fact>
     Public Sub FindAndReplaceOpenTheFinderWithTheSelection()
         WithMain(Sub()
