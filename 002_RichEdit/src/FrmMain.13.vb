@@ -331,8 +331,8 @@ Partial Public Class FrmMain
     Private Sub CurrentFileNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_CurrentFileName.Click
         Try
             If DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Text, String).EndsWith(NoFileNamePath) Then
-                ' TrimEnd removes every trailing "*", not just one.
-                My.Computer.Clipboard.SetText(DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Text, String).TrimEnd(New Char() {"*"c}))
+                ' TrimEnd removes the changed mark, its asterisk and the spaces before it.
+                My.Computer.Clipboard.SetText(DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Text, String).TrimEnd(New Char() {"*"c, " "c}))
             Else
                 My.Computer.Clipboard.SetText(DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Text, String))
             End If
