@@ -254,13 +254,16 @@ Partial Public Class FrmMain
     End Function
     'Swap between pages 
     Private Sub SwapBetweenPages(ByVal tp1 As TabPage, ByVal tp2 As TabPage)
-        ' Both indexes are read before either assignment, since the first assignment moves tp2 and
+        ' Both indexes are read before either move, since the first move shifts the pages and
         ' changes the index IndexOf would return.
         Dim indexTab1 As Integer = TabControl1.TabPages.IndexOf(tp1)
         Dim indexTab2 As Integer = TabControl1.TabPages.IndexOf(tp2)
 
-        TabControl1.TabPages(indexTab1) = tp2
-        TabControl1.TabPages(indexTab2) = tp1
+        ' Each page is taken out and put in at the other's place (Mono's TabPages(i) = page drops a page).
+        TabControl1.TabPages.Remove(tp2)
+        TabControl1.TabPages.Insert(indexTab1, tp2)
+        TabControl1.TabPages.Remove(tp1)
+        TabControl1.TabPages.Insert(indexTab2, tp1)
     End Sub
     'Change TabPage Index or Selected 
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged

@@ -491,14 +491,16 @@ Public Class DocumentTests
                      Raise(strip, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, from.X + 20, from.Y, 0))
                      release.Stop()
                      Assert.NotEqual(0, queried)
-                     ' Over the third tab the two swap places (FrmMain.19.vb:262): Mono's TabPages(i) = page removes the page at i
-                     ' and then misses the other (Mono's TabControl.SetTab), so the swap stops there.
+                     ' Over the third tab the two swap places and the dragged one stays selected.
+                     Dim third = strip.TabPages(2)
                      Dim over = strip.PointToScreen(Center(strip.GetTabRect(2)))
                      Cursor.Position = over
                      Dim e2 As New DragEventArgs(New DataObject(dragged), 0, over.X, over.Y, DragDropEffects.All, DragDropEffects.None)
-                     Dim stop2 = Assert.Throws(Of TargetInvocationException)(Sub() Raise(strip, "OnDragOver", e2))
+                     Raise(strip, "OnDragOver", e2)
                      Assert.Equal(DragDropEffects.Move, e2.Effect)
-                     Assert.IsType(Of ArgumentException)(stop2.InnerException)
+                     Assert.Equal({third, dragged}, {strip.TabPages(1), strip.TabPages(2)})
+                     Assert.Equal(3, strip.TabCount)
+                     Assert.Same(dragged, strip.SelectedTab)
                  End Sub)
     End Sub
 
