@@ -16,38 +16,6 @@ Public Class EditingTests
         f.FastColoredTextBox1.Selection.End = New Place(char2, line2)
     End Sub
 
-    ''' <summary>Runs the action on the next shown form of type T (a modal dialog), once.</summary>
-    Private Shared Sub WhenShown(Of T As Form)(ByVal action As Action(Of T), Optional ByVal name As String = Nothing)
-        Dim tm As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                For Each frm As Form In Application.OpenForms
-                                    If TypeOf frm Is T AndAlso frm.Visible AndAlso (name Is Nothing OrElse frm.Name = name) Then
-                                        tm.Stop()
-                                        action(DirectCast(frm, T))
-                                        Exit For
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
-    End Sub
-
-    ''' <summary>Reads the text of the next message box and answers it with OK (or the button given).</summary>
-    Private Shared Sub ReadMessage(ByVal into As List(Of String), Optional ByVal button As String = "OK")
-        Dim tm As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                For Each frm As Form In Application.OpenForms
-                                    If frm.Modal AndAlso frm.GetType().Name = "MessageBoxForm" Then
-                                        tm.Stop()
-                                        Dim fld = frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                        into.Add(CStr(fld.GetValue(frm)))
-                                        Dialogs.Answer(button)
-                                        Exit For
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
-    End Sub
-
     ''' <summary>The given section of an INI text, header included.</summary>
     Private Shared Function Section(ByVal ini As String, ByVal name As String) As String
         Dim m = Text.RegularExpressions.Regex.Match(ini, "^\[" & Text.RegularExpressions.Regex.Escape(name) & "\][^\[]*", Text.RegularExpressions.RegexOptions.Multiline)
@@ -92,15 +60,14 @@ Public Class EditingTests
                    f.MenuItem29.PerformClick()
                    f.FastColoredTextBox1.GoHome()
                    Dim rows As New List(Of String)
-                   WhenShown(Of FrmBookmarks)(Sub(d)
-                                                  For Each it As ListViewItem In d.ListView1.Items
-                                                      rows.Add(it.SubItems(1).Text & ":" & it.SubItems(2).Text)
-                                                  Next
-                                                  d.CheckBox1.Checked = True
-                                                  d.ListView1.Items(0).Selected = True
-                                                  GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.ListView1, {EventArgs.Empty})
-                                              End Sub)
-                   f.MenuItem172.PerformClick()
+                   WithDialog(Of FrmBookmarks)(AddressOf f.MenuItem172.PerformClick, Sub(d)
+                       For Each it As ListViewItem In d.ListView1.Items
+                           rows.Add(it.SubItems(1).Text & ":" & it.SubItems(2).Text)
+                       Next
+                       d.CheckBox1.Checked = True
+                       d.ListView1.Items(0).Selected = True
+                       GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.ListView1, {EventArgs.Empty})
+                   End Sub)
                    Assert.True(f.Enabled)
                    Assert.Equal({"2:beta"}, rows)
                    Assert.Equal(1, f.FastColoredTextBox1.Selection.Start.iLine)
@@ -192,7 +159,7 @@ Public Class EditingTests
                    ' nothing selected: the Edit menu disables the items and the text stays
                    f.FastColoredTextBox1.GoEnd()
                    f.MenuItem2.PerformSelect()
-                   GetType(MenuItem).GetMethod("OnPopup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.MenuItem2, {EventArgs.Empty})
+                   Popup(f.MenuItem2)
                    Assert.False(f.MenuItem77.Enabled OrElse f.MenuItem78.Enabled)
                    f.MenuItem77.PerformClick()
                    Assert.Equal("HELLO world", Txt(f))
@@ -213,12 +180,9 @@ Public Class EditingTests
                        Assert.Equal("Hi", Txt(f))
                    Next
                    ' text that is no hex number: the error is shown and the text stays
-                   Dim msgs As New List(Of String)
                    f.FastColoredTextBox1.Text = "zz"
                    f.FastColoredTextBox1.SelectAll()
-                   ReadMessage(msgs)
-                   f.MenuItem114.PerformClick()
-                   Assert.StartsWith("Conversion Error", msgs.Single())
+                   Assert.StartsWith("Conversion Error", AnswerMessages(AddressOf f.MenuItem114.PerformClick).Single())
                    Assert.Equal("zz", Txt(f))
                End Sub)
     End Sub
@@ -341,9 +305,9 @@ Public Class EditingTests
                    f.MenuItem30.PerformClick()
                    Assert.Equal({2}, tb.Bookmarks.Select(Function(b) b.LineIndex).ToArray())
                    ' the toolbar's two bookmark buttons
-                   f.ToolBar1.GetType().GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar1, {New ToolBarButtonClickEventArgs(f.ToolBar1.Buttons(13))})
+                   ClickButton(f, 13)
                    Assert.Equal(2, tb.Bookmarks.Count())
-                   f.ToolBar1.GetType().GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar1, {New ToolBarButtonClickEventArgs(f.ToolBar1.Buttons(14))})
+                   ClickButton(f, 14)
                    Assert.Equal(1, tb.Bookmarks.Count())
                End Sub)
     End Sub
@@ -408,33 +372,29 @@ Public Class EditingTests
                    Assert.Equal(1, tb.Selection.Start.iLine)
                    Dim msgs As New List(Of String)
                    find.Controls("tbFind").Text = "purple"
-                   ReadMessage(msgs)
-                   DirectCast(find.Controls("btFindNext"), Button).PerformClick()
+                   AnswerMessages(Sub() DirectCast(find.Controls("btFindNext"), Button).PerformClick(), "OK", msgs)
                    Assert.Contains("purple", msgs.Single())
                    DirectCast(find.Controls("btClose"), Button).PerformClick()
                    f.MenuItem67.PerformClick()
                    Dim rep = Application.OpenForms.OfType(Of Form)().First(Function(x) x.Name = "ReplaceForm")
                    rep.Controls("tbFind").Text = "red"
                    rep.Controls("tbReplace").Text = "pink"
-                   ReadMessage(msgs)
-                   DirectCast(rep.Controls("btReplaceAll"), Button).PerformClick()
+                   AnswerMessages(Sub() DirectCast(rep.Controls("btReplaceAll"), Button).PerformClick(), "OK", msgs)
                    Assert.Equal("pink green" & vbLf & "blue pink", Txt(f))
                    Assert.Contains("2", msgs(1))
                    DirectCast(rep.Controls("btClose"), Button).PerformClick()
                    tb.GoHome()
-                   WhenShown(Of Form)(Sub(d)
-                                          d.Controls("tbLineNumber").Text = "2"
-                                          DirectCast(d.Controls("btOk"), Button).PerformClick()
-                                      End Sub, "GoToForm")
-                   f.MenuItem68.PerformClick()
+                   WithDialog(Of Form)(AddressOf f.MenuItem68.PerformClick, Sub(d)
+                       d.Controls("tbLineNumber").Text = "2"
+                       DirectCast(d.Controls("btOk"), Button).PerformClick()
+                   End Sub, Function(d) d.Name = "GoToForm")
                    Assert.Equal(1, tb.Selection.Start.iLine)
                    ' a line number past the end goes to the last line
                    tb.GoHome()
-                   WhenShown(Of Form)(Sub(d)
-                                          d.Controls("tbLineNumber").Text = "99"
-                                          DirectCast(d.Controls("btOk"), Button).PerformClick()
-                                      End Sub, "GoToForm")
-                   f.MenuItem68.PerformClick()
+                   WithDialog(Of Form)(AddressOf f.MenuItem68.PerformClick, Sub(d)
+                       d.Controls("tbLineNumber").Text = "99"
+                       DirectCast(d.Controls("btOk"), Button).PerformClick()
+                   End Sub, Function(d) d.Name = "GoToForm")
                    Assert.Equal(1, tb.Selection.Start.iLine)
                    f.MenuItem129.PerformClick()
                    Assert.Equal(New Place(0, 0), tb.Selection.Start)
@@ -582,10 +542,7 @@ Public Class EditingTests
         Ui.WithForm(Nothing, Sub(f)
                    f.FastColoredTextBox1.Text = "one two" & vbLf & "three"
                    SelectText(f, 0, 0, 0, 3)
-                   Dim msgs As New List(Of String)
-                   ReadMessage(msgs)
-                   f.MenuItem131.PerformClick()
-                   Dim m As String = msgs.Single().Replace(vbCr, "")
+                   Dim m As String = AnswerMessages(AddressOf f.MenuItem131.PerformClick).Single().Replace(vbCr, "")
                    Assert.Contains("Total Lines: 2" & vbLf & "Total Words : 3" & vbLf & "Total Letters: 13" & vbLf & "Selected Characters: 3 / 13", m)
                End Sub)
     End Sub
@@ -668,10 +625,6 @@ Public Class EditingTests
 
     Private Shared Sub ClickButton(ByVal f As FrmMainForm, ByVal index As Integer)
         GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar1, {New ToolBarButtonClickEventArgs(f.ToolBar1.Buttons(index))})
-    End Sub
-
-    Private Shared Sub Popup(ByVal menu As Menu)
-        menu.GetType().GetMethod("OnPopup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(menu, {EventArgs.Empty})
     End Sub
 
     ''' <summary>Waits for the stand-in opener to log a line and returns the log.</summary>
@@ -805,18 +758,14 @@ Public Class EditingTests
     <Fact>
     Public Sub ExecuteCodeRunsTheSavedFileAndRefusesAnUnsavedOne()
         Ui.Run(Sub()
-                   Dim dir As String = Path.Combine(Path.GetTempPath(), "sce-exec-" & Guid.NewGuid().ToString("N"))
-                   Directory.CreateDirectory(dir)
+                   Dim dir As String = NewFolder()
                    Dim log As String = Path.Combine(dir, "open.log"), file As String = Path.Combine(dir, "run.sh")
                    IO.File.WriteAllText(file, "#!/bin/sh" & vbLf & "echo ran ""$0"" >> ""$STUBS_BIN_LOG""" & vbLf)
                    Process.Start("chmod", "+x """ & file & """").WaitForExit()
                    Environment.SetEnvironmentVariable("STUBS_BIN_LOG", log)
                    Dim f As FrmMainForm = Ui.Start()
                    Try
-                       Dim msgs As New List(Of String)
-                       ReadMessage(msgs)
-                       f.MenuItem71.PerformClick()
-                       Assert.StartsWith("File must be saved", msgs.Single())
+                       Assert.StartsWith("File must be saved", AnswerMessages(AddressOf f.MenuItem71.PerformClick).Single())
                        Dialogs.AnswerFile(file)
                        f.MenuItem23.PerformClick()
                        Assert.Equal(file, f.FaTabStripItem1.Tag)
@@ -862,11 +811,10 @@ Public Class EditingTests
     Public Sub AboutShowsTheVersion()
         Ui.WithForm(Nothing, Sub(f)
                    Dim version As String = Nothing
-                   WhenShown(Of FrmAbout)(Sub(d)
-                                              version = d.Label6.Text
-                                              d.Button1.PerformClick()
-                                          End Sub)
-                   f.MenuItem42.PerformClick()
+                   WithDialog(Of FrmAbout)(AddressOf f.MenuItem42.PerformClick, Sub(d)
+                       version = d.Label6.Text
+                       d.Button1.PerformClick()
+                   End Sub)
                    Assert.StartsWith("Version ", version)
                    Assert.True(f.Enabled)
                End Sub)

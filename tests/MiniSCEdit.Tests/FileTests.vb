@@ -3,12 +3,6 @@ Imports Mini_SC_Edit
 ''' <summary>Mini SC Edit's file jobs (File menu, recent files, clipboard, drop, command line, restored state) on real files.</summary>
 Public Class FileTests
 
-    Private Shared Function NewFolder() As String
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "sce-files-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        Return dir
-    End Function
-
     Private Shared Function NewFile(dir As String, name As String, text As String) As String
         Dim file As String = Path.Combine(dir, name)
         IO.File.WriteAllText(file, text)
@@ -242,17 +236,10 @@ Public Class FileTests
                    Dim seen As String = Nothing
                    Try
                        OpenByMenu(f, file)
-                       Dim t As New Windows.Forms.Timer With {.Interval = 50}
-                       AddHandler t.Tick, Sub()
-                                              Dim preview = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(x) x.Name = "PrintPreview")
-                                              If preview IsNot Nothing AndAlso preview.Visible Then
-                                                  t.Stop()
-                                                  seen = preview.Text & "|" & preview.Controls.Find("page1", True).Length
-                                                  DirectCast(preview.Controls.Find("btClose", True)(0), Button).PerformClick()
-                                              End If
-                                          End Sub
-                       t.Start()
-                       f.MenuItem10.PerformClick()
+                       WithDialog(Of Form)(AddressOf f.MenuItem10.PerformClick, Sub(preview)
+                           seen = preview.Text & "|" & preview.Controls.Find("page1", True).Length
+                           DirectCast(preview.Controls.Find("btClose", True)(0), Button).PerformClick()
+                       End Sub, Function(x) x.Name = "PrintPreview")
                        Assert.Equal("Print preview - paper.txt|1", seen)
                    Finally
                        Ui.Close(f)

@@ -7,32 +7,10 @@ Public Class AppSettsTests
 
     ''' <summary>Opens the settings window from the main window's menu and lets the user work in it; it is closed after if still open.</summary>
     Private Sub InSettings(ByVal main As RichEdit.FrmMain, ByVal action As Action(Of RichEdit.FrmAppSetts))
-        Dim failure As Exception = Nothing
-        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim dialog = Application.OpenForms.OfType(Of RichEdit.FrmAppSetts)().FirstOrDefault(Function(f) f.Visible)
-                                   If dialog Is Nothing Then Return
-                                   timer.Stop()
-                                   Try
-                                       action(dialog)
-                                   Catch ex As Exception
-                                       failure = ex
-                                   End Try
-                                   If dialog.Visible Then dialog.Close()
-                               End Sub
-        timer.Start()
-        main.ITEM_GeneralSettings.PerformClick()
-        timer.Dispose()
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-    End Sub
-
-    ''' <summary>A mouse click on a check box or link label: what the control's own OnClick/OnLinkClicked does.</summary>
-    Private Sub Click(ByVal c As Control)
-        If TypeOf c Is LinkLabel Then
-            GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New LinkLabelLinkClickedEventArgs(DirectCast(c, LinkLabel).Links(0))})
-        Else
-            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-        End If
+        WithDialog(Of RichEdit.FrmAppSetts)(AddressOf main.ITEM_GeneralSettings.PerformClick, Sub(f)
+            action(f)
+            If f.Visible Then f.Close()
+        End Sub)
     End Sub
 
     ''' <summary>A key's value in program.ini under the given section, as the file holds it.</summary>
@@ -137,8 +115,7 @@ Public Class AppSettsTests
 
     <Fact>
     Public Sub DesktopShortcutIsMadeOnceThenReportedAsThere()
-        Dim desktop = Path.Combine(Path.GetTempPath(), "h12desktop" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(desktop)
+        Dim desktop = NewFolder()
         Dim before = Environment.GetEnvironmentVariable("XDG_DESKTOP_DIR")
         Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", desktop)
         Try

@@ -1,65 +1,35 @@
 ''' <summary>Issue 12: each secondary form of RichEdit does its jobs from where the main window opens it.</summary>
 Public Class DialogTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf
-    Private Shared failure As Exception
-    ' Dialogs end hidden, not disposed: they are disposed with the test, not by the finalizer.
-    Private Shared ReadOnly shown As New List(Of Form)
 
     ''' <summary>Starts RichEdit at its main window, runs the body with it and the document of its tab, and closes it.</summary>
     Private Shared Sub WithMain(ByVal body As Action(Of RichEdit.FrmMain, RichTextBox))
         Ui.WithMain(NoWelcome, Sub(main)
+                                   Dialogs.Shown.Clear()
                                    Try
-                                       failure = Nothing
                                        body(main, Ui.Editor(main))
-                                       If failure IsNot Nothing Then Throw failure
                                    Finally
-                                       shown.ForEach(Sub(f) f.Dispose())
-                                       shown.Clear()
+                                       ' Dialogs end hidden, not disposed: they are disposed with the test, not by the finalizer.
+                                       Dialogs.Shown.ForEach(Sub(f) f.Dispose())
                                    End Try
                                End Sub)
     End Sub
-
-    ''' <summary>Acts on the next form of type T once it shows (as a user would on a modal dialog); call BEFORE the action that opens it.</summary>
-    Private Shared Sub OnShown(Of T As Form)(ByVal act As Action(Of T))
-        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim form = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
-                                   If form Is Nothing Then Return
-                                   timer.Stop()
-                                   shown.Add(form)
-                                   Try
-                                       act(form)
-                                   Catch ex As Exception
-                                       failure = ex
-                                       form.Close()
-                                   End Try
-                               End Sub
-        timer.Start()
-    End Sub
-
-    Private Shared Function TempDir() As String
-        Dim dir = Path.Combine(Path.GetTempPath(), "re12_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        Return dir
-    End Function
 
     <Fact>
     Public Sub GoLineMovesTheCaretToTheTypedLineAndIgnoresALineOutOfRange()
         WithMain(Sub(main, doc)
                      doc.Text = "one" & vbLf & "two" & vbLf & "three"
-                     OnShown(Of RichEdit.FrmGoLine)(Sub(f)
-                                                        Ui.Type(f.txtLine, "x3")
-                                                        Assert.Equal("3", f.txtLine.Text)
-                                                        f.BTN_GoTo.PerformClick()
-                                                    End Sub)
-                     main.ITEM_GoTo.PerformClick()
+                     WithDialog(Of RichEdit.FrmGoLine)(AddressOf main.ITEM_GoTo.PerformClick, Sub(f)
+                         Ui.Type(f.txtLine, "x3")
+                         Assert.Equal("3", f.txtLine.Text)
+                         f.BTN_GoTo.PerformClick()
+                     End Sub)
                      Assert.Equal(8, doc.SelectionStart)
                      doc.SelectionStart = 0
-                     OnShown(Of RichEdit.FrmGoLine)(Sub(f)
-                                                        f.txtLine.Text = "9"
-                                                        f.BTN_GoTo.PerformClick()
-                                                    End Sub)
-                     main.ITEM_GoTo.PerformClick()
+                     WithDialog(Of RichEdit.FrmGoLine)(AddressOf main.ITEM_GoTo.PerformClick, Sub(f)
+                         f.txtLine.Text = "9"
+                         f.BTN_GoTo.PerformClick()
+                     End Sub)
                      Assert.Equal(0, doc.SelectionStart)
                  End Sub)
     End Sub
@@ -68,14 +38,13 @@ Public Class DialogTests
     Public Sub MaxLengthIsSetAndANumberTooBigIsRefused()
         WithMain(Sub(main, doc)
                      Dim invalid As Boolean
-                     OnShown(Of RichEdit.FrmMaxL)(Sub(f)
-                                                      f.TextBox1.Text = "3000000000"
-                                                      f.BTN_OK.PerformClick()
-                                                      invalid = f.LBL_Invalid.Visible
-                                                      f.TextBox1.Text = "50"
-                                                      f.BTN_OK.PerformClick()
-                                                  End Sub)
-                     main.ITEM_MaxTextLength.PerformClick()
+                     WithDialog(Of RichEdit.FrmMaxL)(AddressOf main.ITEM_MaxTextLength.PerformClick, Sub(f)
+                         f.TextBox1.Text = "3000000000"
+                         f.BTN_OK.PerformClick()
+                         invalid = f.LBL_Invalid.Visible
+                         f.TextBox1.Text = "50"
+                         f.BTN_OK.PerformClick()
+                     End Sub)
                      Assert.True(invalid)
                      Assert.Equal(50, doc.MaxLength)
                  End Sub)
@@ -85,13 +54,12 @@ Public Class DialogTests
     Public Sub RenameTabRenamesAndABlankTitleCannotBeConfirmed()
         WithMain(Sub(main, doc)
                      Dim blankEnabled As Boolean = True
-                     OnShown(Of RichEdit.FrmRenameTab)(Sub(f)
-                                                           f.TextBox1.Text = "   "
-                                                           blankEnabled = f.BTN_Confirm.Enabled
-                                                           f.TextBox1.Text = "Notes"
-                                                           f.BTN_Confirm.PerformClick()
-                                                       End Sub)
-                     main.CITEM_RenameTab.PerformClick()
+                     WithDialog(Of RichEdit.FrmRenameTab)(AddressOf main.CITEM_RenameTab.PerformClick, Sub(f)
+                         f.TextBox1.Text = "   "
+                         blankEnabled = f.BTN_Confirm.Enabled
+                         f.TextBox1.Text = "Notes"
+                         f.BTN_Confirm.PerformClick()
+                     End Sub)
                      Assert.False(blankEnabled)
                      Assert.Equal("Notes", DirectCast(main.TabControl1.SelectedTab, RichEdit.cTabPage).DocName)
                      Assert.StartsWith("Notes", main.TabControl1.SelectedTab.Text)
@@ -102,12 +70,11 @@ Public Class DialogTests
     Public Sub ConversionPanelShowsTheCodesAndRot13OfTypedText()
         WithMain(Sub(main, doc)
                      Dim shown As String() = Nothing
-                     OnShown(Of RichEdit.FrmConverPanel)(Sub(f)
-                                                             f.TB_ASC.Text = "Ab"
-                                                             shown = {f.TB_DEC.Text, f.TB_HEX.Text, f.TB_BIN.Text, f.TB_OCT.Text, f.TB_ROT13.Text}
-                                                             f.BTN_OK.PerformClick()
-                                                         End Sub)
-                     main.ITEM_ConvPanel.PerformClick()
+                     WithDialog(Of RichEdit.FrmConverPanel)(AddressOf main.ITEM_ConvPanel.PerformClick, Sub(f)
+                         f.TB_ASC.Text = "Ab"
+                         shown = {f.TB_DEC.Text, f.TB_HEX.Text, f.TB_BIN.Text, f.TB_OCT.Text, f.TB_ROT13.Text}
+                         f.BTN_OK.PerformClick()
+                     End Sub)
                      Assert.Equal({"6598", "4162", "10000011100010", "101142", "No"}, shown)
                  End Sub)
     End Sub
@@ -118,21 +85,19 @@ Public Class DialogTests
                      doc.Text = "B"
                      Dim ini = Ui.Setting("RichEditSettings.ini")
                      File.Delete(ini)
-                     OnShown(Of RichEdit.FrmAppendFile)(Sub(f)
-                                                            Assert.False(f.BTN_Append.Enabled)
-                                                            f.RB_AddToBegining.Checked = True
-                                                            f.TB_Text.Text = "A"
-                                                            f.BTN_Append.PerformClick()
-                                                        End Sub)
-                     main.ITEM_AppendFile.PerformClick()
+                     WithDialog(Of RichEdit.FrmAppendFile)(AddressOf main.ITEM_AppendFile.PerformClick, Sub(f)
+                         Assert.False(f.BTN_Append.Enabled)
+                         f.RB_AddToBegining.Checked = True
+                         f.TB_Text.Text = "A"
+                         f.BTN_Append.PerformClick()
+                     End Sub)
                      Assert.Equal("A" & vbLf & vbLf & "B", doc.Text.Replace(vbCr, ""))
-                     OnShown(Of RichEdit.FrmAppendFile)(Sub(f)
-                                                            Assert.True(f.RB_AddToBegining.Checked)
-                                                            f.RB_AddToEnd.Checked = True
-                                                            f.TB_Text.Text = "C"
-                                                            f.BTN_Append.PerformClick()
-                                                        End Sub)
-                     main.ITEM_AppendFile.PerformClick()
+                     WithDialog(Of RichEdit.FrmAppendFile)(AddressOf main.ITEM_AppendFile.PerformClick, Sub(f)
+                         Assert.True(f.RB_AddToBegining.Checked)
+                         f.RB_AddToEnd.Checked = True
+                         f.TB_Text.Text = "C"
+                         f.BTN_Append.PerformClick()
+                     End Sub)
                      Assert.Equal("A" & vbLf & vbLf & "B" & vbLf & vbLf & "C", doc.Text.Replace(vbCr, ""))
                      Assert.Contains("AddToEnd=True", File.ReadAllText(ini))
                  End Sub)
@@ -143,28 +108,26 @@ Public Class DialogTests
         WithMain(Sub(main, doc)
                      doc.Text = "ab"
                      doc.Select(1, 0)
-                     OnShown(Of RichEdit.FrmInsURL)(Sub(f)
-                                                        Assert.False(f.BTN_Insert.Enabled)
-                                                        f.RB_InsertAtCursor.Checked = True
-                                                        f.ComboBox2.SelectedIndex = 0
-                                                        f.TextBox2.Text = "example"
-                                                        f.ComboBox1.Text = ".org"
-                                                        f.CB_CloseAfter.Checked = True
-                                                        f.BTN_Insert.PerformClick()
-                                                    End Sub)
-                     main.ITEM_URL.PerformClick()
+                     WithDialog(Of RichEdit.FrmInsURL)(AddressOf main.ITEM_URL.PerformClick, Sub(f)
+                         Assert.False(f.BTN_Insert.Enabled)
+                         f.RB_InsertAtCursor.Checked = True
+                         f.ComboBox2.SelectedIndex = 0
+                         f.TextBox2.Text = "example"
+                         f.ComboBox1.Text = ".org"
+                         f.CB_CloseAfter.Checked = True
+                         f.BTN_Insert.PerformClick()
+                     End Sub)
                      Dim prefix = RichEdit.My.MyProject.Forms.FrmInsURL.ComboBox2.Items(0).ToString()
                      Assert.Equal("a" & prefix & "example.org" & "b", doc.Text)
-                     OnShown(Of RichEdit.FrmInsURL)(Sub(f)
-                                                        Assert.True(f.RB_InsertAtCursor.Checked)
-                                                        f.RB_AppendExisting.Checked = True
-                                                        f.ComboBox2.SelectedIndex = 0
-                                                        f.TextBox2.Text = "x"
-                                                        f.ComboBox1.Text = ".net"
-                                                        f.CB_CloseAfter.Checked = True
-                                                        f.BTN_Insert.PerformClick()
-                                                    End Sub)
-                     main.ITEM_URL.PerformClick()
+                     WithDialog(Of RichEdit.FrmInsURL)(AddressOf main.ITEM_URL.PerformClick, Sub(f)
+                         Assert.True(f.RB_InsertAtCursor.Checked)
+                         f.RB_AppendExisting.Checked = True
+                         f.ComboBox2.SelectedIndex = 0
+                         f.TextBox2.Text = "x"
+                         f.ComboBox1.Text = ".net"
+                         f.CB_CloseAfter.Checked = True
+                         f.BTN_Insert.PerformClick()
+                     End Sub)
                      Assert.EndsWith("b<a href=" & prefix & "x.net", doc.Text)
                      Assert.Contains("Append To Existing=True", File.ReadAllText(Ui.Setting("Settings/RichEdit2.ini")))
                  End Sub)
@@ -176,24 +139,22 @@ Public Class DialogTests
                      doc.Text = "ab"
                      doc.Select(1, 0)
                      Dim chosen As String = Nothing
-                     OnShown(Of RichEdit.FrmTimeDate)(Sub(f)
-                                                          Assert.False(f.BTN_Insert.Enabled)
-                                                          f.RB_InsertAtCursor.Checked = True
-                                                          f.CB_CloseAfter.Checked = True
-                                                          f.lstFormats.SelectedIndex = 0
-                                                          chosen = f.lstFormats.SelectedItem.ToString()
-                                                          f.BTN_Insert.PerformClick()
-                                                      End Sub)
-                     main.TBAR_DateTime.PerformClick()
+                     WithDialog(Of RichEdit.FrmTimeDate)(AddressOf main.TBAR_DateTime.PerformClick, Sub(f)
+                         Assert.False(f.BTN_Insert.Enabled)
+                         f.RB_InsertAtCursor.Checked = True
+                         f.CB_CloseAfter.Checked = True
+                         f.lstFormats.SelectedIndex = 0
+                         chosen = f.lstFormats.SelectedItem.ToString()
+                         f.BTN_Insert.PerformClick()
+                     End Sub)
                      Assert.Equal("a" & chosen & "b", doc.Text)
-                     OnShown(Of RichEdit.FrmTimeDate)(Sub(f)
-                                                          f.RB_Append.Checked = True
-                                                          f.CB_CloseAfter.Checked = True
-                                                          f.lstFormats.SelectedIndex = 1
-                                                          chosen = f.lstFormats.SelectedItem.ToString()
-                                                          f.BTN_Insert.PerformClick()
-                                                      End Sub)
-                     main.TBAR_DateTime.PerformClick()
+                     WithDialog(Of RichEdit.FrmTimeDate)(AddressOf main.TBAR_DateTime.PerformClick, Sub(f)
+                         f.RB_Append.Checked = True
+                         f.CB_CloseAfter.Checked = True
+                         f.lstFormats.SelectedIndex = 1
+                         chosen = f.lstFormats.SelectedItem.ToString()
+                         f.BTN_Insert.PerformClick()
+                     End Sub)
                      Assert.EndsWith(chosen, doc.Text)
                  End Sub)
     End Sub
@@ -209,35 +170,19 @@ Public Class DialogTests
                      main.CITEM_CopyTo1.PerformClick()
                      doc.Text = ""
                      Dim emptyEnabled As Boolean = True
-                     OnShown(Of RichEdit.FrmShowClips)(Sub(f)
-                                                           emptyEnabled = f.BTN_Paste2.Enabled
-                                                           f.CB_CloseAfter.Checked = False
-                                                           f.CB_NewLine.Checked = True
-                                                           f.BTN_Paste1.PerformClick()
-                                                           f.CB_CloseAfter.Checked = True
-                                                           f.CB_NewLine.Checked = False
-                                                           f.BTN_Paste1.PerformClick()
-                                                       End Sub)
-                     main.ITEM_ViewAll.PerformClick()
+                     WithDialog(Of RichEdit.FrmShowClips)(AddressOf main.ITEM_ViewAll.PerformClick, Sub(f)
+                         emptyEnabled = f.BTN_Paste2.Enabled
+                         f.CB_CloseAfter.Checked = False
+                         f.CB_NewLine.Checked = True
+                         f.BTN_Paste1.PerformClick()
+                         f.CB_CloseAfter.Checked = True
+                         f.CB_NewLine.Checked = False
+                         f.BTN_Paste1.PerformClick()
+                     End Sub)
                      Assert.False(emptyEnabled)
                      Assert.Equal("clip" & vbLf & "clip", doc.Text.Replace(vbCr, ""))
                  End Sub)
     End Sub
-    ''' <summary>Answers the next modal message box (each one, if kept on, until the timer is stopped) with the button, keeping its message in the list; call BEFORE the action.</summary>
-    Private Shared Function Reply(ByVal button As String, ByVal messages As List(Of String), Optional ByVal keep As Boolean = False) As Windows.Forms.Timer
-        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
-        Dim last As Form = Nothing
-        AddHandler timer.Tick, Sub()
-                                   Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.GetType().Name = "MessageBoxForm")
-                                   If box Is Nothing OrElse box Is last Then Return
-                                   last = box
-                                   If Not keep Then timer.Stop()
-                                   messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
-                                   box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
-                               End Sub
-        timer.Start()
-        Return timer
-    End Function
 
     <Fact>
     Public Sub TextFinderFindsWithItsOptionsReplacesKeepsItsOptionsAndFadesWhileInactive()
@@ -248,7 +193,6 @@ Public Class DialogTests
                      main.ITEM_Find.PerformClick()
                      Dim f = RichEdit.My.MyProject.Forms.FrmTextFinder
                      Dim messages As New List(Of String)
-                     Dim answering = Reply("OK", messages, True)
                      ' Where Find Next selects the match, or -1 when it says there is none.
                      Dim find = Function(text As String, matchCase As Boolean, word As Boolean, up As Boolean) As Integer
                                     f.CB_MatchCase.Checked = matchCase
@@ -257,7 +201,7 @@ Public Class DialogTests
                                     f.RB_Down.Checked = Not up
                                     f.cmbFind1.Text = text
                                     Dim before = messages.Count
-                                    f.BTN_FindNext.PerformClick()
+                                    AnswerMessages(AddressOf f.BTN_FindNext.PerformClick, "OK", messages)
                                     Return If(messages.Count = before, doc.SelectionStart, -1)
                                 End Function
                      Assert.Equal(-1, find("dog", True, True, True))
@@ -280,17 +224,16 @@ Public Class DialogTests
                      f.CB_MatchCase.Checked = True
                      f.RB_Down.Checked = True
                      doc.Select(0, 3)
-                     f.BTN_Replace.PerformClick()
+                     AnswerMessages(AddressOf f.BTN_Replace.PerformClick, "OK", messages)
                      Assert.Equal("Cat cat catalog cat", doc.Text)
                      Assert.Equal(4, doc.SelectionStart)
-                     f.BTN_Replace.PerformClick()
+                     AnswerMessages(AddressOf f.BTN_Replace.PerformClick, "OK", messages)
                      Assert.Equal("Cat dog catalog cat", doc.Text)
                      Assert.Equal(16, doc.SelectionStart)
                      f.CB_MatchWord.Checked = False
-                     f.BTN_ReplaceAll.PerformClick()
+                     AnswerMessages(AddressOf f.BTN_ReplaceAll.PerformClick, "OK", messages)
                      Assert.Equal("Cat dog dogalog dog", doc.Text)
                      Assert.Equal("2 Replacement(s) Made.", messages.Last())
-                     answering.Stop()
                      f.CB_EnableTrans.Checked = True
                      f.TrackBar1.Value = 40
                      f.GetType().GetMethod("OnDeactivate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
@@ -302,29 +245,25 @@ Public Class DialogTests
     <Fact>
     Public Sub FindInFilesSearchesAFolderTreeReplacesInTheFoundFilesAndReportsAMissingFolder()
         WithMain(Sub(main, doc)
-                     Dim dir = TempDir()
+                     Dim dir = NewFolder()
                      Directory.CreateDirectory(Path.Combine(dir, "sub"))
                      File.WriteAllText(Path.Combine(dir, "a.txt"), "hello world")
                      File.WriteAllText(Path.Combine(dir, "sub", "b.txt"), "say hello")
                      File.WriteAllText(Path.Combine(dir, "c.txt"), "bye")
                      Dim messages As New List(Of String)
                      Dim listed As String() = Nothing
-                     OnShown(Of RichEdit.FrmFindinFiles)(Sub(f)
-                                                             f.cmbDir.Text = Path.Combine(dir, "none")
-                                                             f.ComboBox1.Text = "*.txt"
-                                                             f.ComboBox2.Text = "hello"
-                                                             Reply("OK", messages)
-                                                             f.BTN_FndNext.PerformClick()
-                                                             f.cmbDir.Text = dir
-                                                             Reply("OK", messages)
-                                                             f.BTN_FndNext.PerformClick()
-                                                             f.ComboBox3.Text = "hi"
-                                                             Reply("OK", messages)
-                                                             f.BTN_Replace.PerformClick()
-                                                             listed = f.lstFilePaths.Items.Cast(Of String)().ToArray()
-                                                             f.BTN_Close.PerformClick()
-                                                         End Sub)
-                     main.ITEM_FindInFiles.PerformClick()
+                     WithDialog(Of RichEdit.FrmFindinFiles)(AddressOf main.ITEM_FindInFiles.PerformClick, Sub(f)
+                         f.cmbDir.Text = Path.Combine(dir, "none")
+                         f.ComboBox1.Text = "*.txt"
+                         f.ComboBox2.Text = "hello"
+                         AnswerMessages(AddressOf f.BTN_FndNext.PerformClick, "OK", messages)
+                         f.cmbDir.Text = dir
+                         AnswerMessages(AddressOf f.BTN_FndNext.PerformClick, "OK", messages)
+                         f.ComboBox3.Text = "hi"
+                         AnswerMessages(AddressOf f.BTN_Replace.PerformClick, "OK", messages)
+                         listed = f.lstFilePaths.Items.Cast(Of String)().ToArray()
+                         f.BTN_Close.PerformClick()
+                     End Sub)
                      Assert.Equal(3, messages.Count)
                      Assert.Contains("none", messages(0))
                      Assert.Equal({"Found in 2 files!", "Replaced in 2 files!"}, messages.Skip(1))
@@ -339,11 +278,10 @@ Public Class DialogTests
         WithMain(Sub(main, doc)
                      doc.Text = "ab"
                      doc.Select(1, 0)
-                     OnShown(Of RichEdit.FrmSpecialChars)(Sub(f)
-                                                              f.CB_CloseAfter.Checked = True
-                                                              f.FLP_Chars.Controls.Cast(Of Button)().First(Function(b) b.Text = ChrW(&H20AC)).PerformClick()
-                                                          End Sub)
-                     main.ITEM_SpecialChar.PerformClick()
+                     WithDialog(Of RichEdit.FrmSpecialChars)(AddressOf main.ITEM_SpecialChar.PerformClick, Sub(f)
+                         f.CB_CloseAfter.Checked = True
+                         f.FLP_Chars.Controls.Cast(Of Button)().First(Function(b) b.Text = ChrW(&H20AC)).PerformClick()
+                     End Sub)
                      Assert.Equal("a" & ChrW(&H20AC) & "b", doc.Text)
                  End Sub)
     End Sub
@@ -351,25 +289,23 @@ Public Class DialogTests
     <Fact>
     Public Sub MergeFilesAppendsTheListedFilesAndReportsAMissingOne()
         WithMain(Sub(main, doc)
-                     Dim dir = TempDir()
+                     Dim dir = NewFolder()
                      File.WriteAllText(Path.Combine(dir, "1.txt"), "one")
                      File.WriteAllText(Path.Combine(dir, "2.txt"), "two")
                      doc.Text = "start"
                      Dim messages As New List(Of String)
                      ' The files as the Add button's file dialog lists them; Remove with nothing selected updates Merge.
-                     OnShown(Of RichEdit.FrmMergeFile)(Sub(f)
-                                                           f.LB_Files.Items.Add(Path.Combine(dir, "missing.txt"))
-                                                           f.BTN_Remove.PerformClick()
-                                                           Reply("OK", messages)
-                                                           f.BTN_Merge.PerformClick()
-                                                           f.LB_Files.SelectedIndex = 0
-                                                           f.BTN_Remove.PerformClick()
-                                                           f.LB_Files.Items.AddRange({Path.Combine(dir, "1.txt"), Path.Combine(dir, "2.txt")})
-                                                           f.LB_Files.SelectedIndex = -1
-                                                           f.BTN_Remove.PerformClick()
-                                                           f.BTN_Merge.PerformClick()
-                                                       End Sub)
-                     main.ITEM_MergeFiles.PerformClick()
+                     WithDialog(Of RichEdit.FrmMergeFile)(AddressOf main.ITEM_MergeFiles.PerformClick, Sub(f)
+                         f.LB_Files.Items.Add(Path.Combine(dir, "missing.txt"))
+                         f.BTN_Remove.PerformClick()
+                         AnswerMessages(AddressOf f.BTN_Merge.PerformClick, "OK", messages)
+                         f.LB_Files.SelectedIndex = 0
+                         f.BTN_Remove.PerformClick()
+                         f.LB_Files.Items.AddRange({Path.Combine(dir, "1.txt"), Path.Combine(dir, "2.txt")})
+                         f.LB_Files.SelectedIndex = -1
+                         f.BTN_Remove.PerformClick()
+                         f.BTN_Merge.PerformClick()
+                     End Sub)
                      Assert.Single(messages)
                      Assert.Contains("missing.txt", messages(0))
                      Assert.Equal("start" & vbLf & "one" & vbLf & "two", doc.Text.Replace(vbCr, ""))
@@ -379,7 +315,7 @@ Public Class DialogTests
     <Fact>
     Public Sub WindowListSwitchesSavesClosesAndRefreshes()
         WithMain(Sub(main, doc)
-                     Dim dir = TempDir()
+                     Dim dir = NewFolder()
                      Dim saved = Path.Combine(dir, "saved.rtf")
                      File.WriteAllText(saved, "{\rtf1 old}")
                      main.NewTab(saved, True, False)
@@ -410,7 +346,7 @@ Public Class DialogTests
     <Fact>
     Public Sub SaveOnCloseSavesTheCheckedDocumentsOnYesAndCancelKeepsTheWindow()
         WithMain(Sub(main, doc)
-                     Dim dir = TempDir()
+                     Dim dir = NewFolder()
                      Dim one = Path.Combine(dir, "one.rtf"), two = Path.Combine(dir, "two.rtf")
                      File.WriteAllText(one, "{\rtf1 1}")
                      File.WriteAllText(two, "{\rtf1 2}")
@@ -420,20 +356,18 @@ Public Class DialogTests
                      Ui.Editor(main).Text = "second change"
                      Dim closing = main.GetType().GetMethod("OnFormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                      Dim e As New FormClosingEventArgs(CloseReason.UserClosing, False)
-                     OnShown(Of RichEdit.FrmSaveOnClose)(Sub(f) f.BTN_Cancel.PerformClick())
-                     closing.Invoke(main, {e})
+                     WithDialog(Of RichEdit.FrmSaveOnClose)(Sub() closing.Invoke(main, {e}), Sub(f) f.BTN_Cancel.PerformClick())
                      Assert.True(e.Cancel)
                      e = New FormClosingEventArgs(CloseReason.UserClosing, False)
                      Dim yesWithNone As Boolean = True
                      Dim listed = 0
-                     OnShown(Of RichEdit.FrmSaveOnClose)(Sub(f)
-                                                             listed = f.lst.Items.Count
-                                                             f.lst.Items.Cast(Of ListViewItem)().ToList().ForEach(Sub(i) i.Checked = False)
-                                                             yesWithNone = f.BTN_Yes.Enabled
-                                                             f.lst.Items(1).Checked = True
-                                                             f.BTN_Yes.PerformClick()
-                                                         End Sub)
-                     closing.Invoke(main, {e})
+                     WithDialog(Of RichEdit.FrmSaveOnClose)(Sub() closing.Invoke(main, {e}), Sub(f)
+                         listed = f.lst.Items.Count
+                         f.lst.Items.Cast(Of ListViewItem)().ToList().ForEach(Sub(i) i.Checked = False)
+                         yesWithNone = f.BTN_Yes.Enabled
+                         f.lst.Items(1).Checked = True
+                         f.BTN_Yes.PerformClick()
+                     End Sub)
                      Assert.Equal(2, listed)
                      Assert.False(yesWithNone)
                      Assert.False(e.Cancel)
@@ -456,7 +390,7 @@ Public Class DialogTests
                                                              End Sub)
             Assert.True(False, "No did not end the program")
         End If
-        target = Path.Combine(TempDir(), "one.rtf")
+        target = Path.Combine(NewFolder(), "one.rtf")
         File.WriteAllText(target, "{\rtf1 1}")
         Dim info As New ProcessStartInfo("mono", "xunit.console.exe RichEdit.Tests.dll -noappdomain -noshadow -method RichEdit.Tests.DialogTests.SaveOnCloseNoEndsTheProgramWithoutSaving") With {.WorkingDirectory = Application.StartupPath, .UseShellExecute = False, .RedirectStandardOutput = True}
         info.EnvironmentVariables("RE12_NO") = target
@@ -495,18 +429,16 @@ Public Class DialogTests
     Public Sub ThanksAndAboutShowTheirListsAndClose()
         WithMain(Sub(main, doc)
                      Dim credits = 0
-                     OnShown(Of RichEdit.FrmThanks)(Sub(f)
-                                                        credits = f.ListView1.Items.Count
-                                                        f.BTN_OK.PerformClick()
-                                                    End Sub)
-                     main.ITEM_Thanks.PerformClick()
+                     WithDialog(Of RichEdit.FrmThanks)(AddressOf main.ITEM_Thanks.PerformClick, Sub(f)
+                         credits = f.ListView1.Items.Count
+                         f.BTN_OK.PerformClick()
+                     End Sub)
                      Assert.Equal(12, credits)
                      Dim version As String = Nothing
-                     OnShown(Of Mini_SC_Edit.FrmAbout)(Sub(f)
-                                                           version = f.Label6.Text
-                                                           f.Button1.PerformClick()
-                                                       End Sub)
-                     main.ITEM_About.PerformClick()
+                     WithDialog(Of Mini_SC_Edit.FrmAbout)(AddressOf main.ITEM_About.PerformClick, Sub(f)
+                         version = f.Label6.Text
+                         f.Button1.PerformClick()
+                     End Sub)
                      Assert.StartsWith("Version ", version)
                  End Sub)
     End Sub
@@ -515,37 +447,30 @@ Public Class DialogTests
     <Fact>
     Public Sub FileAndFolderProtectionShowTheirErrorPath()
         WithMain(Sub(main, doc)
-                     Dim dir = TempDir()
+                     Dim dir = NewFolder()
                      Dim target = Path.Combine(dir, "secret.txt")
                      File.WriteAllText(target, "x")
                      Dim messages As New List(Of String)
                      Dim emptyEnabled As Boolean = True
-                     OnShown(Of RichEdit.FrmChooseItem)(Sub(f)
-                                                            OnShown(Of RichEdit.FrmFileLock)(Sub(l)
-                                                                                                 l.TextBox1.Text = ""
-                                                                                                 emptyEnabled = l.BTN_Protect.Enabled
-                                                                                                 l.TextBox1.Text = target
-                                                                                                 Reply("OK", messages)
-                                                                                                 l.BTN_Protect.PerformClick()
-                                                                                                 Reply("OK", messages)
-                                                                                                 l.BTN_Unprotect.PerformClick()
-                                                                                                 l.Close()
-                                                                                             End Sub)
-                                                            f.BTN_FileProtection.PerformClick()
-                                                        End Sub)
-                     main.ITEM_ManageFiles.PerformClick()
+                     WithDialog(Of RichEdit.FrmChooseItem)(AddressOf main.ITEM_ManageFiles.PerformClick, Sub(f)
+                         WithDialog(Of RichEdit.FrmFileLock)(AddressOf f.BTN_FileProtection.PerformClick, Sub(l)
+                             l.TextBox1.Text = ""
+                             emptyEnabled = l.BTN_Protect.Enabled
+                             l.TextBox1.Text = target
+                             AnswerMessages(AddressOf l.BTN_Protect.PerformClick, "OK", messages)
+                             AnswerMessages(AddressOf l.BTN_Unprotect.PerformClick, "OK", messages)
+                             l.Close()
+                         End Sub)
+                     End Sub)
                      Assert.False(emptyEnabled)
                      Assert.Equal(2, messages.Count)
-                     OnShown(Of RichEdit.FrmChooseItem)(Sub(f)
-                                                            OnShown(Of RichEdit.FrmFolderLock)(Sub(l)
-                                                                                                   l.TextBox1.Text = dir
-                                                                                                   Reply("OK", messages)
-                                                                                                   l.BTN_Protect.PerformClick()
-                                                                                                   l.Close()
-                                                                                               End Sub)
-                                                            f.BTN_FolderProtection.PerformClick()
-                                                        End Sub)
-                     main.ITEM_ManageFiles.PerformClick()
+                     WithDialog(Of RichEdit.FrmChooseItem)(AddressOf main.ITEM_ManageFiles.PerformClick, Sub(f)
+                         WithDialog(Of RichEdit.FrmFolderLock)(AddressOf f.BTN_FolderProtection.PerformClick, Sub(l)
+                             l.TextBox1.Text = dir
+                             AnswerMessages(AddressOf l.BTN_Protect.PerformClick, "OK", messages)
+                             l.Close()
+                         End Sub)
+                     End Sub)
                      Assert.Equal(3, messages.Count)
                      Assert.Equal("x", File.ReadAllText(target))
                  End Sub)
@@ -572,7 +497,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub OpenFromUrlReplacesOrAppendsAPageAndReportsAMissingOne()
-        Dim dir = TempDir()
+        Dim dir = NewFolder()
         File.WriteAllText(Path.Combine(dir, "page.html"), "<p>hello</p>")
         Dim port As Integer
         Dim server = Serve("python3", "-m http.server {0} --bind 127.0.0.1 --directory """ & dir & """", port)
@@ -581,23 +506,20 @@ Public Class DialogTests
                          doc.Text = "old"
                          Dim messages As New List(Of String)
                          Dim url = "http://127.0.0.1:" & port & "/"
-                         OnShown(Of RichEdit.FrmOpenFromURL)(Sub(f)
-                                                                 f.TextBox1.Text = url & "missing.html"
-                                                                 Reply("OK", messages)
-                                                                 f.BTN_Download.PerformClick()
-                                                                 f.CB_Append.Checked = False
-                                                                 f.TextBox1.Text = url & "page.html"
-                                                                 f.BTN_Download.PerformClick()
-                                                             End Sub)
-                         main.ITEM_FromWebSource.PerformClick()
+                         WithDialog(Of RichEdit.FrmOpenFromURL)(AddressOf main.ITEM_FromWebSource.PerformClick, Sub(f)
+                             f.TextBox1.Text = url & "missing.html"
+                             AnswerMessages(AddressOf f.BTN_Download.PerformClick, "OK", messages)
+                             f.CB_Append.Checked = False
+                             f.TextBox1.Text = url & "page.html"
+                             f.BTN_Download.PerformClick()
+                         End Sub)
                          Assert.Equal({"Unable to download the file"}, messages)
                          Assert.Equal("<p>hello</p>", doc.Text)
-                         OnShown(Of RichEdit.FrmOpenFromURL)(Sub(f)
-                                                                 f.CB_Append.Checked = True
-                                                                 f.TextBox1.Text = url & "page.html"
-                                                                 f.BTN_Download.PerformClick()
-                                                             End Sub)
-                         main.ITEM_FromWebSource.PerformClick()
+                         WithDialog(Of RichEdit.FrmOpenFromURL)(AddressOf main.ITEM_FromWebSource.PerformClick, Sub(f)
+                             f.CB_Append.Checked = True
+                             f.TextBox1.Text = url & "page.html"
+                             f.BTN_Download.PerformClick()
+                         End Sub)
                          Assert.Equal("<p>hello</p>" & vbLf & "<p>hello</p>", doc.Text.Replace(vbCr, ""))
                      End Sub)
         Finally
@@ -607,7 +529,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub UploadFtpSendsAFileWithProgressCancelsAndKeepsTheSettingsButThePassword()
-        Dim dir = TempDir()
+        Dim dir = NewFolder()
         Dim root = Path.Combine(dir, "server")
         Directory.CreateDirectory(root)
         Dim small = Path.Combine(dir, "small.txt"), big = Path.Combine(dir, "big.bin")
@@ -677,27 +599,25 @@ Public Class DialogTests
         WithMain(Sub(main, doc)
                      Dim messages As New List(Of String)
                      Dim removed As String = Nothing, first As String = Nothing, second As String = Nothing
-                     OnShown(Of RichEdit.FrmCustomizeDialog)(Sub(f)
-                                                                 ' Add a separator at the top; a separator cannot move.
-                                                                 Pick(f.ListView1.Items(0))
-                                                                 Pick(f.ListView2.Items(0))
-                                                                 f.Button6.PerformClick()
-                                                                 Assert.Equal("ToolBarSeparator", f.ListView1.SelectedItems(0).Name)
-                                                                 Reply("OK", messages)
-                                                                 f.BTN_MoveUp.PerformClick()
-                                                                 f.Button7.PerformClick()
-                                                                 Dim items = f.ListView1.Items.Cast(Of ListViewItem)().Where(Function(i) i.Name <> "ToolBarSeparator").ToList()
-                                                                 removed = items(0).Name
-                                                                 Pick(items(0))
-                                                                 f.Button7.PerformClick()
-                                                                 Assert.Contains(f.ListView2.Items.Cast(Of ListViewItem)(), Function(i) i.Name = removed)
-                                                                 first = items(1).Name
-                                                                 second = items(2).Name
-                                                                 Pick(items(1))
-                                                                 f.BTN_MoveDown.PerformClick()
-                                                                 f.BTN_Apply.PerformClick()
-                                                             End Sub)
-                     main.ITEM_CustomizeToolbar.PerformClick()
+                     WithDialog(Of RichEdit.FrmCustomizeDialog)(AddressOf main.ITEM_CustomizeToolbar.PerformClick, Sub(f)
+                         ' Add a separator at the top; a separator cannot move.
+                         Pick(f.ListView1.Items(0))
+                         Pick(f.ListView2.Items(0))
+                         f.Button6.PerformClick()
+                         Assert.Equal("ToolBarSeparator", f.ListView1.SelectedItems(0).Name)
+                         AnswerMessages(AddressOf f.BTN_MoveUp.PerformClick, "OK", messages)
+                         f.Button7.PerformClick()
+                         Dim items = f.ListView1.Items.Cast(Of ListViewItem)().Where(Function(i) i.Name <> "ToolBarSeparator").ToList()
+                         removed = items(0).Name
+                         Pick(items(0))
+                         f.Button7.PerformClick()
+                         Assert.Contains(f.ListView2.Items.Cast(Of ListViewItem)(), Function(i) i.Name = removed)
+                         first = items(1).Name
+                         second = items(2).Name
+                         Pick(items(1))
+                         f.BTN_MoveDown.PerformClick()
+                         f.BTN_Apply.PerformClick()
+                     End Sub)
                      Assert.Equal({"Separators cannot be moved up or down."}, messages)
                      Dim layout = RichEdit.My.MyProject.Forms.FrmFIN.TextBox3.Text
                      Assert.DoesNotContain("|" & removed & "|", layout & "|")
@@ -705,12 +625,11 @@ Public Class DialogTests
                      Assert.False(main.ToolStrip1.Items(removed).Available)
                      Assert.True(main.ToolStrip1.Items.IndexOf(main.ToolStrip1.Items(second)) < main.ToolStrip1.Items.IndexOf(main.ToolStrip1.Items(first)))
                      ' Cancel leaves the toolbar as it is.
-                     OnShown(Of RichEdit.FrmCustomizeDialog)(Sub(f)
-                                                                 Pick(f.ListView1.Items(0))
-                                                                 f.Button7.PerformClick()
-                                                                 f.BTN_Cancel.PerformClick()
-                                                             End Sub)
-                     main.ITEM_CustomizeToolbar.PerformClick()
+                     WithDialog(Of RichEdit.FrmCustomizeDialog)(AddressOf main.ITEM_CustomizeToolbar.PerformClick, Sub(f)
+                         Pick(f.ListView1.Items(0))
+                         f.Button7.PerformClick()
+                         f.BTN_Cancel.PerformClick()
+                     End Sub)
                      Assert.Equal(layout, RichEdit.My.MyProject.Forms.FrmFIN.TextBox3.Text)
                  End Sub)
     End Sub
@@ -726,24 +645,21 @@ Public Class DialogTests
     Public Sub CompressFilesMakesAnArchiveWith7ZipAndWithoutItSaysSo()
         Dim link = Ui.Setting("7z.exe")
         WithMain(Sub(main, doc)
-                     Dim dir = TempDir()
+                     Dim dir = NewFolder()
                      File.WriteAllText(Path.Combine(dir, "a.txt"), "alpha")
                      File.WriteAllText(Path.Combine(dir, "b.txt"), "beta")
                      Dim archive = Path.Combine(dir, "out.7z")
                      File.Delete(link)
                      Dim messages As New List(Of String)
-                     Reply("OK", messages)
-                     main.ITEM_CompressFiles.PerformClick()
+                     AnswerMessages(AddressOf main.ITEM_CompressFiles.PerformClick, "OK", messages)
                      Assert.Single(messages)
                      Process.Start("ln", "-s /usr/bin/7zz """ & link & """").WaitForExit()
                      ' The files and archive name as the Add and Browse file dialogs give them.
-                     OnShown(Of RichEdit._7Zip)(Sub(f)
-                                                    f.LB_Files.Items.AddRange({Path.Combine(dir, "a.txt"), Path.Combine(dir, "b.txt")})
-                                                    f.TB_Archive.Text = archive
-                                                    Reply("OK", messages)
-                                                    f.BTN_Compress.PerformClick()
-                                                End Sub)
-                     main.ITEM_CompressFiles.PerformClick()
+                     WithDialog(Of RichEdit._7Zip)(AddressOf main.ITEM_CompressFiles.PerformClick, Sub(f)
+                         f.LB_Files.Items.AddRange({Path.Combine(dir, "a.txt"), Path.Combine(dir, "b.txt")})
+                         f.TB_Archive.Text = archive
+                         AnswerMessages(AddressOf f.BTN_Compress.PerformClick, "OK", messages)
+                     End Sub)
                      Assert.Equal(archive, messages.Last())
                      Dim list = Process.Start(New ProcessStartInfo("/usr/bin/7zz", "l """ & archive & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
                      Dim listing = list.StandardOutput.ReadToEnd()

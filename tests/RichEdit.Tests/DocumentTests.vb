@@ -9,8 +9,7 @@ Public Class DocumentTests
 
     ''' <summary>Starts the main window as Ui.Start does (prepare runs on the restored settings first), in a fresh temp folder.</summary>
     Private Sub WithMain(ByVal body As Action(Of RichEdit.FrmMain), Optional ByVal settings As String = "", Optional ByVal prepare As Action = Nothing)
-        dir = Path.Combine(Path.GetTempPath(), "re11d-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
+        dir = NewFolder()
         Try
             Ui.Run(Sub()
                        Try
@@ -40,15 +39,6 @@ Public Class DocumentTests
 
     Private Shared Function Tab(ByVal main As RichEdit.FrmMain, Optional ByVal index As Integer = -1) As RichEdit.cTabPage
         Return DirectCast(If(index < 0, main.TabControl1.SelectedTab, main.TabControl1.TabPages(index)), RichEdit.cTabPage)
-    End Function
-
-    Private Shared Function Descendants(ByVal parent As Control) As List(Of Control)
-        Dim found As New List(Of Control)
-        For Each c As Control In parent.Controls
-            found.Add(c)
-            found.AddRange(Descendants(c))
-        Next
-        Return found
     End Function
 
     ''' <summary>Acts on the next shown modal form of type T that matches; call BEFORE the action that opens it.</summary>

@@ -180,17 +180,10 @@ Public Class EditTests
                      Assert.Contains("Lorem ipsum", Apply(main.ITEM_LoremIpsum, "x"))
                      ' Go to line: line 2 of three puts the caret at its start.
                      Apply(main.ITEM_SelectAll, "ab" & vbLf & "cd" & vbLf & "ef", 0, 0)
-                     Dim t As New Windows.Forms.Timer With {.Interval = 100}
-                     AddHandler t.Tick, Sub()
-                                            Dim go = Application.OpenForms.OfType(Of RichEdit.FrmGoLine)().FirstOrDefault()
-                                            If go IsNot Nothing AndAlso go.Visible Then
-                                                t.Stop()
-                                                go.txtLine.Text = "2"
-                                                go.BTN_GoTo.PerformClick()
-                                            End If
-                                        End Sub
-                     t.Start()
-                     main.ITEM_GoTo.PerformClick()
+                     WithDialog(Of RichEdit.FrmGoLine)(AddressOf main.ITEM_GoTo.PerformClick, Sub(go)
+                         go.txtLine.Text = "2"
+                         go.BTN_GoTo.PerformClick()
+                     End Sub)
                      Assert.Equal(3, Ui.Editor(main).SelectionStart)
                  End Sub)
     End Sub

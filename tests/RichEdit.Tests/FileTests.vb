@@ -138,8 +138,7 @@ Public Class FileTests
     Public Sub CheckForUpdatesAsksTheSetServerAndDownloads()
         Dim port As Integer
         Dim server = DialogTests.Serve("python3", "-m http.server {0} --bind 127.0.0.1 --directory """ & Path.Combine(Application.StartupPath, "UpdateServer") & """", port)
-        Dim folder = Path.Combine(Path.GetTempPath(), "re11-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
+        Dim folder = NewFolder()
         Try
             Ui.WithMain(NoWelcome & "UpdateAddress=http://127.0.0.1:" & port & "/" & vbCrLf, Sub(main)
                        Dim target = Path.Combine(folder, "RichEdit.exe")

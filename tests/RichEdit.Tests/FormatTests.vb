@@ -14,45 +14,12 @@ Public Class FormatTests
                                End Sub)
     End Sub
 
-    ''' <summary>Acts on the next modal window with this title (and button) once it shows; call BEFORE the action that opens it. Stop the timer it returns if it may not show.</summary>
-    Private Shared Function OnDialog(ByVal title As String, ByVal act As Action(Of Form), Optional ByVal button As String = "") As Windows.Forms.Timer
-        Dim t As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x.Text = title AndAlso Inner(x).Any(Function(b) TypeOf b Is Button AndAlso b.Text.Replace("&", "").StartsWith(button)))
-                               If f Is Nothing Then Return
-                               t.Stop()
-                               act(f)
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
-    Private Shared Function Inner(ByVal parent As Control) As List(Of Control)
-        Dim found As New List(Of Control)
-        For Each c As Control In parent.Controls
-            found.Add(c)
-            found.AddRange(Inner(c))
-        Next
-        Return found
-    End Function
-
-    ''' <summary>What a dialog shows: its controls' texts, or a message box's message.</summary>
-    Private Shared Function Shows(ByVal f As Form) As String
-        Dim message = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Return If(message IsNot Nothing, CStr(message.GetValue(f)), String.Join(" ", Inner(f).Select(Function(c) c.Text)))
-    End Function
-
-    Private Shared Sub Press(ByVal f As Form, ByVal button As String)
-        Inner(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
-    End Sub
-
-    ''' <summary>Answers the colour dialog by clicking one of its base colours, then OK.</summary>
-    Private Shared Sub PickColour()
-        OnDialog("Color", Sub(f)
-                              Dim swatch = Inner(f).First(Function(c) c.GetType().Name = "SmallColorControl" AndAlso c.Parent.Controls.IndexOf(c) = 21)
-                              GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(swatch, {EventArgs.Empty})
-                              Press(f, "OK")
-                          End Sub)
+    ''' <summary>Opens the colour dialog through open and answers it by clicking one of its base colours, then OK.</summary>
+    Private Shared Sub PickColour(ByVal open As Action)
+        WithDialog(Of Form)(open, Sub(f)
+            Click(Descendants(f).First(Function(c) c.GetType().Name = "SmallColorControl" AndAlso c.Parent.Controls.IndexOf(c) = 21))
+            FindButton(f, "OK").PerformClick()
+        End Sub, Function(f) f.Text = "Color")
     End Sub
 
     <Fact>
@@ -119,16 +86,13 @@ Public Class FormatTests
                      main.cmbFontSize.SelectedItem = "20"
                      Assert.Equal(20.0F, box.SelectionFont.Size)
                      Assert.Contains("Size=20", File.ReadAllText(Ui.Setting("INI.ini")))
-                     PickColour()
-                     main.TBAR_SelFontColor.PerformClick()
+                     PickColour(AddressOf main.TBAR_SelFontColor.PerformClick)
                      Dim text = box.SelectionColor
                      Assert.Equal(Color.FromArgb(64, 128, 128).ToArgb(), text.ToArgb())
-                     PickColour()
-                     main.TBAR_SelBackColor.PerformClick()
+                     PickColour(AddressOf main.TBAR_SelBackColor.PerformClick)
                      Assert.Equal(text.ToArgb(), box.SelectionBackColor.ToArgb())
                      ' Cancelled: the colour stays.
-                     OnDialog("Color", Sub(f) Press(f, "Cancel"))
-                     main.TBAR_SelFontColor.PerformClick()
+                     WithDialog(Of Form)(AddressOf main.TBAR_SelFontColor.PerformClick, Sub(f) FindButton(f, "Cancel").PerformClick(), Function(f) f.Text = "Color")
                      Assert.Equal(text, box.SelectionColor)
                      ' Mono keeps no character offset; super- and subscript rule each other out.
                      main.TBAR_Superscript.PerformClick()
@@ -149,16 +113,14 @@ Public Class FormatTests
                      Assert.NotEqual(wrap, box.WordWrap)
                      main.TBAR_WordWrap.PerformClick()
                      Assert.Equal(wrap, box.WordWrap)
-                     OnDialog("Font", Sub(f)
-                                          Dim sizes = Inner(f).OfType(Of ListBox)().First(Function(l) l.Items.Contains("20"))
-                                          sizes.SelectedItem = "20"
-                                          Press(f, "OK")
-                                      End Sub)
-                     main.ITEM_Font.PerformClick()
+                     WithDialog(Of Form)(AddressOf main.ITEM_Font.PerformClick, Sub(f)
+                         Dim sizes = Descendants(f).OfType(Of ListBox)().First(Function(l) l.Items.Contains("20"))
+                         sizes.SelectedItem = "20"
+                         FindButton(f, "OK").PerformClick()
+                     End Sub, Function(f) f.Text = "Font")
                      Assert.Equal(20.0F, box.Font.Size)
                      ' Cancelled from the format bar's font button: the font stays.
-                     OnDialog("Font", Sub(f) Press(f, "Cancel"))
-                     main.TBAR_SelFont.PerformClick()
+                     WithDialog(Of Form)(AddressOf main.TBAR_SelFont.PerformClick, Sub(f) FindButton(f, "Cancel").PerformClick(), Function(f) f.Text = "Font")
                      Assert.Equal(20.0F, box.Font.Size)
                  End Sub)
     End Sub
@@ -185,24 +147,16 @@ Public Class FormatTests
     Public Sub SpellCheckReplacesAMisspeltWordAndReportsAMissingDictionary()
         WithMain(Sub()
                      box.Text = "speling is fine"
-                     OnDialog("Spell Check", Sub(f)
-                                                 Inner(f).OfType(Of ListBox)().First().SelectedItem = "spelling"
-                                                 Press(f, "Replace")
-                                             End Sub, "Replace")
-                     Dim complete = OnDialog("Spell Check", Sub(f) Press(f, "OK"), "OK")
-                     main.ITEM_SpellCheck.PerformClick()
-                     complete.Stop()
+                     ' The check ends with its message that it is complete.
+                     AnswerMessages(Sub() WithDialog(Of Form)(AddressOf main.ITEM_SpellCheck.PerformClick, Sub(f)
+                         Descendants(f).OfType(Of ListBox)().First().SelectedItem = "spelling"
+                         FindButton(f, "Replace").PerformClick()
+                     End Sub, Function(f) f.Text = "Spell Check"))
                      Assert.Equal("spelling is fine", box.Text)
                      Dim dic = Ui.Setting("En-US.dic")
                      File.Move(dic, dic & ".away")
                      Try
-                         Dim shown As String = Nothing
-                         OnDialog("Spell Check", Sub(f)
-                                                     shown = Shows(f)
-                                                     Press(f, "OK")
-                                                 End Sub)
-                         main.ITEM_SpellCheck.PerformClick()
-                         Assert.Contains("En-US.dic was not found", shown)
+                         Assert.Contains("En-US.dic was not found", AnswerMessages(AddressOf main.ITEM_SpellCheck.PerformClick).Single())
                      Finally
                          File.Move(dic & ".away", dic)
                      End Try
@@ -252,8 +206,7 @@ Public Class FormatTests
     <Fact>
     Public Sub ImageIsReadFromTheChosenFileAndAFileThatIsNoImageIsSkipped()
         WithMain(Sub()
-                     Dim folder = Path.Combine(Path.GetTempPath(), "re11f-" & Guid.NewGuid().ToString("N"))
-                     Directory.CreateDirectory(folder)
+                     Dim folder = NewFolder()
                      Try
                          Dim png = Path.Combine(folder, "dot.png")
                          Using b As New Bitmap(4, 4)
@@ -264,10 +217,7 @@ Public Class FormatTests
                          box.Text = "ab"
                          For Each name In {bad, png}
                              Clipboard.SetText("kept")
-                             OnDialog("Insert Image", Sub(f)
-                                                          Inner(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = name
-                                                          Press(f, "Open")
-                                                      End Sub)
+                             AnswerFile(name)
                              main.ITEM_Image.PerformClick()
                              Assert.Equal(name = bad, Clipboard.ContainsText())
                          Next
@@ -295,23 +245,15 @@ Public Class FormatTests
                          Assert.True(numbers.Width > narrow)
                          Assert.Equal(box.Top, numbers.Top)
                          Dim click = GetType(RichTextBox).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance)
-                         Dim asked As String = Nothing
-                         OnDialog("Browse Link", Sub(f)
-                                                     asked = Shows(f)
-                                                     Press(f, "Yes")
-                                                 End Sub)
                          Dim url = "http://example.test/" & Guid.NewGuid().ToString("N")
-                         click.Invoke(box, {New LinkClickedEventArgs(url)})
-                         Assert.Contains("browse to " & url, asked)
+                         Assert.Contains("browse to " & url, AnswerMessages(Sub() click.Invoke(box, {New LinkClickedEventArgs(url)}), "Yes").Single())
                          Dim opened = If(Environment.GetEnvironmentVariable("STUBS_BIN_LOG"), Path.Combine(If(Environment.GetEnvironmentVariable("TMPDIR"), "/tmp"), "stubs-bin.log"))
                          Assert.False(File.Exists(opened) AndAlso File.ReadAllText(opened).Contains(url))
                          ' Not a link it may browse to: nothing is asked.
-                         asked = Nothing
-                         Dim again = OnDialog("Browse Link", Sub(f) asked = Shows(f))
-                         click.Invoke(box, {New LinkClickedEventArgs("file:///etc/passwd")})
-                         Ui.Wait(300)
-                         again.Stop()
-                         Assert.Null(asked)
+                         Assert.Empty(AnswerMessages(Sub()
+                                                         click.Invoke(box, {New LinkClickedEventArgs("file:///etc/passwd")})
+                                                         Ui.Wait(300)
+                                                     End Sub))
                      End Sub)
         Finally
             File.Delete(ini)

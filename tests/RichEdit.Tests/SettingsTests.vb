@@ -4,38 +4,12 @@ Imports System.Reflection
 Public Class SettingsTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf
 
-    ''' <summary>Opens a modal window through the given action and, once it shows, lets the user work in it.</summary>
-    Private Sub Modal(Of T As Form)(ByVal open As Action, ByVal action As Action(Of T))
-        Dim failure As Exception = Nothing
-        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
-                                   If dialog Is Nothing Then Return
-                                   timer.Stop()
-                                   Try
-                                       action(dialog)
-                                   Catch ex As Exception
-                                       failure = ex
-                                       dialog.Close()
-                                   End Try
-                               End Sub
-        timer.Start()
-        open()
-        timer.Dispose()
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-    End Sub
-
     ''' <summary>Opens the settings window from the menu, lets the user change it, and clicks its OK.</summary>
     Private Sub InSettings(ByVal main As RichEdit.FrmMain, ByVal action As Action(Of RichEdit.FrmAppSetts))
-        Modal(Of RichEdit.FrmAppSetts)(AddressOf main.ITEM_GeneralSettings.PerformClick, Sub(settings)
-                                                                                          action(settings)
-                                                                                          settings.BTN_OK.PerformClick()
-                                                                                      End Sub)
-    End Sub
-
-    ''' <summary>A mouse click on a check box: it toggles and raises Click.</summary>
-    Private Sub Click(ByVal box As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+        WithDialog(Of RichEdit.FrmAppSetts)(AddressOf main.ITEM_GeneralSettings.PerformClick, Sub(settings)
+            action(settings)
+            settings.BTN_OK.PerformClick()
+        End Sub)
     End Sub
 
     Private Function Restart() As RichEdit.FrmMain
@@ -426,7 +400,7 @@ Public Class SettingsTests
                    Try
                        Dim main = Fresh()
                        Dim removed As String = Nothing
-                       Modal(Of RichEdit.FrmCustomizeDialog)(AddressOf main.ITEM_CustomizeToolbar.PerformClick,
+                       WithDialog(Of RichEdit.FrmCustomizeDialog)(AddressOf main.ITEM_CustomizeToolbar.PerformClick,
                                                              Sub(customize)
                                                                  Dim item = customize.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Name <> "ToolBarSeparator")
                                                                  removed = item.Name

@@ -49,8 +49,7 @@ Friend Module Ui
 
     ''' <summary>As WithMain, with a new temporary folder for the test's files, deleted after.</summary>
     Sub WithMainIn(ByVal settings As String, ByVal action As Action(Of RichEdit.FrmMain, String))
-        Dim folder = Path.Combine(Path.GetTempPath(), "re-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
+        Dim folder = NewFolder()
         Try
             WithMain(settings, Sub(main) action(main, folder))
         Finally

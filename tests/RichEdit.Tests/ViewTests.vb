@@ -1,34 +1,6 @@
-Imports System.Reflection
-
 ''' <summary>Issue 11: the Clips, View, Window, More and Help menus' jobs, clicked on the real main window.</summary>
 Public Class ViewTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf
-
-    ''' <summary>Runs the action, answering each message box it shows with its first button; returns their texts.</summary>
-    Private Shared Function Messages(ByVal action As Action) As List(Of String)
-        Dim said As New List(Of String)
-        Dim answered As Form = Nothing
-        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.GetType().Name = "MessageBoxForm" AndAlso f IsNot answered)
-                                   If box Is Nothing Then Return
-                                   answered = box
-                                   said.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-                                   box.Controls.OfType(Of Button)().First().PerformClick()
-                               End Sub
-        timer.Start()
-        Try
-            action()
-        Finally
-            timer.Dispose()
-        End Try
-        Return said
-    End Function
-
-    ''' <summary>Opens the menu as a user does, so its Popup handler runs.</summary>
-    Private Shared Sub Open(ByVal menu As MenuItem)
-        GetType(MenuItem).GetMethod("OnPopup", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(menu, {EventArgs.Empty})
-    End Sub
 
     ''' <summary>Runs the action with the host programs' stand-ins logging to a fresh file, and returns its lines once the count is reached.</summary>
     Private Shared Function Started(ByVal count As Integer, ByVal action As Action) As String()
@@ -59,7 +31,7 @@ Public Class ViewTests
                                        copies(i).PerformClick()
                                    Next
                                    doc.Text = "[]"
-                                   Open(main.MITEM_Clips)
+                                   Popup(main.MITEM_Clips)
                                    ' The selected "]" stays: each clip goes in before it.
                                    doc.Select(1, 1)
                                    For Each item In pastes
@@ -68,7 +40,7 @@ Public Class ViewTests
                                    Next
                                    Assert.Equal("[c1c2c3c4c5c6]", doc.Text)
                                    main.ITEM_ClearAll.PerformClick()
-                                   Open(main.MITEM_Clips)
+                                   Popup(main.MITEM_Clips)
                                    Assert.All(pastes, Sub(item) Assert.False(item.Enabled))
                                    main.ITEM_PasteFrom3.PerformClick()
                                    Assert.Equal("[c1c2c3c4c5c6]", doc.Text)
@@ -147,8 +119,8 @@ Public Class ViewTests
                                    main.NewTab()
                                    main.NewTab()
                                    Dim menu = main.MITEM_Window
-                                   Open(menu)
-                                   Open(menu)
+                                   Popup(menu)
+                                   Popup(menu)
                                    Assert.Equal(6, menu.MenuItems.Count)
                                    Assert.Equal("1. " & main.TabControl1.TabPages(0).Text, menu.MenuItems(3).Text)
                                    Assert.True(menu.MenuItems(5).Checked)
@@ -158,7 +130,7 @@ Public Class ViewTests
                                    Assert.False(menu.MenuItems(5).Checked)
                                    ' A closed tab leaves the list when the menu opens next.
                                    main.CITEM_CloseTab.PerformClick()
-                                   Open(menu)
+                                   Popup(menu)
                                    Assert.Equal(5, menu.MenuItems.Count)
                                End Sub)
     End Sub
@@ -177,7 +149,7 @@ Public Class ViewTests
                                    Dim path = Environment.GetEnvironmentVariable("PATH")
                                    Environment.SetEnvironmentVariable("PATH", "/usr/bin:/bin")
                                    Try
-                                       Assert.Single(Messages(AddressOf main.ITEM_Calc.PerformClick))
+                                       Assert.Single(AnswerMessages(AddressOf main.ITEM_Calc.PerformClick))
                                    Finally
                                        Environment.SetEnvironmentVariable("PATH", path)
                                    End Try
@@ -189,12 +161,12 @@ Public Class ViewTests
     Public Sub DocumentSummaryStopsAtItsHiddenTextWithOrWithoutAFile()
         Ui.WithMain(NoWelcome, Sub(main)
                                    Ui.Editor(main).Text = "one" & vbLf & "two"
-                                   Assert.Empty(Messages(AddressOf main.ITEM_Summary.PerformClick))
+                                   Assert.Empty(AnswerMessages(AddressOf main.ITEM_Summary.PerformClick))
                                    Dim file = Path.GetTempFileName()
                                    IO.File.WriteAllText(file, "{\rtf1 x}")
                                    main.NewTab(file, True, False)
                                    Assert.Equal(file, RichEdit.My.MyProject.Forms.FrmFIN.TextBox1.Text)
-                                   Assert.Empty(Messages(AddressOf main.ITEM_Summary.PerformClick))
+                                   Assert.Empty(AnswerMessages(AddressOf main.ITEM_Summary.PerformClick))
                                    IO.File.Delete(file)
                                End Sub)
     End Sub
@@ -204,7 +176,7 @@ Public Class ViewTests
         Ui.WithMain(NoWelcome, Sub(main)
                                    Dim exe = Path.Combine(Application.StartupPath, "Mini SC Edit.exe")
                                    Dim before = Process.GetProcesses().Select(Function(p) p.Id).ToList()
-                                   Assert.Empty(Messages(AddressOf main.ITEM_SourceCodeEditor.PerformClick))
+                                   Assert.Empty(AnswerMessages(AddressOf main.ITEM_SourceCodeEditor.PerformClick))
                                    Dim editor As Process = Nothing
                                    Dim until = DateTime.Now.AddSeconds(10)
                                    While editor Is Nothing AndAlso DateTime.Now < until
@@ -217,7 +189,7 @@ Public Class ViewTests
                                    editor.Kill()
                                    IO.File.Move(exe, exe & ".away")
                                    Try
-                                       Assert.Equal({"Could not find the Source Code Editor!"}, Messages(AddressOf main.ITEM_SourceCodeEditor.PerformClick))
+                                       Assert.Equal({"Could not find the Source Code Editor!"}, AnswerMessages(AddressOf main.ITEM_SourceCodeEditor.PerformClick))
                                    Finally
                                        IO.File.Move(exe & ".away", exe)
                                    End Try
@@ -231,8 +203,8 @@ Public Class ViewTests
                                    Dim doc = Ui.Editor(main)
                                    doc.Text = "word"
                                    doc.SelectAll()
-                                   Assert.Equal({"Procedure call or argument is not valid."}, Messages(AddressOf main.ITEM_CaptureTab.PerformClick))
-                                   Dim log = Started(0, Sub() Assert.Empty(Messages(Sub()
+                                   Assert.Equal({"Procedure call or argument is not valid."}, AnswerMessages(AddressOf main.ITEM_CaptureTab.PerformClick))
+                                   Dim log = Started(0, Sub() Assert.Empty(AnswerMessages(Sub()
                                                                                         main.ITEM_GoogleSearch.PerformClick()
                                                                                         main.ITEM_YahooSearch.PerformClick()
                                                                                         main.ITEM_WikipediaSearch.PerformClick()
