@@ -18,16 +18,20 @@ Friend Module Dialogs
         t.Start()
     End Sub
 
-    ''' <summary>Answers the next file dialog as a user would: types the file name into its name box and clicks Open or Save.</summary>
-    Sub AnswerFile(ByVal fileName As String)
+    ''' <summary>Answers the next file dialogs in turn as a user would: types each file name into its name box and clicks Open or Save (Nothing: Cancel).</summary>
+    Sub AnswerFile(ByVal ParamArray fileNames As String())
+        Dim names As New Queue(Of String)(fileNames)
+        Dim answered As New List(Of Form)
         Dim t As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each form As Form In Application.OpenForms
                                    Dim box = form.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
                                    Dim button = If(FindButton(form, "Open"), FindButton(form, "Save"))
-                                   If box IsNot Nothing AndAlso button IsNot Nothing AndAlso form.Modal Then
-                                       t.Stop()
-                                       box.Text = fileName
+                                   If box IsNot Nothing AndAlso button IsNot Nothing AndAlso form.Modal AndAlso Not answered.Contains(form) Then
+                                       answered.Add(form)
+                                       Dim name = names.Dequeue()
+                                       If names.Count = 0 Then t.Stop()
+                                       If name Is Nothing Then button = FindButton(form, "Cancel") Else box.Text = name
                                        button.PerformClick()
                                        Exit For
                                    End If
@@ -64,13 +68,13 @@ Friend Module Dialogs
     ''' <summary>The forms WithDialog acted on: a modal form ends hidden, not disposed, so a test can dispose them.</summary>
     Friend ReadOnly Shown As New List(Of Form)
 
-    ''' <summary>Runs the action, answering each message box it shows with the button; returns their messages (added to into, if given, as they show).</summary>
+    ''' <summary>Runs the action, answering each message box it shows that has the button with it; returns their messages (added to into, if given, as they show).</summary>
     Function AnswerMessages(ByVal action As Action, Optional ByVal button As String = "OK", Optional ByVal into As List(Of String) = Nothing) As List(Of String)
         Dim said = If(into, New List(Of String))
         Dim answered As Form = Nothing
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.GetType().Name = "MessageBoxForm" AndAlso f IsNot answered)
+                                   Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.GetType().Name = "MessageBoxForm" AndAlso f IsNot answered AndAlso FindButton(f, button) IsNot Nothing)
                                    If box Is Nothing Then Return
                                    answered = box
                                    said.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))

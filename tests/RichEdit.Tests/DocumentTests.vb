@@ -4,7 +4,6 @@ Imports System.Reflection
 Public Class DocumentTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf & "OneInstance=1" & vbCrLf
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-    Private Shared failure As Exception
     Private dir As String
 
     ''' <summary>Starts the main window as Ui.Start does (prepare runs on the restored settings first), in a fresh temp folder.</summary>
@@ -13,12 +12,10 @@ Public Class DocumentTests
         Try
             Ui.Run(Sub()
                        Try
-                           failure = Nothing
                            Ui.Restore()
                            File.AppendAllText(Ui.Setting("program.ini"), NoWelcome & settings)
                            If prepare IsNot Nothing Then prepare()
                            body(DirectCast(Ui.StartAgain(), RichEdit.FrmMain))
-                           If failure IsNot Nothing Then Throw failure
                        Finally
                            Ui.Close()
                        End Try
@@ -41,68 +38,6 @@ Public Class DocumentTests
         Return DirectCast(If(index < 0, main.TabControl1.SelectedTab, main.TabControl1.TabPages(index)), RichEdit.cTabPage)
     End Function
 
-    ''' <summary>Acts on the next shown modal form of type T that matches; call BEFORE the action that opens it.</summary>
-    Private Shared Sub OnShown(Of T As Form)(ByVal act As Action(Of T), Optional ByVal match As Func(Of T, Boolean) = Nothing)
-        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim form = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso (match Is Nothing OrElse match(f)))
-                                   If form Is Nothing Then Return
-                                   timer.Stop()
-                                   Try
-                                       act(form)
-                                   Catch ex As Exception
-                                       failure = ex
-                                       form.Close()
-                                   End Try
-                               End Sub
-        timer.Start()
-    End Sub
-
-    ''' <summary>Answers the next file dialogs in turn, typing each name and pressing Open or Save (Nothing: Cancel).</summary>
-    Private Shared Sub AnswerFiles(ByVal ParamArray names As String())
-        Dim queue As New Queue(Of String)(names)
-        Dim answered As New List(Of Form)
-        Dim timer As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each form As Form In Application.OpenForms
-                                       If Not form.Modal OrElse Not form.Visible OrElse answered.Contains(form) Then Continue For
-                                       Dim inner = Descendants(form)
-                                       Dim box = inner.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                       Dim ok = inner.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save")
-                                       If box Is Nothing OrElse ok Is Nothing Then Continue For
-                                       answered.Add(form)
-                                       Dim name = queue.Dequeue()
-                                       If queue.Count = 0 Then timer.Stop()
-                                       If name Is Nothing Then
-                                           inner.OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick()
-                                       Else
-                                           box.Text = name
-                                           ok.PerformClick()
-                                       End If
-                                       Exit For
-                                   Next
-                               End Sub
-        timer.Start()
-    End Sub
-
-    ''' <summary>Clicks this button of the next message boxes (as many as times) that have it and records their messages.</summary>
-    Private Shared Sub Reply(ByVal button As String, ByVal seen As List(Of String), Optional ByVal times As Integer = 1)
-        Dim answered As New List(Of Form)
-        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms
-                                       Dim b = box.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = button)
-                                       If Not box.Modal OrElse Not box.Visible OrElse box.GetType().Name <> "MessageBoxForm" OrElse b Is Nothing OrElse answered.Contains(box) Then Continue For
-                                       answered.Add(box)
-                                       If answered.Count = times Then timer.Stop()
-                                       seen.Add(CStr(box.GetType().GetField("msgbox_text", Flags).GetValue(box)))
-                                       b.PerformClick()
-                                       Exit For
-                                   Next
-                               End Sub
-        timer.Start()
-    End Sub
-
     ''' <summary>Raises a control's event through its On... method, as the mouse or a drop would.</summary>
     Private Shared Sub Raise(ByVal target As Control, ByVal name As String, ByVal e As EventArgs)
         target.GetType().GetMethod(name, Flags, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
@@ -122,19 +57,15 @@ Public Class DocumentTests
                      Assert.Equal(5, recent().Count)
                      ' A listed file deleted since: the load error, then the item's own error, no tab.
                      File.Delete(c)
-                     Dim seen As New List(Of String)
-                     Reply("OK", seen, 2)
-                     recent()(1).PerformClick()
-                     Assert.Equal("Something went wrong!", seen.Last())
+                     Assert.Equal("Something went wrong!", AnswerMessages(Sub() recent()(1).PerformClick()).Last())
                      Assert.Equal(1, main.TabControl1.TabCount)
                      recent()(0).PerformClick()
                      Assert.Equal("alpha", Ui.Editor(main).Text)
                      Assert.True(main.ITEM_PlainText.Checked)
-                     OnShown(Of Form)(Sub(f)
-                                          f.Controls.OfType(Of ListBox)().Single().SelectedIndex = 2
-                                          f.Controls.OfType(Of Button)().First(Function(x) x.Text = "&Open").PerformClick()
-                                      End Sub, Function(f) f.Text = "Recently Opened")
-                     recent()(2).PerformClick()
+                     WithDialog(Of Form)(Sub() recent()(2).PerformClick(), Sub(f)
+                                                                             f.Controls.OfType(Of ListBox)().Single().SelectedIndex = 2
+                                                                             FindButton(f, "Open").PerformClick()
+                                                                         End Sub, Function(f) f.Text = "Recently Opened")
                      Assert.Equal(3, main.TabControl1.TabCount)
                      Assert.Equal("beta", Ui.Editor(main).Text)
                      Assert.True(main.ITEM_RichText.Checked)
@@ -163,7 +94,7 @@ Public Class DocumentTests
                      box.SelectionFont = New Font(box.Font, FontStyle.Bold)
                      Assert.EndsWith("*", Tab(main).Text)
                      Dim rtf = Doc("doc.rtf")
-                     AnswerFiles(rtf)
+                     AnswerFile(rtf)
                      main.ITEM_CurrentFile.PerformClick()
                      Assert.Equal("doc.rtf", Tab(main).Text)
                      Assert.StartsWith("{\rtf", File.ReadAllText(rtf))
@@ -174,7 +105,7 @@ Public Class DocumentTests
                      Ui.Editor(main).Text = "plain words"
                      Directory.CreateDirectory(Path.Combine(dir, "sub"))
                      Dim txt = Doc(Path.Combine("sub", "doc.txt"))
-                     AnswerFiles(txt)
+                     AnswerFile(txt)
                      main.ITEM_CurrentFile.PerformClick()
                      Assert.Equal("plain words", File.ReadAllText(txt).TrimEnd())
 
@@ -182,7 +113,7 @@ Public Class DocumentTests
                      main.ITEM_NewTab.PerformClick()
                      Ui.Editor(main).Text = "wide"
                      Dim uni = Doc("wide.txt")
-                     AnswerFiles(uni)
+                     AnswerFile(uni)
                      main.ITEM_CurrentFile.PerformClick()
                      Assert.Equal(New Byte() {119, 0, 105, 0}, File.ReadAllBytes(uni).Take(4))
 
@@ -190,10 +121,7 @@ Public Class DocumentTests
                      main.TabControl1.SelectedIndex = 1
                      Directory.Delete(Path.Combine(dir, "sub"), True)
                      Ui.Editor(main).Text = "lost"
-                     Dim seen As New List(Of String)
-                     Reply("OK", seen)
-                     main.ITEM_CurrentFile.PerformClick()
-                     Assert.Equal(1, seen.Count)
+                     Assert.Single(AnswerMessages(AddressOf main.ITEM_CurrentFile.PerformClick))
                      Assert.True(Tab(main).DocChanged)
                      For Each page As RichEdit.cTabPage In main.TabControl1.TabPages
                          page.MarkClean()
@@ -201,12 +129,12 @@ Public Class DocumentTests
                      main.ITEM_CloseAll.PerformClick()
                      ' Read back: the RTF file's letters; a UTF-8 file opens as plain text.
                      main.ITEM_RichText.PerformClick()
-                     AnswerFiles(rtf)
+                     AnswerFile(rtf)
                      main.ITEM_FromFile.PerformClick()
                      Assert.Equal("Grüße", Ui.Editor(main).Text.TrimEnd())
                      main.ITEM_PlainText.PerformClick()
                      Dim utf8 = Doc("utf8.txt", "Grüße €")
-                     AnswerFiles(utf8)
+                     AnswerFile(utf8)
                      main.ITEM_FromFile.PerformClick()
                      Assert.Equal("Grüße €", Ui.Editor(main).Text.TrimEnd())
                  End Sub)
@@ -223,7 +151,7 @@ Public Class DocumentTests
                      Ui.Editor(main).Text = "three"
                      Dim one = Doc("one.txt"), two = Doc("two.txt")
                      ' The third tab's dialog is cancelled: that tab keeps no file.
-                     AnswerFiles(one, two, Nothing)
+                     AnswerFile(one, two, Nothing)
                      main.ITEM_AllFilesAs.PerformClick()
                      Assert.Equal("one", File.ReadAllText(one).TrimEnd())
                      Assert.Equal("two", File.ReadAllText(two).TrimEnd())
@@ -238,24 +166,20 @@ Public Class DocumentTests
         WithMain(Sub(main)
                      Ui.Editor(main).Text = "print me"
                      Dim header = "", footer = "", page = "", image As Boolean
-                     OnShown(Of RichEdit.FrmPrintPreviewDialog)(Sub(f)
-                                                                    header = f.Document.Header
-                                                                    footer = f.Document.Footer
-                                                                    page = f.TLBL_Page.Text
-                                                                    image = f.PictureBox1.Image IsNot Nothing
-                                                                    f.TBTN_Close.PerformClick()
-                                                                End Sub)
-                     main.ITEM_Print.PerformClick()
+                     WithDialog(Of RichEdit.FrmPrintPreviewDialog)(AddressOf main.ITEM_Print.PerformClick, Sub(f)
+                                                                                                           header = f.Document.Header
+                                                                                                           footer = f.Document.Footer
+                                                                                                           page = f.TLBL_Page.Text
+                                                                                                           image = f.PictureBox1.Image IsNot Nothing
+                                                                                                           f.TBTN_Close.PerformClick()
+                                                                                                       End Sub)
                      Assert.Equal("Report" & vbTab & "Draft", header)
                      Assert.StartsWith(DateTime.Today.ToShortDateString() & " ", footer)
                      Assert.Equal("1 / 1", page)
                      Assert.True(image)
                      ' Nothing to print: a hint instead of the preview.
                      Ui.Editor(main).Text = ""
-                     Dim seen As New List(Of String)
-                     Reply("OK", seen)
-                     main.ITEM_Print.PerformClick()
-                     Assert.Equal({"There is nothing to print."}, seen)
+                     Assert.Equal({"There is nothing to print."}, AnswerMessages(AddressOf main.ITEM_Print.PerformClick))
                  End Sub, "[Headers]" & vbCrLf & "Header1=Report" & vbCrLf & "Header2=Draft" & vbCrLf)
     End Sub
 
@@ -306,15 +230,14 @@ Public Class DocumentTests
                                                   End Sub
                      Ui.Editor(main).Text = "unsaved"
                      Dim listed = -1
-                     OnShown(Of RichEdit.FrmSaveOnClose)(Sub(f)
-                                                             listed = f.lst.Items.Count
-                                                             f.BTN_Cancel.PerformClick()
-                                                         End Sub)
-                     main.ITEM_Exit.PerformClick()
+                     WithDialog(Of RichEdit.FrmSaveOnClose)(AddressOf main.ITEM_Exit.PerformClick, Sub(f)
+                                                                                                   listed = f.lst.Items.Count
+                                                                                                   f.BTN_Cancel.PerformClick()
+                                                                                               End Sub)
                      Assert.Equal(1, listed)
                      Assert.Equal({True}, cancelled)
                      ' Save and exit of a document without a file asks for a name; cancelled, nothing is written.
-                     AnswerFiles(New String() {Nothing})
+                     AnswerFile(New String() {Nothing})
                      main.ITEM_SaveAndExit.PerformClick()
                      Assert.False(main.IsDisposed)
                      Assert.Empty(Directory.GetFiles(dir))
@@ -325,17 +248,14 @@ Public Class DocumentTests
     Public Sub DeleteFileAndEmptyRecycleBin()
         WithMain(Sub(main)
                      Dim victim = Doc("victim.txt", "x")
-                     AnswerFiles(victim)
+                     AnswerFile(victim)
                      Dialogs.Answer("No")
                      main.ITEM_DeleteFile.PerformClick()
                      Assert.True(File.Exists(victim))
-                     Dim seen As New List(Of String)
-                     AnswerFiles(victim)
+                     AnswerFile(victim)
                      Dialogs.Answer("Yes")
-                     Reply("OK", seen)
-                     main.ITEM_DeleteFile.PerformClick()
+                     Assert.Equal({"The file(s) were deleted."}, AnswerMessages(AddressOf main.ITEM_DeleteFile.PerformClick))
                      Assert.False(File.Exists(victim))
-                     Assert.Equal({"The file(s) were deleted."}, seen)
                      ' The Recycle Bin is this desktop's trash, here under a temporary XDG_DATA_HOME.
                      Dim old = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
                      Environment.SetEnvironmentVariable("XDG_DATA_HOME", dir)
@@ -359,7 +279,7 @@ Public Class DocumentTests
         WithMain(Sub(main)
                      Dim named = Doc("named.txt", "n")
                      main.ITEM_PlainText.PerformClick()
-                     AnswerFiles(named)
+                     AnswerFile(named)
                      main.ITEM_FromFile.PerformClick()
                      main.ITEM_CurrentFileName.PerformClick()
                      Assert.Equal("named.txt", Clipboard.GetText())
@@ -373,10 +293,7 @@ Public Class DocumentTests
                      Assert.Equal(dir, Clipboard.GetText())
                      ' A new tab has no file: the warning, the clipboard keeps its text.
                      main.ITEM_NewTab.PerformClick()
-                     Dim seen As New List(Of String)
-                     Reply("OK", seen)
-                     main.ITEM_CurrentFilePath.PerformClick()
-                     Assert.Equal({"There is no open tab."}, seen)
+                     Assert.Equal({"There is no open tab."}, AnswerMessages(AddressOf main.ITEM_CurrentFilePath.PerformClick))
                      Assert.Equal(dir, Clipboard.GetText())
                  End Sub)
     End Sub
@@ -387,40 +304,33 @@ Public Class DocumentTests
         WithMain(Sub(main)
                      Dim flagged = Doc("flag.txt", "f")
                      main.ITEM_PlainText.PerformClick()
-                     AnswerFiles(flagged)
+                     AnswerFile(flagged)
                      main.ITEM_FromFile.PerformClick()
                      Dim seen As New List(Of String)
-                     Reply("OK", seen)
-                     main.CITEM_ReadOnlyFlag.PerformClick()
+                     AnswerMessages(AddressOf main.CITEM_ReadOnlyFlag.PerformClick, "OK", seen)
                      Assert.True(New FileInfo(flagged).IsReadOnly)
-                     Reply("OK", seen)
-                     main.CITEM_ReadOnlyFlag.PerformClick()
+                     AnswerMessages(AddressOf main.CITEM_ReadOnlyFlag.PerformClick, "OK", seen)
                      Assert.True(New FileInfo(flagged).IsReadOnly)
-                     Reply("OK", seen)
-                     main.CITEM_ClearReadOnlyFlag.PerformClick()
+                     AnswerMessages(AddressOf main.CITEM_ClearReadOnlyFlag.PerformClick, "OK", seen)
                      Assert.False(New FileInfo(flagged).IsReadOnly)
-                     Reply("OK", seen)
-                     main.CITEM_ClearReadOnlyFlag.PerformClick()
+                     AnswerMessages(AddressOf main.CITEM_ClearReadOnlyFlag.PerformClick, "OK", seen)
                      Assert.False(New FileInfo(flagged).IsReadOnly)
                      Assert.Equal({"Set as Read-Only.", "File is already set as Read-Only. click again to unset it.", "151806", "151918"}, seen)
 
                      Dim chosen As Color
-                     OnShown(Of Form)(Sub(f)
-                                          Dim small = Descendants(f).Where(Function(x) x.GetType().Name = "SmallColorControl").ElementAt(5)
-                                          chosen = DirectCast(small.GetType().GetFields(Flags).First(Function(x) x.FieldType Is GetType(Color)).GetValue(small), Color)
-                                          small.GetType().GetMethod("OnClick", Flags).Invoke(small, {EventArgs.Empty})
-                                          f.Controls.OfType(Of Button)().First(Function(x) x.Text = "OK").PerformClick()
-                                      End Sub, Function(f) f.Text = "Color")
-                     main.CITEM_TabColor.PerformClick()
+                     WithDialog(Of Form)(AddressOf main.CITEM_TabColor.PerformClick, Sub(f)
+                                                                                        Dim small = Descendants(f).Where(Function(x) x.GetType().Name = "SmallColorControl").ElementAt(5)
+                                                                                        chosen = DirectCast(small.GetType().GetFields(Flags).First(Function(x) x.FieldType Is GetType(Color)).GetValue(small), Color)
+                                                                                        Click(small)
+                                                                                        FindButton(f, "OK").PerformClick()
+                                                                                    End Sub, Function(f) f.Text = "Color")
                      Assert.NotEqual(Color.Black, chosen)
                      Assert.Equal(chosen.ToArgb(), Tab(main).ForeColor.ToArgb())
 
                      Dim script = Application.StartupPath & "151472"
                      Try
-                         Reply("OK", seen)
-                         main.CITEM_OpenInExplorer.PerformClick()
-                         Reply("OK", seen)
-                         main.CITEM_OpenInCMD.PerformClick()
+                         AnswerMessages(AddressOf main.CITEM_OpenInExplorer.PerformClick, "OK", seen)
+                         AnswerMessages(AddressOf main.CITEM_OpenInCMD.PerformClick, "OK", seen)
                          Assert.Equal(6, seen.Count)
                          Assert.Equal("150892", seen(4))
                      Finally
