@@ -539,7 +539,8 @@ Public Class cTabPage
     Public Function LoadFileUNI(ByVal path As String) As Boolean
         Try
             With RTB22
-                RTB22.LoadFile(path, RichTextBoxStreamType.UnicodePlainText)
+                ' Read here rather than by LoadFile, which under Mono takes Unicode plain text a byte at a time.
+                RTB22.Text = IO.File.ReadAllText(path, System.Text.Encoding.Unicode)
             End With
             Return True
         Catch ex As Exception
@@ -565,7 +566,8 @@ Public Class cTabPage
     ''' </summary>
     Public Function SaveFileTXT(ByVal path As String) As Boolean
         Try
-            RTB22.SaveFile(path, RichTextBoxStreamType.PlainText)
+            ' Written as UTF-8, the encoding the menu names; Mono's SaveFile writes plain text as ASCII.
+            IO.File.WriteAllText(path, RTB22.Text)
             Return True
         Catch ex As Exception
             WriteError(ex.Message, ErrorType.tError, Nothing, MessageBoxButtons.OK)

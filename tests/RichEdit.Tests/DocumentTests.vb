@@ -102,16 +102,16 @@ Public Class DocumentTests
 
                      main.ITEM_PlainText.PerformClick()
                      main.ITEM_NewTab.PerformClick()
-                     Ui.Editor(main).Text = "plain words"
+                     Ui.Editor(main).Text = "plain Grüße"
                      Directory.CreateDirectory(Path.Combine(dir, "sub"))
                      Dim txt = Doc(Path.Combine("sub", "doc.txt"))
                      AnswerFile(txt)
                      main.ITEM_CurrentFile.PerformClick()
-                     Assert.Equal("plain words", File.ReadAllText(txt).TrimEnd())
+                     Assert.Equal("plain Grüße", File.ReadAllText(txt).TrimEnd())
 
                      main.ITEM_PlainTextUni.PerformClick()
                      main.ITEM_NewTab.PerformClick()
-                     Ui.Editor(main).Text = "wide"
+                     Ui.Editor(main).Text = "wide ü"
                      Dim uni = Doc("wide.txt")
                      AnswerFile(uni)
                      main.ITEM_CurrentFile.PerformClick()
@@ -137,6 +137,10 @@ Public Class DocumentTests
                      AnswerFile(utf8)
                      main.ITEM_FromFile.PerformClick()
                      Assert.Equal("Grüße €", Ui.Editor(main).Text.TrimEnd())
+                     main.ITEM_PlainTextUni.PerformClick()
+                     AnswerFile(uni)
+                     main.ITEM_FromFile.PerformClick()
+                     Assert.Equal("wide ü", Ui.Editor(main).Text.TrimEnd())
                  End Sub)
     End Sub
 
