@@ -79,8 +79,9 @@ Friend Module Ui
     Function Start(Optional ByVal settings As String = Nothing) As Mini_SC_Edit.FrmMainForm
         For Each name As String In {"SCE_Settings.ini", "SCE_Recent Files.xml"}
             Dim file As String = Path.Combine(Application.StartupPath, name)
-            If Not IO.File.Exists(file & ".orig") Then IO.File.Copy(file, file & ".orig")
-            IO.File.Copy(file & ".orig", file, True)
+            If Not IO.File.Exists(file & ".orig") Then IO.File.WriteAllBytes(file & ".orig", IO.File.ReadAllBytes(file))
+            ' Read and written rather than File.Copy, whose sendfile loop under Mono was once seen to spin for ever.
+            IO.File.WriteAllBytes(file, IO.File.ReadAllBytes(file & ".orig"))
         Next
         If settings IsNot Nothing Then IO.File.AppendAllText(Path.Combine(Application.StartupPath, "SCE_Settings.ini"), settings)
         Dim form = Mini_SC_Edit.My.MyProject.Forms.FrmMainForm

@@ -93,8 +93,9 @@ Friend Module Ui
     ''' <summary>Puts back the settings and data files that ship with the program.</summary>
     Sub Restore()
         For Each name As String In Files
-            If Not File.Exists(Setting(name) & ".orig") Then File.Copy(Setting(name), Setting(name) & ".orig")
-            File.Copy(Setting(name) & ".orig", Setting(name), True)
+            If Not File.Exists(Setting(name) & ".orig") Then File.WriteAllBytes(Setting(name) & ".orig", File.ReadAllBytes(Setting(name)))
+            ' Read and written rather than File.Copy, whose sendfile loop under Mono was once seen to spin for ever.
+            File.WriteAllBytes(Setting(name), File.ReadAllBytes(Setting(name) & ".orig"))
         Next
     End Sub
 
