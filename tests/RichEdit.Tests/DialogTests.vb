@@ -394,21 +394,14 @@ Public Class DialogTests
         File.WriteAllText(target, "{\rtf1 1}")
         Dim info As New ProcessStartInfo("mono", "xunit.console.exe RichEdit.Tests.dll -noappdomain -noshadow -method RichEdit.Tests.DialogTests.SaveOnCloseNoEndsTheProgramWithoutSaving") With {.WorkingDirectory = Application.StartupPath, .UseShellExecute = False, .RedirectStandardOutput = True}
         info.EnvironmentVariables("RE12_NO") = target
-        ' Mono can take long to shut down after End: the runner is stopped once the program has ended.
-        Dim output As New Text.StringBuilder, ended As New Threading.ManualResetEvent(False)
-        Using runner As New Process With {.StartInfo = info}
-            AddHandler runner.OutputDataReceived, Sub(s, e)
-                                                      output.AppendLine(e.Data)
-                                                      If e.Data Is Nothing OrElse e.Data = "Program ended" Then ended.Set()
-                                                  End Sub
-            runner.Start()
-            runner.BeginOutputReadLine()
-            ended.WaitOne(120000)
-            If Not runner.HasExited Then runner.Kill()
+        Dim output As String
+        Using runner = Process.Start(info)
+            output = runner.StandardOutput.ReadToEnd()
+            runner.WaitForExit()
         End Using
-        Assert.Contains("Program ended", output.ToString())
-        Assert.DoesNotContain("Finished:", output.ToString())
-        Assert.Equal("{\rtf1 1}", File.ReadAllText(target))
+        Assert.Contains("Program ended", output)
+        Assert.DoesNotContain("Finished:", output)
+        Assert.True("{\rtf1 1}" = File.ReadAllText(target), output)
     End Sub
 
     <Fact>
