@@ -36,22 +36,16 @@ Public Class EditingTests
 
     <Fact>
     Public Sub WordWrapAndLineNumbersAreRestoredAtNextStartAndBookmarksDialogOpens()
-        Dim ini As String = Nothing
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Assert.True(f.WordWrapMenuItem.Checked AndAlso f.FastColoredTextBox1.WordWrap AndAlso f.ToolBarButton15.Pushed)
-                       Assert.True(f.MenuItem17.Checked AndAlso f.FastColoredTextBox1.ShowLineNumbers)
-                       f.WordWrapMenuItem.PerformClick()
-                       f.MenuItem17.PerformClick()
-                       Assert.False(f.FastColoredTextBox1.WordWrap OrElse f.ToolBarButton15.Pushed OrElse f.FastColoredTextBox1.ShowLineNumbers)
-                   Finally
-                       Ui.Close(f)
-                   End Try
-                   Assert.Equal("False", IniValue("HeadBooleans", "WordWrap"))
-                   Assert.Equal("False", IniValue("HeadBooleans", "LineNum"))
-                   ini = File.ReadAllText(IniFile)
+        Ui.WithForm(Nothing, Sub(f)
+                   Assert.True(f.WordWrapMenuItem.Checked AndAlso f.FastColoredTextBox1.WordWrap AndAlso f.ToolBarButton15.Pushed)
+                   Assert.True(f.MenuItem17.Checked AndAlso f.FastColoredTextBox1.ShowLineNumbers)
+                   f.WordWrapMenuItem.PerformClick()
+                   f.MenuItem17.PerformClick()
+                   Assert.False(f.FastColoredTextBox1.WordWrap OrElse f.ToolBarButton15.Pushed OrElse f.FastColoredTextBox1.ShowLineNumbers)
                End Sub)
+        Assert.Equal("False", IniValue("HeadBooleans", "WordWrap"))
+        Assert.Equal("False", IniValue("HeadBooleans", "LineNum"))
+        Dim ini = File.ReadAllText(IniFile)
         Ui.WithForm(Section(ini, "HeadBooleans"), Sub(f)
                    Assert.False(f.WordWrapMenuItem.Checked OrElse f.FastColoredTextBox1.WordWrap OrElse f.ToolBarButton15.Pushed)
                    Assert.False(f.MenuItem17.Checked OrElse f.FastColoredTextBox1.ShowLineNumbers)
@@ -77,37 +71,31 @@ Public Class EditingTests
 
     <Fact>
     Public Sub EveryToggleIsSavedAndRestoredAtNextStart()
-        Dim ini As String = Nothing
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       Assert.False(f.TopMost OrElse tb.VirtualSpace OrElse tb.WideCaret)
-                       Assert.True(tb.ShowFoldingLines AndAlso tb.AutoCompleteBrackets AndAlso f.ToolBar1.Visible AndAlso f.StatusBar1.Visible)
-                       Assert.Equal(Color.DimGray, tb.CurrentLineColor)
-                       Assert.Equal(BracketsHighlightStrategy.Strategy1, tb.BracketsHighlightStrategy)
-                       For Each item As MenuItem In {f.MenuItem14, f.MenuItem43, f.MenuItem171, f.MenuItem48, f.MenuItem50, f.MenuItem146, f.MenuItem73, f.MenuItem157, f.MenuItem162, f.MenuItem135}
-                           item.PerformClick()
-                       Next
-                       Assert.True(f.TopMost AndAlso tb.VirtualSpace AndAlso tb.WideCaret)
-                       Assert.False(tb.ShowFoldingLines OrElse tb.AutoCompleteBrackets OrElse f.ToolBar1.Visible OrElse f.StatusBar1.Visible)
-                       Assert.Equal(Color.Transparent, tb.CurrentLineColor)
-                       Assert.Equal(BracketsHighlightStrategy.Strategy2, tb.BracketsHighlightStrategy)
-                       Assert.False(f.MenuItem161.Checked)
-                       ' the same choice again changes nothing
-                       f.MenuItem162.PerformClick()
-                       Assert.True(f.MenuItem162.Checked)
-                   Finally
-                       Ui.Close(f)
-                   End Try
-                   For Each kv In {"TopMost=True", "VirSpace=True", "WideCaret=True", "FoldLines=False", "HighlightCurrent=False", "AutoCompleteBrackets=False", "VisibleToolbar=False", "VisibleStatusbar=False"}
-                       Assert.Equal(kv.Split("="c)(1), IniValue("HeadBooleans", kv.Split("="c)(0)))
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   Assert.False(f.TopMost OrElse tb.VirtualSpace OrElse tb.WideCaret)
+                   Assert.True(tb.ShowFoldingLines AndAlso tb.AutoCompleteBrackets AndAlso f.ToolBar1.Visible AndAlso f.StatusBar1.Visible)
+                   Assert.Equal(Color.DimGray, tb.CurrentLineColor)
+                   Assert.Equal(BracketsHighlightStrategy.Strategy1, tb.BracketsHighlightStrategy)
+                   For Each item As MenuItem In {f.MenuItem14, f.MenuItem43, f.MenuItem171, f.MenuItem48, f.MenuItem50, f.MenuItem146, f.MenuItem73, f.MenuItem157, f.MenuItem162, f.MenuItem135}
+                       item.PerformClick()
                    Next
-                   Assert.Equal("True", IniValue("GeneralSettings", "BracketsHighlightOutside"))
-                   Assert.Equal("False", IniValue("GeneralSettings", "BracketsHighlightInside"))
-                   Assert.Equal("True", IniValue("GeneralSettings", "AutoOpenLastFile"))
-                   ini = File.ReadAllText(IniFile)
+                   Assert.True(f.TopMost AndAlso tb.VirtualSpace AndAlso tb.WideCaret)
+                   Assert.False(tb.ShowFoldingLines OrElse tb.AutoCompleteBrackets OrElse f.ToolBar1.Visible OrElse f.StatusBar1.Visible)
+                   Assert.Equal(Color.Transparent, tb.CurrentLineColor)
+                   Assert.Equal(BracketsHighlightStrategy.Strategy2, tb.BracketsHighlightStrategy)
+                   Assert.False(f.MenuItem161.Checked)
+                   ' the same choice again changes nothing
+                   f.MenuItem162.PerformClick()
+                   Assert.True(f.MenuItem162.Checked)
                End Sub)
+        For Each kv In {"TopMost=True", "VirSpace=True", "WideCaret=True", "FoldLines=False", "HighlightCurrent=False", "AutoCompleteBrackets=False", "VisibleToolbar=False", "VisibleStatusbar=False"}
+            Assert.Equal(kv.Split("="c)(1), IniValue("HeadBooleans", kv.Split("="c)(0)))
+        Next
+        Assert.Equal("True", IniValue("GeneralSettings", "BracketsHighlightOutside"))
+        Assert.Equal("False", IniValue("GeneralSettings", "BracketsHighlightInside"))
+        Assert.Equal("True", IniValue("GeneralSettings", "AutoOpenLastFile"))
+        Dim ini = File.ReadAllText(IniFile)
         Ui.WithForm(Section(ini, "HeadBooleans") & Section(ini, "GeneralSettings"), Sub(f)
                    Dim tb = f.FastColoredTextBox1
                    For Each item As MenuItem In {f.MenuItem14, f.MenuItem43, f.MenuItem171, f.MenuItem162, f.MenuItem135}
@@ -549,24 +537,18 @@ Public Class EditingTests
 
     <Fact>
     Public Sub TextAreaThemesAreSavedAndLoaded()
-        Dim ini As String = Nothing
-        Ui.Run(Sub()
-                   Dim f As FrmMainForm = Ui.Start()
-                   Try
-                       Dim tb = f.FastColoredTextBox1
-                       Assert.Equal(Color.White.ToArgb(), tb.BackColor.ToArgb())
-                       f.MenuItem152.PerformClick()
-                       Assert.True(f.MenuItem152.Checked AndAlso Not f.MenuItem150.Checked)
-                       Assert.Equal(Color.Black.ToArgb(), tb.BackColor.ToArgb())
-                       Assert.Equal(Color.Khaki, tb.CurrentLineColor)
-                       Assert.Equal(Color.Black.ToArgb().ToString(), IniValue("Color Scheme - Dark", "BackColor"))
-                       Assert.Equal("True", IniValue("Theme Style", "Dark"))
-                       Assert.Equal("False", IniValue("Theme Style", "Light"))
-                   Finally
-                       Ui.Close(f)
-                   End Try
-                   ini = File.ReadAllText(IniFile)
+        Ui.WithForm(Nothing, Sub(f)
+                   Dim tb = f.FastColoredTextBox1
+                   Assert.Equal(Color.White.ToArgb(), tb.BackColor.ToArgb())
+                   f.MenuItem152.PerformClick()
+                   Assert.True(f.MenuItem152.Checked AndAlso Not f.MenuItem150.Checked)
+                   Assert.Equal(Color.Black.ToArgb(), tb.BackColor.ToArgb())
+                   Assert.Equal(Color.Khaki, tb.CurrentLineColor)
+                   Assert.Equal(Color.Black.ToArgb().ToString(), IniValue("Color Scheme - Dark", "BackColor"))
+                   Assert.Equal("True", IniValue("Theme Style", "Dark"))
+                   Assert.Equal("False", IniValue("Theme Style", "Light"))
                End Sub)
+        Dim ini = File.ReadAllText(IniFile)
         Ui.Run(Sub()
                    Dim f As FrmMainForm = Ui.Start()
                    Try
