@@ -126,10 +126,9 @@ Partial Public Class FrmMainForm
 
         Coordinates = Mid(StrFullPath, LocationOf_ + 1)
 
-        ' The path is added to the recent-files menu only after OpenMyFile returns, so an
-        ' exception while opening leaves the list unchanged.
-        OpenMyFile(StrFullPath)
-        Me.mruList.AddItem(StrFullPath)
+        ' The path is added to the recent-files menu only when OpenMyFile could read it, so a
+        ' file that can't be opened leaves the list unchanged.
+        If OpenMyFile(StrFullPath) Then Me.mruList.AddItem(StrFullPath)
         CurrentSyntax()
 
         Return Coordinates

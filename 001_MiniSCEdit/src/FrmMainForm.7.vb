@@ -139,29 +139,41 @@ Partial Public Class FrmMainForm
     ''' <summary>
     ''' Loads a file into the editor's single tab and picks the syntax whose Open dialog filter
     ''' entry lists its extension (the entries follow the Language menu), TXT when none does.
+    ''' A file that can't be read is reported and leaves the document as it was (False).
     ''' </summary>
-    Private Sub OpenMyFile(ByVal path As String)
-        If checkExisting(path) Then Exit Sub
+    Private Function OpenMyFile(ByVal path As String) As Boolean
+        If checkExisting(path) Then Return True
         Dim syntaxItems() As MenuItem = {Custom1, AdaSyntaxMenuItem, AsmSyntaxMenuItem, AUTOIT1, Batch1, Csharp1, CppMenuItem, CSS1, EIFFEL1, HASKELL1, HtmlMenuItem, InfSyntaxMenuItem, IniMenuItem, JavaScriptMenuItem, LISP1, LuaMenuItem, ObjectiveCMenuItem, PASCAL1, PERL1, PhpMenuItem, PYTHON1, SCALA1, SHELL1, SQL1, VisualBasicMenuItem, VhdlSyntaxMenuItem, XML1}
         Dim filters() As String = ofd.Filter.Split("|"c)
         Dim syntax As MenuItem = Custom1
         For i As Integer = 0 To syntaxItems.Length - 1
             If filters(i * 2 + 1).Split(";"c).Contains("*" & IO.Path.GetExtension(path).ToLower()) Then syntax = syntaxItems(i)
         Next
-        FastColoredTextBox1.Text = File.ReadAllText(path)
+        Try
+            FastColoredTextBox1.Text = File.ReadAllText(path)
+        Catch ex As Exception
+            WriteError(ex.Message)
+            Return False
+        End Try
         syntax.PerformClick()
         FastColoredTextBox1.ClearUndo()
         FastColoredTextBox1.IsChanged = False
         FaTabStripItem1.Tag = path
         FaTabStripItem1.Title = IO.Path.GetFileName(path)
+        MenuItem1_Popup(Nothing, Nothing)
         INIWrite(App_Path() & "/SCE_Settings.ini", "MISC", "LastOpenedFile", path)
-    End Sub
+        Return True
+    End Function
 
     Private Sub MenuItem23_Click(ByVal sender As System.Object,
                                  ByVal e As System.EventArgs) Handles MenuItem23.Click 'Open
+        If FastColoredTextBox1.IsChanged = True Then
+            Dim result As DialogResult = MessageBox.Show("Do you want save " & TabControl1.SelectedItem.Title & " ?", "Save", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information)
+            If result = Windows.Forms.DialogResult.Cancel Then Exit Sub
+            If result = Windows.Forms.DialogResult.Yes Then Save(TabControl1.SelectedItem)
+        End If
         If ofd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            OpenMyFile(ofd.FileName)
-            mruList.AddItem(ofd.FileName)
+            If OpenMyFile(ofd.FileName) Then mruList.AddItem(ofd.FileName)
             CurrentSyntax()
         End If
     End Sub
@@ -295,6 +307,7 @@ Partial Public Class FrmMainForm
             ' even if the write fails and the user chooses Cancel.
             tab.Title = Path.GetFileName(sfd.FileName)
             tab.Tag = sfd.FileName
+            MenuItem1_Popup(Nothing, Nothing)
             mruList.AddItem(sfd.FileName)
         End If
         Try
@@ -575,6 +588,7 @@ Partial Public Class FrmMainForm
         FastColoredTextBox1.ClearUndo()
         FaTabStripItem1.Tag = Nothing
         FaTabStripItem1.Title = "Untitled"
+        MenuItem1_Popup(Nothing, Nothing)
         Me.Text = "Mini SC Edit"
         If FastColoredTextBox1.UndoEnabled = True Then
             ToolBarButton6.Enabled = True

@@ -14,6 +14,12 @@ Namespace FastColoredTextBoxNS
             Inherits RichTextBox
             Friend Owner As FastColoredTextBox
 
+            ''' <summary>Mono's RichTextBox selects too little, or nothing, where a selection is already there: it is taken away first.</summary>
+            Public Shadows Sub [Select](start As Integer, length As Integer)
+                SelectionLength = 0
+                MyBase.Select(start, length)
+            End Sub
+
             Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
                 If Owner.HandleKey(keyData) Then Return True
                 Return MyBase.ProcessCmdKey(msg, keyData)
@@ -199,8 +205,9 @@ Namespace FastColoredTextBoxNS
             Return p
         End Function
 
+        ''' <summary>Mono's RichTextBox counts each line break in SelectionLength twice; the selected text's length is right.</summary>
         Private Sub SyncSelection()
-            Dim s As Integer = Math.Min(Box.SelectionStart, txt.Length), e As Integer = Math.Min(s + Box.SelectionLength, txt.Length)
+            Dim s As Integer = Math.Min(Box.SelectionStart, txt.Length), e As Integer = Math.Min(s + Box.SelectedText.Length, txt.Length)
             If Math.Min(caretIdx, anchorIdx) = s AndAlso Math.Max(caretIdx, anchorIdx) = e Then Return
             If anchorIdx = e Then
                 caretIdx = s
@@ -418,6 +425,11 @@ Namespace FastColoredTextBoxNS
             Set(value As String)
                 value = If(value, "")
                 If value = Text AndAlso value <> "" Then Return
+                ' Line marks, folds and bookmarks belong to the text they were set on and go with it.
+                For k As Integer = 0 To lines.Count - 1
+                    lines(k) = New Line(Me)
+                Next
+                _bookmarks.Clear()
                 ReplaceText(0, txt.Length, value, force:=True)
                 GoHome()
             End Set
@@ -454,7 +466,7 @@ Namespace FastColoredTextBoxNS
         End Sub
 
         Public Sub Clear()
-            ReplaceText(0, txt.Length, "", force:=True)
+            Text = ""
             ClearUndo()
         End Sub
 
@@ -610,9 +622,9 @@ Namespace FastColoredTextBoxNS
                     Redo()
                 Case Keys.Control Or Keys.C, Keys.Control Or Keys.Insert
                     Copy()
-                Case Keys.Control Or Keys.X, Keys.Shift Or Keys.Delete
+                Case Keys.Control Or Keys.X
                     Cut()
-                Case Keys.Control Or Keys.V, Keys.Shift Or Keys.Insert
+                Case Keys.Control Or Keys.V
                     Paste()
                 Case Keys.Control Or Keys.A
                     SelectAll()
@@ -807,7 +819,7 @@ Namespace FastColoredTextBoxNS
             While rendered.Count < txt.Length
                 rendered.Add(New CharView())
             End While
-            Dim s0 As Integer = Box.SelectionStart, l0 As Integer = Box.SelectionLength
+            Dim s0 As Integer = Box.SelectionStart, l0 As Integer = Box.SelectedText.Length
             Dim touched As Boolean = False
             suppress += 1
             ' Mono's RichTextBox: a selection across a line break formats a character too many and can fail

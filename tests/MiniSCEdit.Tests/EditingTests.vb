@@ -228,6 +228,16 @@ Public Class EditingTests
                    SelectText(f, 0, 0, 0, 0)
                    f.MenuItem92.PerformClick()
                    Assert.Equal("a" & vbLf & "b" & vbLf & "c", Txt(f))
+                   ' whole lines selected move as one block, one line
+                   f.FastColoredTextBox1.Text = "l0" & vbLf & "l1" & vbLf & "l2" & vbLf & "l3" & vbLf & "l4"
+                   SelectText(f, 1, 0, 2, 2)
+                   f.MenuItem92.PerformClick()
+                   Assert.Equal("l1" & vbLf & "l2" & vbLf & "l0" & vbLf & "l3" & vbLf & "l4", Txt(f))
+                   f.MenuItem92.PerformClick()
+                   Assert.Equal("l1" & vbLf & "l2" & vbLf & "l0" & vbLf & "l3" & vbLf & "l4", Txt(f))
+                   f.MenuItem93.PerformClick()
+                   f.MenuItem93.PerformClick()
+                   Assert.Equal("l0" & vbLf & "l3" & vbLf & "l1" & vbLf & "l2" & vbLf & "l4", Txt(f))
                End Sub)
     End Sub
 
@@ -315,6 +325,12 @@ Public Class EditingTests
                    ' a line with no indent: decreasing it changes nothing
                    SelectText(f, 0, 0, 0, 0)
                    f.MenuItem35.PerformClick()
+                   Assert.Equal("void f() {" & vbLf & "    x();" & vbLf & "}", Txt(f))
+                   ' by their keys, Shift+Insert and Shift+Delete, with text on the clipboard
+                   Clipboard.SetText("pasted")
+                   Ui.Key(f.FastColoredTextBox1, Keys.Shift Or Keys.Insert)
+                   Assert.Equal("    void f() {" & vbLf & "    x();" & vbLf & "}", Txt(f))
+                   Ui.Key(f.FastColoredTextBox1, Keys.Shift Or Keys.Delete)
                    Assert.Equal("void f() {" & vbLf & "    x();" & vbLf & "}", Txt(f))
                End Sub)
     End Sub
@@ -457,11 +473,9 @@ Public Class EditingTests
                    Assert.True(tb.VirtualSpace)
                    tb.Text = "ab"
                    tb.GoEnd()
-                   Dim box = tb.Controls.OfType(Of RichTextBox)().First()
-                   box.Focus()
-                   For i As Integer = 1 To 2
-                       GetType(Control).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New Message(), Keys.Right})
-                   Next
+                   tb.Controls.OfType(Of RichTextBox)().First().Focus()
+                   Ui.Key(tb, Keys.Right)
+                   Ui.Key(tb, Keys.Right)
                    Ui.Type(tb, "c")
                    Assert.Equal("ab  c", Txt(f))
                    f.MenuItem161.PerformClick()
@@ -703,6 +717,12 @@ Public Class EditingTests
                    Assert.Equal("a" & vbLf & "c", Txt(f))
                    f.SelectAllToolStripMenuItem1.PerformClick()
                    Assert.Equal(Txt(f), tb.SelectedText.Replace(vbCr, ""))
+                   ' a mark goes with its text: New Document leaves none
+                   SelectText(f, 0, 0, 0, 0)
+                   f.MenuItem62.PerformClick()
+                   Dialogs.Answer("No")
+                   f.MenuItem66.PerformClick()
+                   Assert.Null(tb(0).BackgroundBrush)
                End Sub)
     End Sub
 

@@ -105,8 +105,9 @@ Public Class FileTests
                    Assert.False(f.FastColoredTextBox1.IsChanged)
                    Assert.Equal(file, Ini(f, "MISC", "LastOpenedFile"))
                    Assert.Equal(file, f.MenuItem127.MenuItems(0).Tag)
-                   ' The same file again: a warning, nothing reopened.
+                   ' The same file again: not saved (No), then a warning, nothing reopened.
                    f.FastColoredTextBox1.Text = "edited"
+                   Dialogs.Answer("No")
                    Dialogs.Answer("OK")
                    OpenByMenu(f, file)
                    Pump()
@@ -118,6 +119,73 @@ Public Class FileTests
                    Dialogs.Answer("Yes")
                    f.MenuItem89.PerformClick()
                    Assert.Equal("class B { }", f.FastColoredTextBox1.Text)
+                   Assert.False(f.FastColoredTextBox1.IsChanged)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpenAsksToSaveAChangedDocumentFirst()
+        Dim dir As String = NewFolder()
+        Dim second As String = NewFile(dir, "second.txt", "two"), third As String = NewFile(dir, "third.txt", "three")
+        Ui.WithForm(Nothing, Sub(f)
+                   f.FastColoredTextBox1.Text = "draft"
+                   ' Cancel keeps the document and shows no Open dialog: the answer armed here is taken by No's dialog.
+                   Dialogs.AnswerFile(second)
+                   Assert.Equal({"Do you want save Untitled ?"}, AnswerMessages(AddressOf f.MenuItem23.PerformClick, "Cancel"))
+                   Assert.Equal("draft", f.FastColoredTextBox1.Text)
+                   AnswerMessages(AddressOf f.MenuItem23.PerformClick, "No")
+                   Assert.Equal("two", f.FastColoredTextBox1.Text)
+                   f.FastColoredTextBox1.Text = "edited"
+                   Dialogs.AnswerFile(third)
+                   AnswerMessages(AddressOf f.MenuItem23.PerformClick, "Yes")
+                   Assert.Equal("edited", IO.File.ReadAllText(second))
+                   Assert.Equal("three", f.FastColoredTextBox1.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AFileThatCannotBeReadIsReportedAndLeavesTheDocument()
+        Ui.Run(Sub()
+                   Dim dir As String = NewFolder()
+                   Dim missing As String = Path.Combine(dir, "missing.txt")
+                   Dim kept As String = NewFile(dir, "kept.txt", "kept"), gone As String = NewFile(dir, "gone.txt", "gone")
+                   CommandLine(missing)
+                   Dim f As FrmMainForm = Nothing
+                   Try
+                       Assert.Contains(missing, AnswerMessages(Sub() f = Ui.Start()).Single())
+                   Finally
+                       CommandLine()
+                   End Try
+                   Try
+                       Assert.Equal("Untitled", f.FaTabStripItem1.Title)
+                       Assert.DoesNotContain(f.MenuItem127.MenuItems.Cast(Of MenuItem)(), Function(m) missing.Equals(m.Tag))
+                       Assert.NotEqual(missing, Ini(f, "MISC", "LastOpenedFile"))
+                       ' A recent file deleted after the start.
+                       OpenByMenu(f, gone)
+                       OpenByMenu(f, kept)
+                       IO.File.Delete(gone)
+                       Dim recent = f.MenuItem127.MenuItems.Cast(Of MenuItem)().Select(Function(m) m.Tag).ToList()
+                       Assert.Equal(gone, recent(1))
+                       Assert.Contains(gone, AnswerMessages(AddressOf f.MenuItem127.MenuItems(1).PerformClick).Single())
+                       Assert.Equal("kept", f.FastColoredTextBox1.Text)
+                       Assert.Equal("kept.txt", f.FaTabStripItem1.Title)
+                       Assert.Equal(kept, Ini(f, "MISC", "LastOpenedFile"))
+                       Assert.Equal(recent, f.MenuItem127.MenuItems.Cast(Of MenuItem)().Select(Function(m) m.Tag).ToList())
+                   Finally
+                       If f IsNot Nothing Then Ui.Close(f)
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveByItsKeyWritesAnOpenedFileBeforeTheFileMenuIsOpened()
+        Dim dir As String = NewFolder()
+        Dim file As String = NewFile(dir, "keyed.txt", "old")
+        Ui.WithForm(Nothing, Sub(f)
+                   OpenByMenu(f, file)
+                   f.FastColoredTextBox1.Text = "new"
+                   Ui.Key(f.FastColoredTextBox1, Keys.Control Or Keys.S)
+                   Assert.Equal("new", IO.File.ReadAllText(file))
                    Assert.False(f.FastColoredTextBox1.IsChanged)
                End Sub)
     End Sub

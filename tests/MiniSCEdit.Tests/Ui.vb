@@ -57,6 +57,13 @@ Friend Module Ui
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Presses a command key (with its modifiers) in the control's inner text box, as the keyboard does: the box, the editor and the form's menu shortcuts see it in turn.</summary>
+    Sub Key(ByVal editor As Control, ByVal keyData As Keys)
+        Dim box As Control = editor.Controls.OfType(Of TextBoxBase)().First()
+        GetType(Control).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New Message(), keyData})
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Shows the main form from the shipped settings (and those given), hands it to the test and closes it after.</summary>
     Sub WithForm(ByVal settings As String, ByVal action As Action(Of Mini_SC_Edit.FrmMainForm))
         Run(Sub()
