@@ -9,15 +9,14 @@ Public Class cTabPage
     Inherits TabPage
 
     ''' <summary>
-    ''' Makes itself the selected tab of FrmMain and attaches FrmMain's context menu, so FrmMain
-    ''' must already exist when a tab is created.
+    ''' Attaches FrmMain's context menu, so FrmMain must already exist when a tab is created; the
+    ''' caller selects the tab once it is in FrmMain's tab strip.
     ''' </summary>
     Public Sub New()
         ' Ushbu protseduraa Dizaynerga  talab qilinadi.
         InitializeComponent()
 
         ' InitializeComponent() chaqiruvini boshlang'ich protsedurani qo'shing
-        FrmMain.TabControl1.SelectedTab = Me
         RTB22.ContextMenuStrip = FrmMain.ContextMenuStrip2
         RTB22.Focus()
 

@@ -55,9 +55,9 @@ Public Class DocumentTests
                      ' The file gone before the start is left out; two are shown, then More..., a separator and Clear.
                      Assert.Equal({a, c}, recent().Take(2).Select(Function(i) CStr(i.Tag)))
                      Assert.Equal(5, recent().Count)
-                     ' A listed file deleted since: the load error, then the item's own error, no tab.
+                     ' A listed file deleted since: the load error only, no tab.
                      File.Delete(c)
-                     Assert.Equal("Something went wrong!", AnswerMessages(Sub() recent()(1).PerformClick()).Last())
+                     Assert.StartsWith("Could not open file", AnswerMessages(Sub() recent()(1).PerformClick()).Single())
                      Assert.Equal(1, main.TabControl1.TabCount)
                      recent()(0).PerformClick()
                      Assert.Equal("alpha", Ui.Editor(main).Text)

@@ -90,6 +90,37 @@ Public Class StartTests
                End Sub)
     End Sub
 
+    ''' <summary>A new tab is the one shown: the selected page is the only visible one, after a start with a file and after each job that opens a tab.</summary>
+    <Fact>
+    Public Sub EachNewTabIsTheOneShown()
+        Dim folder = NewFolder()
+        Try
+            Ui.Run(Sub()
+                       Try
+                           Dim a = Path.Combine(folder, "a.txt"), b = Path.Combine(folder, "b.txt")
+                           File.WriteAllText(a, "alpha")
+                           File.WriteAllText(b, "beta")
+                           Ui.Restore()
+                           File.AppendAllText(Ui.Setting("program.ini"), NoWelcome)
+                           Dim main = Assert.IsType(Of RichEdit.FrmMain)(Ui.StartAgain(a))
+                           Dim shown = Function() main.TabControl1.TabPages.Cast(Of TabPage)().Where(Function(p) p.Visible)
+                           Assert.Equal({main.TabControl1.TabPages(1)}, shown())
+                           Assert.Equal("alpha", Ui.Editor(main).Text.TrimEnd())
+                           Dialogs.AnswerFile(b)
+                           For Each item In {main.ITEM_NewTab, main.ITEM_FromFile, main.ITEM_DuplicateTab, main.ITEM_NewTabPaste}
+                               item.PerformClick()
+                               Assert.Equal({main.TabControl1.SelectedTab}, shown())
+                           Next
+                           Assert.Equal(6, main.TabControl1.TabCount)
+                       Finally
+                           Ui.Close()
+                       End Try
+                   End Sub)
+        Finally
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TypingMarksTheTabChanged()
         Ui.WithMain(NoWelcome, Sub(main)

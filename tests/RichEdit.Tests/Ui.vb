@@ -110,9 +110,9 @@ Friend Module Ui
     ''' Starts from the settings as they are: the start-up code decides between the welcome window
     ''' and the main window, which is shown (its Load runs) and returned.
     ''' </summary>
-    Function StartAgain() As Form
-        ' Started with no files on its command line, as the README's start command does (the runner's own arguments are not files).
-        GetType(Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(RichEdit.My.MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}))
+    Function StartAgain(ByVal ParamArray files As String()) As Form
+        ' Started with the given files on its command line, by default none, as the README's start command does (the runner's own arguments are not files).
+        GetType(Microsoft.VisualBasic.ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(RichEdit.My.MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)(files))
         app = New RichEdit.My.MyApplication()
         GetType(RichEdit.My.MyApplication).GetMethod("MyApplication_Startup", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, {app, Nothing})
         Dim form As Form = app.ApplicationContext.MainForm
