@@ -264,6 +264,9 @@ lo And &HFFFF)
 
         Dim r As Rectangle
         r = GetTabRect(id)
+        ' Mono's strip puts a tab that has scrolled out to the left of its one row at x -1, with no
+        ' height once the row is laid out again: that tab is not shown, so it is not drawn.
+        If r.X < 0 Then Exit Sub
 
         Dim bounds As Rectangle
         If Not vertical Then

@@ -408,6 +408,26 @@ Public Class DocumentTests
                  End Sub)
     End Sub
 
+    ''' <summary>More new tabs than one row holds: the strip scrolls to the selected tab and paints it and every other tab it shows.</summary>
+    <Fact>
+    Public Sub AnyNumberOfTabsOpensAndTheShownOnesArePainted()
+        WithMain(Sub(main)
+                     Dim strip = main.TabControl1
+                     For count As Integer = 2 To 20
+                         main.ITEM_NewTab.PerformClick()
+                     Next
+                     Assert.Equal(20, strip.TabCount)
+                     Using shot As New Bitmap(strip.Width, strip.Height)
+                         strip.DrawToBitmap(shot, New Rectangle(Point.Empty, strip.Size))
+                         Dim selected = strip.GetTabRect(strip.SelectedIndex)
+                         Assert.Equal(Color.Gray.ToArgb(), shot.GetPixel(selected.X + 1, selected.Y + 1).ToArgb())
+                         ' A shown tab left of it carries its caption's dark pixels.
+                         Dim other = strip.GetTabRect(strip.SelectedIndex - 1)
+                         Assert.Contains(Enumerable.Range(other.X, other.Width).Select(Function(x) shot.GetPixel(x, other.Y + other.Height \ 2).GetBrightness()), Function(b) b < 0.3)
+                     End Using
+                 End Sub)
+    End Sub
+
     <Fact>
     Public Sub AutosaveOnTheTimerAndOnLosingFocus()
         WithMain(Sub(main)
