@@ -212,9 +212,8 @@ Public Class DocumentTests
                      Finally
                          Array.ForEach(english, AddressOf File.Delete)
                      End Try
-                     ' With Remember set, the start clicks the stored language again.
+                     ' The start clicks the stored language again.
                      main.TurkishToolStripMenuItem.PerformClick()
-                     main.INIWrite(sett, "Language", "Remember", "True")
                      Ui.Close()
                      main = DirectCast(Ui.StartAgain(), RichEdit.FrmMain)
                      Assert.True(main.TurkishToolStripMenuItem.Checked)

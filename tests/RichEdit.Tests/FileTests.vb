@@ -67,6 +67,29 @@ Public Class FileTests
                    Assert.Equal(2, main.TabControl1.TabCount)
                End Sub)
     End Sub
+    ''' <summary>File > Open with several files chosen opens each in a tab and records the first as the last path; an already open one only gets its warning.</summary>
+    <Fact>
+    Public Sub OpenTakesSeveralFilesAtOnce()
+        Ui.WithMainIn(NoWelcome, Sub(main, folder)
+                   main.ITEM_PlainText.PerformClick()
+                   Dim names = {"a", "b", "c", "d"}.Select(Function(n) Path.Combine(folder, n & ".txt")).ToArray()
+                   For Each name In names
+                       File.WriteAllText(name, Path.GetFileName(name))
+                   Next
+                   Dim chosen = Function(files As String()) String.Join(" ", files.Select(Function(f) """" & f & """"))
+                   Dim opened = Function() main.TabControl1.TabPages.Cast(Of RichEdit.cTabPage)().Select(Function(t) Path.GetFileName(t.DocPath))
+                   Dim lastPath = Function() main.INIRead(Ui.Setting("INI.ini"), "Last-saved-document-path", "LSD-path")
+                   Dialogs.AnswerFile(chosen({names(0), names(1)}))
+                   main.ITEM_FromFile.PerformClick()
+                   Assert.Equal({"", "a.txt", "b.txt"}, opened())
+                   Assert.Equal(names(0), lastPath())
+                   ' Three, the first already open: its warning, then the other two.
+                   Dialogs.AnswerFile(chosen({names(1), names(2), names(3)}))
+                   Assert.Single(AnswerMessages(AddressOf main.ITEM_FromFile.PerformClick))
+                   Assert.Equal({"", "a.txt", "b.txt", "c.txt", "d.txt"}, opened())
+                   Assert.Equal(names(1), lastPath())
+               End Sub)
+    End Sub
     <Fact>
     Public Sub SaveACopyAndSaveAll()
         Ui.WithMainIn(NoWelcome, Sub(main, folder)

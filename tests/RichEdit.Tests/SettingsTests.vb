@@ -17,14 +17,12 @@ Public Class SettingsTests
         Return Assert.IsType(Of RichEdit.FrmMain)(Ui.StartAgain())
     End Function
 
-    ''' <summary>Starts RichEdit without the INI files that other tests leave, hands its main window to the test, closes it after and leaves none of those files.</summary>
+    ''' <summary>Starts RichEdit from the shipped settings, without the RichEdit.ini that other tests leave, hands its main window to the test, closes it after and leaves no RichEdit.ini.</summary>
     Private Sub WithFresh(ByVal body As Action(Of RichEdit.FrmMain))
         Try
-            File.Delete(Ui.Setting("Settings.ini"))
             File.Delete(Ui.Setting("RichEdit.ini"))
             Ui.WithMain(NoWelcome, body)
         Finally
-            File.Delete(Ui.Setting("Settings.ini"))
             File.Delete(Ui.Setting("RichEdit.ini"))
         End Try
     End Sub
@@ -314,11 +312,9 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub LanguageChosenInTheMenuComesBackWhenRemembered()
+    Public Sub LanguageChosenInTheMenuComesBack()
         WithFresh(Sub(main)
                    main.TurkishToolStripMenuItem.PerformClick()
-                   ' Nothing in the program writes "Remember"; it is set here by hand.
-                   File.WriteAllText(Ui.Setting("User-sett.ini"), File.ReadAllText(Ui.Setting("User-sett.ini")).Replace("[Language]", "[Language]" & vbCrLf & "Remember=True"))
                    main = Restart()
                    Assert.True(main.TurkishToolStripMenuItem.Checked)
                    Assert.False(main.ArabicToolStripMenuItem.Checked)

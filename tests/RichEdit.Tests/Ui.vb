@@ -9,7 +9,7 @@ Friend Module Ui
     Private pump As Control
     ' Keeps the started application, and so the one-instance lock it holds, alive.
     Private app As RichEdit.My.MyApplication
-    Friend ReadOnly Files As String() = {"program.ini", "INI.ini", "mru.indx", "User-sett.ini"}
+    Friend ReadOnly Files As String() = {"program.ini", "INI.ini", "mru.indx", "User-sett.ini", "Settings.ini"}
 
     Sub Run(ByVal action As Action)
         If pump Is Nothing Then
