@@ -10,12 +10,12 @@ Partial Public Class FrmMain
     Private Sub JoinLinesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_JoinLines.Click
         Try
             ' A stored value of "0" joins with the character of code 16. Any other value joins
-            ' with the custom separator, which falls back to CUSTOM_SEPARATOR. Only CR LF pairs
-            ' inside the selection are replaced.
+            ' with the custom separator, which falls back to CUSTOM_SEPARATOR. The line breaks
+            ' inside the selection are replaced, CR LF as well as LF alone.
             If INIRead(Application.StartupPath & DEFAULT_LANG_FILE, MNU_TEXT, ITEM_JoinSeparator, False) = "0" Then
-                DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText.Replace(ControlChars.CrLf, ChrW(16))
+                DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText.Replace(ControlChars.CrLf, ControlChars.Lf).Replace(ControlChars.Lf, ChrW(16))
             Else
-                DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText.Replace(ControlChars.CrLf, INIRead(Application.StartupPath & DEFAULT_LANG_FILE, MNU_TEXT, ITEM_CustomSeparator, CUSTOM_SEPARATOR))
+                DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText.Replace(ControlChars.CrLf, ControlChars.Lf).Replace(ControlChars.Lf, INIRead(Application.StartupPath & DEFAULT_LANG_FILE, MNU_TEXT, ITEM_CustomSeparator, CUSTOM_SEPARATOR))
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, Nothing)
@@ -50,11 +50,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub CompressLinesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_CompressLines.Click
-        ' Matches two or more CR LF pairs in a row. They are replaced with one, so "a" CR LF
-        ' CR LF "b" becomes "a" CR LF "b".
-        Dim blankLines As New Regex("(" + vbCrLf + "){2,}")
+        ' Matches two or more line breaks in a row, CR LF or LF alone, and keeps the last, so "a"
+        ' CR LF CR LF "b" becomes "a" CR LF "b" and "a" LF LF "b" becomes "a" LF "b".
+        Dim blankLines As New Regex("(" + vbCr + "?" + vbLf + "){2,}")
         If blankLines.IsMatch(DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText) Then
-            DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = blankLines.Replace(DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText, vbCrLf)
+            DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = blankLines.Replace(DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText, "$1")
         Else
             ' With no such run in the selection, only the selection is collapsed.
             DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionLength = 0
@@ -182,8 +182,8 @@ ByVal e As System.EventArgs) Handles ITEM_TrimTrailingSpaces.Click
     End Sub
 
     Private Sub EOLToSpaceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_EOLToSpace.Click
-        ' Whole document; only CR LF pairs become spaces.
-        DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).Text = DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).Text.Replace(ControlChars.CrLf, " ")
+        ' Whole document; each line break, CR LF or LF alone, becomes a space.
+        DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).Text = DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).Text.Replace(ControlChars.CrLf, ControlChars.Lf).Replace(ControlChars.Lf, " ")
     End Sub
 
     Private Sub TABToSpaceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_TABToSpace.Click
@@ -201,7 +201,7 @@ ByVal e As System.EventArgs) Handles ITEM_TrimTrailingSpaces.Click
     End Sub
 
     Private Sub NewLineToSpaceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_NewLineToSpace.Click
-        DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).Text = DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).Text.Replace(ControlChars.CrLf, " ")
+        DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).Text = DirectCast(Me.TabControl1.SelectedTab.Controls(0), RichTextBox).Text.Replace(ControlChars.CrLf, ControlChars.Lf).Replace(ControlChars.Lf, " ")
     End Sub
 
     Private Sub UpperCaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_UpperCase.Click

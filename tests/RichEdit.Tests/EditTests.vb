@@ -61,6 +61,31 @@ Public Class EditTests
                  End Sub)
     End Sub
 
+    ''' <summary>Typed lines are broken by LF alone: Join, Compress blank lines, EOL to space and New line to space act on them as on CR LF text.</summary>
+    <Fact>
+    Public Sub LineJobsOnTypedLines()
+        WithMain(Sub()
+                     Dim box = Ui.Editor(main)
+                     Dim typed = Function(text As String, item As MenuItem) As String
+                                     box.Clear()
+                                     Ui.Type(box, text)
+                                     box.SelectAll()
+                                     item.PerformClick()
+                                     Return box.Text
+                                 End Function
+                     Dim language = Ui.Setting("Language.ini")
+                     Try
+                         File.WriteAllText(language, "[Menu]" & vbCrLf & "CustomSeparator=;" & vbCrLf)
+                         Assert.Equal("one;two;three", typed("one" & vbCr & "two" & vbCr & "three", main.ITEM_JoinLines))
+                     Finally
+                         File.Delete(language)
+                     End Try
+                     Assert.Equal("one" & vbLf & "two", typed("one" & vbCr & vbCr & vbCr & "two", main.ITEM_CompressLines))
+                     Assert.Equal("one two three", typed("one" & vbCr & "two" & vbCr & "three", main.ITEM_EOLToSpace))
+                     Assert.Equal("one two three", typed("one" & vbCr & "two" & vbCr & "three", main.ITEM_NewLineToSpace))
+                 End Sub)
+    End Sub
+
     <Fact>
     Public Sub WhitespaceConversions()
         WithMain(Sub()
