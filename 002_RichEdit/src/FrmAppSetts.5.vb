@@ -5,8 +5,6 @@ Partial Public Class FrmAppSetts
     ''' Click fires only on user action, so loading this box from code writes nothing.
     ''' </summary>
     Private Sub CheckBox3_Click(sender As Object, e As EventArgs) Handles CB_ShowConfirmation.Click
-        ' Every option in this form is written with the same "Ayarlar" argument, which must match
-        ' wherever the values are read back.
         FrmMain.INIWrite(FrmMain.App_Path & SEP.Genel.CONFIGFILE, "AppSettings", "ExitConfirmation", CB_ShowConfirmation.Checked)
     End Sub
     ''' <summary>

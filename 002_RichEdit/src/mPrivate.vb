@@ -12,7 +12,7 @@ Friend Module mPrivate
     Friend Const MSTR_MIMETYPE As String = "File Association"
     Friend Const MSTR_DEFAULT As String = "AddToShell"
     Friend Const MSTR_IMGDEFAULT As String = "False"
-    ' Run command: FrmAppSetts.5.vb writes [RegisterRun] Ayarlar.
+    ' Run command: FrmAppSetts.5.vb writes [RegisterRun] AddToShell (MSTR_DEFAULT).
     Friend Const MSTR_FILEMMRUNCMDS As String = SEP.Genel.CONFIGFILE
     Friend Const MSTR_RUNCMD As String = "RegisterRun"
     Friend Const MSTR_IMGDEFAULTCMD As String = "False"
