@@ -130,7 +130,7 @@ Public Class FormatTests
         WithMain(Sub()
                      Dim wav = Path.Combine(Path.GetTempPath(), "SpeechSynthesizer.wav")
                      File.Delete(wav)
-                     box.Text = String.Join(" ", Enumerable.Repeat("Reading this text aloud.", 300))
+                     box.Text = String.Join(" ", Enumerable.Repeat("Reading this text aloud.", 3000))
                      Ui.Wait(500)
                      Assert.Equal("&Read Text Aloud", main.ITEM_ReadText.Text)
                      main.ITEM_ReadText.PerformClick()
