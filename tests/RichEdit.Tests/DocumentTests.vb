@@ -55,9 +55,9 @@ Public Class DocumentTests
                      ' The file gone before the start is left out; two are shown, then More..., a separator and Clear.
                      Assert.Equal({a, c}, recent().Take(2).Select(Function(i) CStr(i.Tag)))
                      Assert.Equal(5, recent().Count)
-                     ' A listed file deleted since: the load error, then the item's own error, no tab.
+                     ' A listed file deleted since: the load error only, no tab.
                      File.Delete(c)
-                     Assert.Equal("Something went wrong!", AnswerMessages(Sub() recent()(1).PerformClick()).Last())
+                     Assert.StartsWith("Could not open file", AnswerMessages(Sub() recent()(1).PerformClick()).Single())
                      Assert.Equal(1, main.TabControl1.TabCount)
                      recent()(0).PerformClick()
                      Assert.Equal("alpha", Ui.Editor(main).Text)
@@ -212,9 +212,8 @@ Public Class DocumentTests
                      Finally
                          Array.ForEach(english, AddressOf File.Delete)
                      End Try
-                     ' With Remember set, the start clicks the stored language again.
+                     ' The start clicks the stored language again.
                      main.TurkishToolStripMenuItem.PerformClick()
-                     main.INIWrite(sett, "Language", "Remember", "True")
                      Ui.Close()
                      main = DirectCast(Ui.StartAgain(), RichEdit.FrmMain)
                      Assert.True(main.TurkishToolStripMenuItem.Checked)
@@ -405,6 +404,26 @@ Public Class DocumentTests
                      Assert.Equal({third, dragged}, {strip.TabPages(1), strip.TabPages(2)})
                      Assert.Equal(3, strip.TabCount)
                      Assert.Same(dragged, strip.SelectedTab)
+                 End Sub)
+    End Sub
+
+    ''' <summary>More new tabs than one row holds: the strip scrolls to the selected tab and paints it and every other tab it shows.</summary>
+    <Fact>
+    Public Sub AnyNumberOfTabsOpensAndTheShownOnesArePainted()
+        WithMain(Sub(main)
+                     Dim strip = main.TabControl1
+                     For count As Integer = 2 To 20
+                         main.ITEM_NewTab.PerformClick()
+                     Next
+                     Assert.Equal(20, strip.TabCount)
+                     Using shot As New Bitmap(strip.Width, strip.Height)
+                         strip.DrawToBitmap(shot, New Rectangle(Point.Empty, strip.Size))
+                         Dim selected = strip.GetTabRect(strip.SelectedIndex)
+                         Assert.Equal(Color.Gray.ToArgb(), shot.GetPixel(selected.X + 1, selected.Y + 1).ToArgb())
+                         ' A shown tab left of it carries its caption's dark pixels.
+                         Dim other = strip.GetTabRect(strip.SelectedIndex - 1)
+                         Assert.Contains(Enumerable.Range(other.X, other.Width).Select(Function(x) shot.GetPixel(x, other.Y + other.Height \ 2).GetBrightness()), Function(b) b < 0.3)
+                     End Using
                  End Sub)
     End Sub
 
