@@ -14,6 +14,16 @@ Namespace FastColoredTextBoxNS
             Inherits RichTextBox
             Friend Owner As FastColoredTextBox
 
+            ''' <summary>Mono's RichTextBox counts each line break in SelectionLength twice; the selected text's length is right.</summary>
+            Public Shadows Property SelectionLength As Integer
+                Get
+                    Return SelectedText.Length
+                End Get
+                Set(value As Integer)
+                    MyBase.SelectionLength = value
+                End Set
+            End Property
+
             ''' <summary>Mono's RichTextBox selects too little, or nothing, where a selection is already there: it is taken away first.</summary>
             Public Shadows Sub [Select](start As Integer, length As Integer)
                 SelectionLength = 0
@@ -205,9 +215,8 @@ Namespace FastColoredTextBoxNS
             Return p
         End Function
 
-        ''' <summary>Mono's RichTextBox counts each line break in SelectionLength twice; the selected text's length is right.</summary>
         Private Sub SyncSelection()
-            Dim s As Integer = Math.Min(Box.SelectionStart, txt.Length), e As Integer = Math.Min(s + Box.SelectedText.Length, txt.Length)
+            Dim s As Integer = Math.Min(Box.SelectionStart, txt.Length), e As Integer = Math.Min(s + Box.SelectionLength, txt.Length)
             If Math.Min(caretIdx, anchorIdx) = s AndAlso Math.Max(caretIdx, anchorIdx) = e Then Return
             If anchorIdx = e Then
                 caretIdx = s
@@ -819,7 +828,7 @@ Namespace FastColoredTextBoxNS
             While rendered.Count < txt.Length
                 rendered.Add(New CharView())
             End While
-            Dim s0 As Integer = Box.SelectionStart, l0 As Integer = Box.SelectedText.Length
+            Dim s0 As Integer = Box.SelectionStart, l0 As Integer = Box.SelectionLength
             Dim touched As Boolean = False
             suppress += 1
             ' Mono's RichTextBox: a selection across a line break formats a character too many and can fail
