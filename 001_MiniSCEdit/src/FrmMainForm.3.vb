@@ -14,9 +14,11 @@ Partial Public Class FrmMainForm
             ' My.Application.CommandLineArgs leaves out the program path, so every entry is a user
             ' argument. With no arguments the loop does not run and the title stays as it is.
             FileExt = IO.Path.GetExtension(AllCMDArgs(I))
-            ' A listed extension only changes the window title; it does not select a syntax. With
-            ' several listed files the last one names the window. The match is on the whole
-            ' extension including its dot, so ".vhd" and ".vhdl" each need their own case.
+            ' A listed extension opens the file and names the window after it; a file that could
+            ' not be opened leaves the title as it was. With several listed files the last one
+            ' opened names the window. The match is on the whole extension including its dot, so
+            ' ".vhd" and ".vhdl" each need their own case.
+            Dim title As String = Me.Text
             Select Case FileExt
 
             Case ".txt"
@@ -103,6 +105,7 @@ Partial Public Class FrmMainForm
                 Custom1.PerformClick()
                 Exit Sub
             End Select
+            If Not AllCMDArgs(I).Equals(FaTabStripItem1.Tag) Then Me.Text = title
         Next
 
     End Sub

@@ -158,6 +158,7 @@ Public Class FileTests
                    End Try
                    Try
                        Assert.Equal("Untitled", f.FaTabStripItem1.Title)
+                       Assert.Equal("Mini SC Edit", f.Text)
                        Assert.DoesNotContain(f.MenuItem127.MenuItems.Cast(Of MenuItem)(), Function(m) missing.Equals(m.Tag))
                        Assert.NotEqual(missing, Ini(f, "MISC", "LastOpenedFile"))
                        ' A recent file deleted after the start.
