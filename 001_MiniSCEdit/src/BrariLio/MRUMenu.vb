@@ -283,11 +283,11 @@ Namespace BrariLio
 
                 Try
                     xDoc.Save(FileName)
-                Catch ex As XmlException
+                Catch ex As Exception When TypeOf ex Is XmlException OrElse TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
                     'Could not save the file
                     Dim ErrorEx As New MruException
                     ErrorEx.ErrorType = MruException.MruErrorType.NoSave
-                    ErrorEx.innerException = ex.Message & vbCr & ex.InnerException.ToString
+                    ErrorEx.innerException = ex.Message & If(ex.InnerException Is Nothing, "", vbCr & ex.InnerException.ToString)
                     ErrorEx.message = "Unable to save the MRU list to file"
 
                     RaiseEvent MruError(ErrorEx)
@@ -374,7 +374,10 @@ Namespace BrariLio
             For Each item As MruItem In _MruList
                 Dim index As Integer = _MruList.IndexOf(item) + 1
                 Dim itemText As String = "[" & index.ToString("D2") & "] " & item.Name
-                Dim measuredWidth As Integer = _frm.CreateGraphics.MeasureString(itemText, _listbox.Font).Width
+                Dim measuredWidth As Integer
+                Using g As Graphics = _frm.CreateGraphics
+                    measuredWidth = g.MeasureString(itemText, _listbox.Font).Width
+                End Using
                 If measuredWidth > maxLength Then
                     maxLength = measuredWidth
                 End If
@@ -399,6 +402,9 @@ Namespace BrariLio
             _frm.MinimumSize = New Size(_frm.Width, _frm.Height)
 
             _frm.ShowDialog(_owner)
+            _frm.Controls.Remove(_btnClear)
+            _frm.Controls.Remove(_btnOpen)
+            _frm.Dispose()
         End Sub
 
         Private Function transformPath(ByVal filePath As String, Optional ByVal Relative As Boolean = True) As String
@@ -414,10 +420,10 @@ Namespace BrariLio
                 Dim parts() As String = filePath.Split("\"c)
                 Dim refparts() As String = applicationPath.Split("\"c)
 
-                If Not parts(0) = refparts(0) Then Return returnVal 'Different drive so quit
+                If Not parts(0) = refparts(0) Then Return filePath 'Different drive so keep the absolute path
 
                 Dim differenceIndex As Integer = 1
-                For differenceIndex = 1 To Math.Max(parts.Length, refparts.Length) - 1
+                For differenceIndex = 1 To Math.Min(parts.Length, refparts.Length) - 2
                     If Not parts(differenceIndex) = refparts(differenceIndex) Then
                         'Found difference
                         Exit For
@@ -434,6 +440,7 @@ Namespace BrariLio
 
             Else
                 'Not relative so do the absolute conversion
+                If Path.IsPathRooted(filePath) Then Return filePath
                 returnVal = Path.GetFullPath(Path.Combine(applicationPath, "..\" & filePath))
             End If
 
