@@ -29,7 +29,8 @@ Partial Public Class FrmMainForm
     ''' </summary>
     Private Sub MenuItem147_Click(sender As Object, e As EventArgs) Handles MenuItem147.Click
         'append selected text to the clipboard
-        Clipboard.SetText(Clipboard.GetText & FastColoredTextBox1.SelectedText)
+        Dim appendedText As String = Clipboard.GetText & FastColoredTextBox1.SelectedText
+        If appendedText <> "" Then Clipboard.SetText(appendedText)
     End Sub
 
     ''' <summary>
@@ -217,6 +218,7 @@ Partial Public Class FrmMainForm
         While Not currWidth = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
             currWidth -= 1
             Me.Location = New Point(currWidth, currHeight)
+            Application.DoEvents()
         End While
     End Sub
 
