@@ -19,7 +19,7 @@ Partial Public Class FrmMainForm
             ' opened names the window. The match is on the whole extension including its dot, so
             ' ".vhd" and ".vhdl" each need their own case.
             Dim title As String = Me.Text
-            Select Case FileExt
+            Select Case FileExt.ToLowerInvariant()
 
             Case ".txt"
                 Me.Text = GetDoubleClickedFileName(AllCMDArgs(I)) & " - Mini SC Edit"
