@@ -84,7 +84,7 @@ Partial Public Class FrmMainForm
         Dim result As DialogResult = MessageBox.Show("Are you sure you would like to exit? Any changes to the current document will not be saved", "Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If result = DialogResult.No Then
         ElseIf result = DialogResult.Yes Then
-            End
+            Me.Close()
         End If
 
     End Sub
@@ -145,6 +145,9 @@ Partial Public Class FrmMainForm
             FastColoredTextBox1.InsertLinePrefix("' ")
         ElseIf VhdlSyntaxMenuItem.Checked = True Then
             FastColoredTextBox1.InsertLinePrefix("-- ")
+        ElseIf XML1.Checked = True Then
+            Dim stuff As String = "<!--" & vbCrLf & FastColoredTextBox1.SelectedText & vbCrLf & "-->"
+            FastColoredTextBox1.SelectedText = stuff
         End If
 
     End Sub
@@ -228,7 +231,7 @@ Partial Public Class FrmMainForm
 
 
         FastColoredTextBox1.Selection.Start = FastColoredTextBox1.Selection.End
-        FastColoredTextBox1.InsertText(vbCrLf & text)
+        FastColoredTextBox1.InsertText(text)
         FastColoredTextBox1.EndAutoUndo()
     End Sub
 
@@ -468,8 +471,11 @@ Partial Public Class FrmMainForm
         If FastColoredTextBox1.IsChanged = True Then
             Dim result As DialogResult = MessageBox.Show("Do you want save " & TabControl1.SelectedItem.Title & " ?", "Save", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             If result = DialogResult.Yes Then
-                Save(TabControl1.SelectedItem)
-                NewDoc()
+                If Save(TabControl1.SelectedItem) Then
+                    NewDoc()
+                Else
+                    e.Cancel = True
+                End If
             ElseIf result = DialogResult.Cancel Then
                 e.Cancel = True
             ElseIf result = DialogResult.No Then

@@ -213,7 +213,7 @@ Public Class EditingTests
                    Assert.Equal("one" & vbLf & "one" & vbLf & "two", Txt(f))
                    SelectText(f, 2, 0, 2, 0)
                    f.MenuItem47.PerformClick()
-                   Assert.Equal("one" & vbLf & "one" & vbLf & "// two" & vbLf & vbLf & "two", Txt(f))
+                   Assert.Equal("one" & vbLf & "one" & vbLf & "// two" & vbLf & "two", Txt(f))
                    f.FastColoredTextBox1.Text = "a" & vbLf & "b" & vbLf & "c"
                    SelectText(f, 1, 0, 1, 0)
                    f.MenuItem96.PerformClick()

@@ -388,14 +388,18 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>Exit ends the whole process, so Yes is answered in a second run of this test (SCE_EXIT_CHILD set) whose end is watched from here.</summary>
+    ''' <summary>Yes is answered in a second run of this test (SCE_EXIT_FILE set), so a program that ended at once would be seen from here; the window closes through its closing handler, which keeps the recent list.</summary>
     <Fact>
     Public Sub ExitAsksAndEndsTheProgram()
-        If Environment.GetEnvironmentVariable("SCE_EXIT_CHILD") = "1" Then
+        Dim file As String = Environment.GetEnvironmentVariable("SCE_EXIT_FILE")
+        If file IsNot Nothing Then
             Ui.Run(Sub()
                        Dim child As FrmMainForm = Ui.Start()
+                       OpenByMenu(child, file)
                        Dialogs.Answer("Yes")
                        child.MenuItem12.PerformClick()
+                       Assert.True(child.IsDisposed)
+                       Assert.Contains(file, IO.File.ReadAllText(Path.Combine(Application.StartupPath, "SCE_Recent Files.xml")))
                    End Sub)
             Return
         End If
@@ -405,13 +409,13 @@ Public Class FileTests
                    Assert.True(f.Visible)
                End Sub)
         Dim info As New ProcessStartInfo("mono", "xunit.console.exe MiniSCEdit.Tests.dll -noappdomain -noshadow -method MiniSCEdit.Tests.FileTests.ExitAsksAndEndsTheProgram") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Application.StartupPath}
-        info.EnvironmentVariables("SCE_EXIT_CHILD") = "1"
+        info.EnvironmentVariables("SCE_EXIT_FILE") = NewFile(NewFolder(), "last.txt", "x")
         Using p As Process = Process.Start(info)
             Dim output As String = p.StandardOutput.ReadToEnd()
             Assert.True(p.WaitForExit(60000))
             Assert.Equal(0, p.ExitCode)
             Assert.Contains("Starting:", output)
-            Assert.DoesNotContain("Total:", output)
+            Assert.Contains("Total: 1, Errors: 0, Failed: 0", output)
         End Using
     End Sub
 
