@@ -16,11 +16,13 @@ Partial Public Class FrmMainForm
                 .Filter = "PNG File (*.png)|*.png|JPEG File (*.jpg)|*.jpg|BMP File (*.bmp)|*.bmp"
                 Dim result As DialogResult = dlgR.ShowDialog()
                 If result = Windows.Forms.DialogResult.OK Then
-                    If .FileName.Length > 0 Then bmp.Save(.FileName)
+                    If .FileName.Length > 0 Then bmp.Save(.FileName, If(.FilterIndex = 2, System.Drawing.Imaging.ImageFormat.Jpeg, If(.FilterIndex = 3, System.Drawing.Imaging.ImageFormat.Bmp, System.Drawing.Imaging.ImageFormat.Png)))
                 End If
             End With
         Catch exp As Exception
             MsgBox(exp.Message, MsgBoxStyle.Exclamation)
+        Finally
+            bmp.Dispose()
         End Try
     End Sub
     Private Sub MenuItem107_Click(sender As System.Object, e As System.EventArgs) Handles MenuItem107.Click
@@ -327,7 +329,7 @@ Partial Public Class FrmMainForm
 
     Private Sub MenuItem133_Click(sender As System.Object, e As System.EventArgs) Handles MenuItem133.Click
         If Not FastColoredTextBox1 Is Nothing Then
-            Clipboard.SetText(FastColoredTextBox1.Rtf)
+            Clipboard.SetText(FastColoredTextBox1.Rtf, TextDataFormat.Rtf)
         End If
     End Sub
 

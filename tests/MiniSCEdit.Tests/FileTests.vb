@@ -432,12 +432,12 @@ Public Class FileTests
                    f.MenuItem141.PerformClick()
                    Assert.Equal(dir, Clipboard.GetText())
                    f.MenuItem133.PerformClick()
-                   Assert.StartsWith("{\rtf1", Clipboard.GetText())
-                   Assert.Contains("clip text", Clipboard.GetText())
+                   Assert.StartsWith("{\rtf1", Clipboard.GetText(TextDataFormat.Rtf))
+                   Assert.Contains("clip text", Clipboard.GetText(TextDataFormat.Rtf))
                    ' An untitled document has no path: the clipboard is left as it was.
                    f.MenuItem66.PerformClick()
                    f.MenuItem140.PerformClick()
-                   Assert.StartsWith("{\rtf1", Clipboard.GetText())
+                   Assert.StartsWith("{\rtf1", Clipboard.GetText(TextDataFormat.Rtf))
                End Sub)
     End Sub
 
