@@ -403,7 +403,7 @@ Partial Class FrmMainForm
         '
         Me.RedoToolStripMenuItem.Enabled = False
         Me.RedoToolStripMenuItem.Index = 1
-        Me.RedoToolStripMenuItem.Shortcut = System.Windows.Forms.Shortcut.CtrlR
+        Me.RedoToolStripMenuItem.Shortcut = System.Windows.Forms.Shortcut.CtrlY
         Me.RedoToolStripMenuItem.Text = "Redo"
         '
         'MenuItem21
