@@ -810,8 +810,8 @@ Partial Public Class FrmMainForm
             ' StartPosition only applies when the form is first shown and moves nothing on a
             ' visible form. The Left and Top lines above do the centering.
             Me.StartPosition = FormStartPosition.CenterScreen
-            ' TopMost is cleared whenever fullscreen is turned off.
-            Me.TopMost = False
+            ' TopMost goes back to the always-on-top entry's state whenever fullscreen is turned off.
+            Me.TopMost = MenuItem14.Checked
         End If
     End Sub
 #End Region
