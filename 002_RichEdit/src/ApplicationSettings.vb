@@ -94,9 +94,10 @@ Public Class ApplicationSettings
                 ' adding a second one.
                 regShell.SetValue("RichEdit", Application.ExecutablePath)
             Else
-                regShell = regKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce", True)
-                regShell.SetValue("RichEdit", "RichEdit")
+                regShell = regKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+                regShell.DeleteValue("RichEdit", False)
             End If
+            regShell.Close()
         End Set
     End Property
 
@@ -492,13 +493,13 @@ System.ComponentModel.Description("Controls whether to show a color choise")> _
     Public Sub ReadSettings()
         '--Read RichEdit Settings--'
         ChkESC2Exit = frmMain.INIRead(Application.StartupPath & "\INI.ini", "Exit", "Exit-Escape-key", False)
-        ' This is assigned to the field, not the property, so loading never writes to the Run or
-        ' RunOnce keys. The same applies to the two color dialog lines that follow, which means
-        ' ColorDialog1 keeps its own AllowFullOpen and FullOpen values until the grid sets them.
+        ' This is assigned to the field, not the property, so loading never writes to the Run
+        ' key. The two color dialog lines that follow go through their setters, so
+        ' ColorDialog1 gets the loaded AllowFullOpen and FullOpen values at once.
         ChkStartWithWinodws = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "APP_SWW", "SWWBool", False)
         '--Read Color Dialog Settings--'
-        ColorDialogAllowFullOpen = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "COLOR_Full", "FullBool", True)
-        ColorDialogFullOpen = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "COLOR_Open", "FullOpenBool", False)
+        Me.AllowFullOpen = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "COLOR_Full", "FullBool", True)
+        Me.FullOpen = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "COLOR_Open", "FullOpenBool", False)
         ' From here on, each value goes through its property setter, so it is applied to frmMain
         ' as soon as it is read.
         Me.AnyColor = frmMain.INIRead(Application.StartupPath & "\Settings.ini", "COLOR_ANY", "colorBool", False)
