@@ -263,10 +263,10 @@ Public Class MRUMenu
          xmlDoc.AppendChild(rootElement)
          Try
             xmlDoc.Save(FileName)
-         Catch ex As XmlException
+         Catch ex As Exception When TypeOf ex Is XmlException OrElse TypeOf ex Is IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
             Dim err As New MruException
             err.ErrorType = MruException.MruErrorType.NoSave
-            err.innerException = ex.Message & " // " + ex.InnerException.ToString
+            err.innerException = ex.Message & If(ex.InnerException Is Nothing, "", " // " + ex.InnerException.ToString)
             err.message = " MRU File not saved. Can't save to that location."
             RaiseEvent MruError(err)
          End Try
@@ -285,6 +285,10 @@ Public Class MRUMenu
    ''' <remarks></remarks> 
    Public Sub showFullList()
       'create the objects for the list of mru items
+      _frm.Controls.Remove(_btnClear)
+      _frm.Controls.Remove(_btnOpen)
+      _frm.Dispose()
+      _listbox.Dispose()
       _frm = New Form
       ' Assigning to the WithEvents fields moves the Handles wiring to the new instances. The two
       ' buttons are reused and moved onto each new form.
@@ -348,7 +352,10 @@ Public Class MRUMenu
          ' Numbering starts at 1, matching the menu labels.
          Dim text As String = String.Concat(numb.ToString("#"), " ", x.Name)
          ' Each label is measured so the form can be widened to the longest one.
-         Dim newWidth As Integer = CInt(_frm.CreateGraphics().MeasureString(text, _listbox.Font).Width)
+         Dim newWidth As Integer
+         Using g As Drawing.Graphics = _frm.CreateGraphics()
+            newWidth = CInt(g.MeasureString(text, _listbox.Font).Width)
+         End Using
          If newWidth > maxWidth Then
             maxWidth = newWidth
          End If
@@ -388,24 +395,24 @@ Public Class MRUMenu
          Dim startPathArray As String() = startPath.Split("\")
          'first directory:
          If filePathArray(0) <> startPathArray(0) Then 'different drives, no relative path
-            Return result
+            Return filePath
          End If
          'find first difference in startPath & filepath
          Dim i As Integer
-         For i = 1 To Math.Max(filePathArray.Length, startPathArray.Length) - 1
+         For i = 1 To Math.Min(filePathArray.Length, startPathArray.Length) - 1
             If filePathArray(i) <> startPathArray(i) Then
                Exit For
             End If
          Next
          'prepend appropriate number of ..\ to relative path
-         For n As Integer = 1 To (startPathArray.Length - (i + 1))
+         For n As Integer = 1 To (startPathArray.Length - i)
             result += "..\"
          Next
          result += String.Join("\", filePathArray, i, filePathArray.Length - i)
       Else
          ' The stored relative path is joined to the program folder, and GetFullPath collapses any
          ' "..\" segments.
-         result = IO.Path.GetFullPath(IO.Path.Combine(startPath, ".\" + filePath))
+         result = IO.Path.GetFullPath(IO.Path.Combine(startPath, filePath))
       End If
       Return result
    End Function
