@@ -14,6 +14,9 @@ Public Class ClsCrypt
         If keye.Length > 0 Then
             keyencdec = keye.Substring(0, Math.Min(4, keye.Length))
         End If
+        If keyencdec Is Nothing Then
+            Throw New ArgumentException("A password is required.", NameOf(keye))
+        End If
         file = msg
         key = keyEncDecfun(keyencdec)
         enc = checkprime(key)
