@@ -43,7 +43,7 @@ Public Class CustomizeToolStrip
     Public Function ShowDialog() As String
         Dim ReturnString = ""
 
-        Dim FrmCustomizeDialog As New FrmCustomizeDialog
+        Using FrmCustomizeDialog As New FrmCustomizeDialog
         If DefaultSetting = "" Then
             FrmCustomizeDialog.BTN_Restore.Visible = False
         End If
@@ -218,6 +218,7 @@ Public Class CustomizeToolStrip
         ElseIf DialogeResult = Windows.Forms.DialogResult.Cancel Then
             Return ReturnSettingString
         End If
+        End Using
         Return ReturnString
     End Function
 
