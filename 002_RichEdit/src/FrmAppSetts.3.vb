@@ -55,6 +55,7 @@ Partial Public Class FrmAppSetts
         ' deny-only, so IsInRole returns False unless the process is elevated.
         Dim p As New WindowsPrincipal(currentWi)
         Dim Admin As Boolean = p.IsInRole(WindowsBuiltInRole.Administrator)
+        currentWi.Dispose()
         ' Only the run-command option is gated. Explorer integration stays enabled whatever the
         ' rights.
         If Admin = True Then
@@ -129,7 +130,7 @@ Partial Public Class FrmAppSetts
             RB_Top.Text = "Top"
             RB_Bottom.Text = "Bottom"
             RB_ExplorereIntegration.Text = "Allow RichEdit to integrate itself in explorer's context menu (create IME File Mime Types and register its *pertinent* Dll)"
-            RB_RegisterRunCmd.Text = "Allow RichEdit to integrate itself in explorer's context menu (create IME File Mime Types and register its *pertinent* Dll)"
+            RB_RegisterRunCmd.Text = "Allow RichEdit to be launched from explorer's context menu (create an entry for the default run command in the registry)"
             ' The blank line separates the requirement from the instruction to restart elevated.
             LBL_Admin.Text = "Registering a dll needs administrator priveledges! " & vbNewLine & vbNewLine & _
             "You seem to be running this process without elevating Richedit's priveledges! " & vbNewLine & "Please run richedit as administrator to access this feature."
