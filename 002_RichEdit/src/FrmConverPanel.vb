@@ -13,7 +13,7 @@ Public Class FrmConverPanel
             Dim StrResult As New StringBuilder
             Dim Offset, Pos, Dimm As Integer
             For Each ch As Char In Value
-                If Not Char.IsLetter(ch) Then
+                If Not ((ch >= "A"c AndAlso ch <= "Z"c) OrElse (ch >= "a"c AndAlso ch <= "z"c)) Then
                     StrResult.Append(ch)
                 Else
                     ' Char.IsUpper gives True, which VB turns into -1, so the base is 97 ('a') for
