@@ -18,7 +18,7 @@ Public Class FrmFolderLock
             File.SetAccessControl(TextBox1.Text, fs)
 
             If FrmMain.EnglishdefaultToolStripMenuItem.Checked = True Then
-                MsgBox("Dossier protégé.", MsgBoxStyle.Information, "Réussite")
+                MsgBox("Folder protected.", MsgBoxStyle.Information, "Success")
             ElseIf FrmMain.ArabicToolStripMenuItem.Checked = True Then
             MsgBox("تم حماية المجلد بنجاح.", MsgBoxStyle.Information, "ناجح")
             End If
@@ -43,7 +43,7 @@ Public Class FrmFolderLock
             File.SetAccessControl(TextBox1.Text, fs)
 
             If FrmMain.EnglishdefaultToolStripMenuItem.Checked = True Then
-                MsgBox("Dossier déprotégé.", MsgBoxStyle.Information, "Réussite")
+                MsgBox("Folder unprotected.", MsgBoxStyle.Information, "Success")
             ElseIf FrmMain.ArabicToolStripMenuItem.Checked = True Then
                 MsgBox("تم التراجع عن حماية المجلد بنجاح.", MsgBoxStyle.Information, "ناجح")
             End If
