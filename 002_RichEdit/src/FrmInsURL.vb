@@ -21,7 +21,7 @@ Public Class FrmInsURL
         If Me.RB_AppendExisting.Checked = True Then
             ' The first control on the selected tab is taken to be its RichTextBox, and the CType
             ' cast throws if it is anything else.
-            CType(CType(FrmMain.TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).AppendText("<a href=" & Me.ComboBox2.SelectedItem & Me.TextBox2.Text & Me.ComboBox1.Text)
+            CType(CType(FrmMain.TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).AppendText(Me.ComboBox2.SelectedItem & Me.TextBox2.Text & Me.ComboBox1.Text)
         Else
             If Me.RB_InsertAtCursor.Checked = True Then
                 Dim temp As Object

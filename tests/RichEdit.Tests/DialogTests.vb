@@ -128,7 +128,7 @@ Public Class DialogTests
                          f.CB_CloseAfter.Checked = True
                          f.BTN_Insert.PerformClick()
                      End Sub)
-                     Assert.EndsWith("b<a href=" & prefix & "x.net", doc.Text)
+                     Assert.EndsWith("b" & prefix & "x.net", doc.Text)
                      Assert.Contains("Append To Existing=True", File.ReadAllText(Ui.Setting("Settings/RichEdit2.ini")))
                  End Sub)
     End Sub
