@@ -17,7 +17,7 @@ Partial Public Class FrmMain
                     For Each filepath As String In filesarray
                         If IsFileTooLargeTXT(filepath) Then
                             MsgBox("File is too large", MsgBoxStyle.Exclamation)
-                            Exit Sub
+                            Continue For
                         End If
                         If filepath <> "" Then
                             OpenTabUNI(filepath)
@@ -39,6 +39,7 @@ Partial Public Class FrmMain
 
             End Using
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     Public Sub OpenTabUNI(ByVal path As String)
@@ -327,9 +328,9 @@ Partial Public Class FrmMain
         Dim T2 As String
         Dim Output() As String
         t = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text()
-        T2 = t
+        T2 = Trim(t)
         Output = T2.Split(" "c)
-        t = String.Join("", Output)
+        t = String.Join(" ", Output)
 
 
         CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text = t

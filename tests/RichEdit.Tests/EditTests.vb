@@ -92,7 +92,7 @@ Public Class EditTests
                      Dim n = Environment.NewLine
                      Assert.Equal("a" & n & "b", Apply(main.ITEM_TrimLeadingSpaces, "  a" & n & "  b"))
                      Assert.Equal("a" & n & "b", Apply(main.ITEM_TrimTrailingSpaces, "a  " & n & "b  "))
-                     Assert.Equal("ab", Apply(main.ITEM_TrimLeadingAndTrailingSpaces, " a b "))
+                     Assert.Equal("a b", Apply(main.ITEM_TrimLeadingAndTrailingSpaces, " a b "))
                      Assert.Equal("a b", Apply(main.ITEM_EOLToSpace, "a" & vbCrLf & "b"))
                      Assert.Equal("a b", Apply(main.ITEM_TABToSpace, "a" & vbTab & "b"))
                      Assert.Equal("a" & vbTab & "b", Apply(main.ITEM_SpaceToTAB, "a b"))
