@@ -171,11 +171,15 @@ Partial Public Class FrmMain
                 DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).Paste()
             End If
             OpenFileDialog1.Dispose()
-            ' Image.FromFile keeps the file locked until the image is disposed. The disposal only
-            ' runs after a successful paste, and any failure exits silently.
-            img.Dispose()
+            ' Image.FromFile keeps the file locked until the image is disposed. The Finally block
+            ' disposes it whether or not the paste succeeds, and any failure is reported.
         Catch ex As Exception
+            MessageBox.Show(ex.Message, uiMSG, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
+        Finally
+            If img IsNot Nothing Then
+                img.Dispose()
+            End If
         End Try
     End Sub
 
@@ -216,7 +220,7 @@ Partial Public Class FrmMain
 
     Private Sub SpellCheckToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ITEM_SpellCheck.Click
         Try
-            Dim apppath As String = Application.StartupPath.Replace("\", "")
+            Dim apppath As String = Application.StartupPath
             WordDictionary1.DictionaryFolder = apppath
             ' This name must match the file checked on the next line, or the dictionary and the
             ' check disagree.

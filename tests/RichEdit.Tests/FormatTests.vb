@@ -202,7 +202,7 @@ Public Class FormatTests
                  End Sub)
     End Sub
 
-    ''' <summary>The picture goes in through the clipboard, which under Mono takes no image, so the document stays as it is.</summary>
+    ''' <summary>The picture goes in through the clipboard, which under Mono takes no image, so the document stays as it is; a file that is no image is reported.</summary>
     <Fact>
     Public Sub ImageIsReadFromTheChosenFileAndAFileThatIsNoImageIsSkipped()
         WithMain(Sub()
@@ -218,8 +218,9 @@ Public Class FormatTests
                          For Each name In {bad, png}
                              Clipboard.SetText("kept")
                              AnswerFile(name)
-                             main.ITEM_Image.PerformClick()
+                             Dim said = AnswerMessages(AddressOf main.ITEM_Image.PerformClick)
                              Assert.Equal(name = bad, Clipboard.ContainsText())
+                             Assert.Equal(name = bad, said.Count = 1)
                          Next
                          Assert.Equal("ab", box.Text)
                      Finally
