@@ -35,8 +35,9 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub FontToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_Font.Click
-        FontDialog1.ShowDialog()
-        CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).Font = FontDialog1.Font
+        If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            CType(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).Font = FontDialog1.Font
+        End If
     End Sub
 
     Private Sub BulletStyleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_BulletStyle.Click
@@ -119,6 +120,7 @@ Partial Public Class FrmMain
             ITEM_FullScreen.Checked = False
             TBAR_FullScreen.Checked = False
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+            Me.TopMost = ITEM_TopMost.Checked
             ' Leaving full screen restores a fixed 551x365 size, not the size from before. For a
             ' 1920x1040 working area, Left = CInt(1369 / 2) = 684 (684.5 rounds to even) and Top =
             ' CInt(675 / 2) = 338. CenterToScreen then positions the window again.
