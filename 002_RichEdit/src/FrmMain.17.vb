@@ -11,7 +11,7 @@ Partial Public Class FrmMain
     Private Sub CheckForUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_CheckUpdates.Click
         Dim HTML As String
         Dim CurrentVersion As String
-        Dim reader As StreamReader
+        Dim reader As StreamReader = Nothing
         Dim Result As DialogResult
         Dim POP As String = Nothing
         ' POP stays Nothing when no language item is checked.
@@ -26,7 +26,7 @@ Partial Public Class FrmMain
         ' an unreachable server ends in the Catch below.
         If My.Computer.Network.IsAvailable = True Then
             Dim webReq As HttpWebRequest
-            Dim webResp As HttpWebResponse
+            Dim webResp As HttpWebResponse = Nothing
             Me.Cursor = Cursors.WaitCursor
             Try
                 Dim UpdateAddress As String = INIRead(Application.StartupPath & "\program.ini", "Program", "UpdateAddress", "https://updates.example/")
@@ -61,10 +61,13 @@ Partial Public Class FrmMain
 
                 End If
             Catch ex As Exception
-                ' Every failure to fetch or read the page ends here silently; the cursor is reset
-                ' so it does not stay on the wait cursor.
+                ' Every failure to fetch or read the page ends here and is shown to the user; the
+                ' cursor is reset so it does not stay on the wait cursor.
                 Me.Cursor = Cursors.Default
-
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Update")
+            Finally
+                If reader IsNot Nothing Then reader.Close()
+                If webResp IsNot Nothing Then webResp.Close()
             End Try
         Else
             If EnglishdefaultToolStripMenuItem.Checked = True Then
@@ -193,9 +196,9 @@ Partial Public Class FrmMain
 
     Private Sub RTB_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CITEM_CloseAllTabsButThis.Click
         For Each x As cTabPage In TabControl1.TabPages.Cast(Of cTabPage)().ToList()
-            ' Compares titles rather than references, so any other tab whose title equals the
-            ' selected tab's title is also kept open.
-            If x.Text <> TabControl1.SelectedTab.Text Then x.Close()
+            ' Compares by reference, so exactly the selected tab stays open, even if other tabs
+            ' share its title.
+            If x IsNot TabControl1.SelectedTab Then x.Close()
         Next
     End Sub
     Private Sub RAT_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CITEM_CloseAllTabs.Click
@@ -334,9 +337,9 @@ Partial Public Class FrmMain
         Try
 
 
-            ' SelectionFont is Nothing when the selection spans more than one font. The exception
-            ' then jumps to the Catch, and every update below, including the selection-length
-            ' block, keeps its previous state.
+            ' SelectionFont is Nothing when the selection spans more than one font. The font
+            ' buttons then keep their previous state, and the selection-length block still runs.
+            If CType(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionFont IsNot Nothing Then
             If CType(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionFont.Bold = True Then
                 TBAR_Bold.Checked = True
             Else
@@ -359,6 +362,7 @@ Partial Public Class FrmMain
                 Me.TBAR_Strikeout.Checked = True
             Else
                 Me.TBAR_Strikeout.Checked = False
+            End If
             End If
 
 
