@@ -167,14 +167,14 @@ Partial Public Class FrmMain
     End Function
 
     ''' <summary>
-    ''' EndsWith is case-sensitive here, so ".RTF" matches neither branch. Any other extension or an
-    ''' empty path leaves the format unchanged.
+    ''' The extension is matched without regard to case, so ".RTF" counts as rich text. Any other
+    ''' extension or an empty path leaves the format unchanged.
     ''' </summary>
     Sub AutoChangeFileExt()
 
-        If FrmFIN.TextBox1.Text.EndsWith(".rtf") Then
+        If FrmFIN.TextBox1.Text.EndsWith(".rtf", StringComparison.OrdinalIgnoreCase) Then
             ITEM_RichText.PerformClick()
-        ElseIf FrmFIN.TextBox1.Text.EndsWith(".txt") Then
+        ElseIf FrmFIN.TextBox1.Text.EndsWith(".txt", StringComparison.OrdinalIgnoreCase) Then
             ITEM_PlainText.PerformClick()
         ElseIf FrmFIN.TextBox1.Text = Nothing Then
             Return
@@ -396,8 +396,7 @@ Partial Public Class FrmMain
     Private Sub CITEM_TabColor_Click(sender As Object, e As EventArgs) Handles CITEM_TabColor.Click
         Dim clrDialog As New ColorDialog()
         clrDialog.FullOpen = True
-        clrDialog.ShowDialog()
-        CType(TabControl1.SelectedTab, cTabPage).ForeColor = clrDialog.Color
+        If clrDialog.ShowDialog() = DialogResult.OK Then CType(TabControl1.SelectedTab, cTabPage).ForeColor = clrDialog.Color
         clrDialog.Dispose()
     End Sub
 
@@ -443,17 +442,14 @@ Partial Public Class FrmMain
                     ' a cTabPage throws InvalidCastException here.
                     tab = TabControl1.TabPages(ntab)
                     If tab Is Nothing Then Continue For
-                    ' The selected tab's DocSaved gates the whole pass, so when it is False no tab
-                    ' is saved, including other tabs whose own DocSaved is True.
-                    If CType(TabControl1.SelectedTab, cTabPage).DocSaved = True Then
-                        If tab.DocSaved = True Then
-                            If ITEM_RichText.Checked Then
-                                SaveTabRTF(tab)
-                            ElseIf ITEM_PlainText.Checked Then
-                                SaveTabTXT(tab)
-                            ElseIf ITEM_PlainTextUni.Checked Then
-                                SaveTabUNI(tab)
-                            End If
+                    ' Each tab is gated by its own DocSaved, whatever the selected tab's state.
+                    If tab.DocSaved = True Then
+                        If ITEM_RichText.Checked Then
+                            SaveTabRTF(tab)
+                        ElseIf ITEM_PlainText.Checked Then
+                            SaveTabTXT(tab)
+                        ElseIf ITEM_PlainTextUni.Checked Then
+                            SaveTabUNI(tab)
                         End If
                     End If
                 Next
