@@ -276,7 +276,7 @@ Partial Public Class FrmMain
         Me.ITEM_FirstTab.Text = "First Tab "
         Me.ITEM_SecondTab.Text = "Second Tab "
         Me.ITEM_ThirdTab.Text = "Third Tab "
-        Me.ITEM_FourthTab.Text = "Next Tab "
+        Me.ITEM_FourthTab.Text = "Fourth Tab "
         Me.ITEM_NextTab.Text = "Next Tab "
         Me.ITEM_PerviousTab.Text = "Pervious Tab "
 
