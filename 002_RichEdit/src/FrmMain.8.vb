@@ -62,9 +62,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub Spelling1_DoubledWord(ByVal sender As Object, ByVal e As NetSpell.SpellChecker.SpellingEventArgs) Handles Spelling1.DoubledWord
-        ' Assigning Text replaces the whole content with the checker's copy, so rich formatting in
-        ' this tab is not kept and the caret resets.
-        CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text = Spelling1.Text 'the "doubled" word was removed in the Spell check dialog
+        ' When the texts differ, assigning Text replaces the whole content with the checker's copy,
+        ' so rich formatting in this tab is not kept and the caret resets.
+        If CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text <> Spelling1.Text Then
+            CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text = Spelling1.Text 'the "doubled" word was removed in the Spell check dialog
+        End If
     End Sub
 
     Private Sub Spelling1_EndOfText(ByVal sender As Object, ByVal e As System.EventArgs) Handles Spelling1.EndOfText
@@ -95,6 +97,7 @@ Partial Public Class FrmMain
         ' must be wired by AddHandler.
         AddHandler NotifyIcon1.MouseClick, AddressOf NotifyIcon1_MouseClick
         AddHandler PrintDocument1.PrintPage, AddressOf PrintDocument1_PrintPage
+        AddHandler PrintDocument1.BeginPrint, AddressOf PrintDocument1_BeginPrint
         PrintDocument1.DocumentName = "Untitled"
         PageSetupDialog1.Document = PrintDocument1
         PageSetupDialog1.AllowMargins = True
@@ -145,8 +148,9 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub BackColorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ColorDialog1.ShowDialog()
-        CType(TabControl1.SelectedTab.Controls(0), RichTextBox).BackColor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            CType(TabControl1.SelectedTab.Controls(0), RichTextBox).BackColor = ColorDialog1.Color
+        End If
 
     End Sub
 
@@ -161,11 +165,23 @@ Partial Public Class FrmMain
     End Sub
 
 
+    Dim printCharIndex As Integer = 0
+
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+        printCharIndex = 0
+    End Sub
+
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
-        ' The whole text is drawn once at (100, 100) and HasMorePages is never set, so one page is
-        ' printed and text beyond it is clipped.
-        e.Graphics.DrawString(CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text, CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Font, Brushes.Blue, 100, 100)
+        ' Each page draws the text that fits from (100, 100) to the margin bounds, and
+        ' HasMorePages asks for another page while text remains.
+        Dim remaining As String = CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text.Substring(printCharIndex)
+        Dim area As New RectangleF(100, 100, e.MarginBounds.Right - 100, e.MarginBounds.Bottom - 100)
+        Dim charsFitted As Integer, linesFilled As Integer
+        e.Graphics.MeasureString(remaining, CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Font, area.Size, StringFormat.GenericDefault, charsFitted, linesFilled)
+        e.Graphics.DrawString(remaining.Substring(0, charsFitted), CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Font, Brushes.Blue, area, StringFormat.GenericDefault)
+        printCharIndex += charsFitted
+        e.HasMorePages = charsFitted > 0 AndAlso printCharIndex < CType(TabControl1.SelectedTab.Controls(0), RichTextBox).Text.Length
 
     End Sub
     Function printPreview()
@@ -183,6 +199,7 @@ Partial Public Class FrmMain
                 .Document = PrintDocument1
                 .ShowDialog()
             End If
+            .Dispose()
         End With
         Return 0
     End Function
@@ -277,17 +294,15 @@ Partial Public Class FrmMain
                     For y = 0 To Me.TabControl1.TabCount - 1
                         x = TabControl1.TabPages(y)
                         If Not x Is Nothing Then
-                            ' Every tab is skipped while the selected tab has DocSaved False,
-                            ' whatever the state of the other tabs.
-                            If CType(TabControl1.SelectedTab, cTabPage).DocSaved Then
-                                If x.DocSaved Then
-                                    If ITEM_RichText.Checked Then
-                                        SaveTabRTF(x)
-                                    ElseIf ITEM_PlainText.Checked Then
-                                        SaveTabTXT(x)
-                                    ElseIf ITEM_PlainTextUni.Checked Then
-                                        SaveTabUNI(x)
-                                    End If
+                            ' Tabs with DocSaved False are skipped, whatever the state of the
+                            ' other tabs.
+                            If x.DocSaved Then
+                                If ITEM_RichText.Checked Then
+                                    SaveTabRTF(x)
+                                ElseIf ITEM_PlainText.Checked Then
+                                    SaveTabTXT(x)
+                                ElseIf ITEM_PlainTextUni.Checked Then
+                                    SaveTabUNI(x)
                                 End If
                             End If
                         End If
@@ -307,8 +322,8 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub Notepad_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Any exception in this block is swallowed. e.Cancel then keeps its default False, so the
-        ' form still closes.
+        ' Any exception in this block is shown and e.Cancel is set to True, so the form stays
+        ' open.
         Try
             ' The MRU list and user settings are saved before the prompt, so they persist even if
             ' the user cancels the close.
@@ -376,7 +391,8 @@ Partial Public Class FrmMain
                 e.Cancel = False
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message.ToString, "Error")
+            e.Cancel = True
         End Try
     End Sub
 
