@@ -15,8 +15,10 @@ Public Class FrmOpenFromURL
         ' same warning and leaves the dialog open with the address kept.
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim NewWebClient As New System.Net.WebClient()
-            Dim html As String = NewWebClient.DownloadString(TextBox1.Text)
+            Dim html As String
+            Using NewWebClient As New System.Net.WebClient()
+                html = NewWebClient.DownloadString(TextBox1.Text)
+            End Using
             If CB_Append.Checked = True Then
                 ' Control 0 of the selected tab is taken to be its RichTextBox; the leading CrLf
                 ' starts the downloaded text on a new line.
@@ -29,6 +31,8 @@ Public Class FrmOpenFromURL
         Catch ex As Exception
             If FrmMain.EnglishdefaultToolStripMenuItem.Checked = True Then
                 MsgBox("Unable to download the file", MsgBoxStyle.Exclamation)
+            ElseIf FrmMain.TurkishToolStripMenuItem.Checked = True Then
+                MsgBox("Dosya indirilemedi", MsgBoxStyle.Exclamation)
             ElseIf FrmMain.ArabicToolStripMenuItem.Checked = True Then
                 MsgBox("فشل في تحميل الملف", MsgBoxStyle.Exclamation)
             End If
