@@ -162,7 +162,7 @@ Partial Class FrmUploadFTP
         'TB_Port
         '
         Me.TB_Port.Location = New System.Drawing.Point(10, 152)
-        Me.TB_Port.MaxLength = 4
+        Me.TB_Port.MaxLength = 5
         Me.TB_Port.Name = "TB_Port"
         Me.TB_Port.Size = New System.Drawing.Size(87, 21)
         Me.TB_Port.TabIndex = 9
