@@ -97,7 +97,7 @@ Public Class Funcs
         ' Searching starts just after the last match, for example at 11 after a match at 10. The
         ' loop ends at the first miss, which also shows the not-found message.
         termFound = FindText(targetPosition + 1, textToSearch, textToFind, matchCase)
-        If textToSearch.SelectedText = textToFind.Text Then
+        If String.Compare(textToSearch.SelectedText, textToFind.Text, Not matchCase) = 0 Then
           textToSearch.SelectedText = ReplacementText.Text
         Else
 
