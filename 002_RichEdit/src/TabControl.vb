@@ -23,6 +23,20 @@ Private Shared Function SendMessage(hwnd As IntPtr, msg As Int32,
 wParam As IntPtr, ByRef lParam As TCHITTESTINFO) As Int32
 End Function
 
+<DllImport("gdi32.dll")> _
+Private Shared Function DeleteObject(hObject As IntPtr) As Boolean
+End Function
+
+    Private _hFont As IntPtr = IntPtr.Zero
+
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If _hFont <> IntPtr.Zero Then
+            DeleteObject(_hFont)
+            _hFont = IntPtr.Zero
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
     <Flags()> _
     Private Enum TCHITTESTFLAGS
         TCHT_NOWHERE = 1
@@ -149,7 +163,10 @@ End Function
     Protected Overrides Sub OnFontChanged(e As EventArgs)
         MyBase.OnFontChanged(e)
         ' A nonzero lParam tells the control to redraw with the new font.
-        SendMessage(Handle, WM_SETFONT, Font.ToHfont(), New IntPtr(-1))
+        Dim oldFont As IntPtr = _hFont
+        _hFont = Font.ToHfont()
+        SendMessage(Handle, WM_SETFONT, _hFont, New IntPtr(-1))
+        If oldFont <> IntPtr.Zero Then DeleteObject(oldFont)
         SendMessage(Handle, WM_FONTCHANGE, IntPtr.Zero, IntPtr.Zero)
 
         UpdateStyles()
@@ -201,19 +218,19 @@ End Function
 
                     ' Returning here skips MyBase.WndProc, so the click is dropped entirely.
                     Exit Sub
-                ElseIf FrmMain.TabControl1.SelectedTab.Text.EndsWith("*") Then
+                ElseIf FrmMain.TabControl1.TabPages(HotTabIndex).Text.EndsWith("*") Then
                     Dim result As MsgBoxResult = MsgBox("Save file?", MsgBoxStyle.YesNo, "Close tab")
 
                     If result = MsgBoxResult.No Then
                         Exit Sub
                     ElseIf result = MsgBoxResult.Yes Then
-                        FrmMain.TabControl1.TabPages.RemoveAt(FrmMain.TabControl1.SelectedIndex)
+                        FrmMain.TabControl1.TabPages.RemoveAt(HotTabIndex)
                         FrmMain.TabControl1.SelectTab(FrmMain.TabControl1.TabPages.Count - 1)
 
                         I -= 1
                     End If
                 Else
-                    FrmMain.TabControl1.TabPages.RemoveAt(FrmMain.TabControl1.SelectedIndex)
+                    FrmMain.TabControl1.TabPages.RemoveAt(HotTabIndex)
                     FrmMain.TabControl1.SelectTab(FrmMain.TabControl1.TabPages.Count - 1)
 
                     I -= 1

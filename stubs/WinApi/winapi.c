@@ -1,6 +1,7 @@
-/* Stands in for the entry points of kernel32, user32, shell32 and uxtheme: built as libkernel32.so,
-   libuser32.so, libShell32.so and libuxtheme.so, it hands each call to the VB module of that name
-   in WinApi.dll beside it, through Mono's embedding API (the mono executable exports it). */
+/* Stands in for the entry points of kernel32, user32, shell32, uxtheme and gdi32: built as
+   libkernel32.so, libuser32.so, libShell32.so, libuxtheme.so and libgdi32.so, it hands each call to
+   the VB module of that name in WinApi.dll beside it, through Mono's embedding API (the mono
+   executable exports it). */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <limits.h>
@@ -84,4 +85,10 @@ int SetWindowTheme(void *hwnd, void *app, void *idlist)
 {
     void *a[] = { &hwnd, &app, &idlist };
     return call("UxTheme", "SetWindowTheme", 3, a);
+}
+
+int DeleteObject(void *obj)
+{
+    void *a[] = { &obj };
+    return call("Gdi32", "DeleteObject", 1, a);
 }
