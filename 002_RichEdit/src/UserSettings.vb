@@ -137,7 +137,7 @@ Public Class UserSettings
     ' Used to save user settings to program.ini
     ' ====================================================================================
     Public Shared Sub SaveUserSettings()
-        ' Any exception stops the remaining writes without notice. A failure here loses every
+        ' Any exception stops the remaining writes and is reported. A failure here loses every
         ' later key, including the signature, document format, font and window bounds.
         Try
             ' Toolbar properties
@@ -213,7 +213,7 @@ Public Class UserSettings
                 FrmMain.INIWrite(FrmMain.App_Path() & "\INI.ini", "WindowSize", "Location.Y", FrmMain.Location.Y)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "program.ini", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 #End Region
