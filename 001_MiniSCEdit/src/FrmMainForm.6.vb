@@ -84,6 +84,8 @@ Partial Public Class FrmMainForm
         Dim result As DialogResult = MessageBox.Show("Are you sure you would like to exit? Any changes to the current document will not be saved", "Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If result = DialogResult.No Then
         ElseIf result = DialogResult.Yes Then
+            ' The changes are given up as the question says, so closing does not ask to save them.
+            FastColoredTextBox1.IsChanged = False
             Me.Close()
         End If
 
