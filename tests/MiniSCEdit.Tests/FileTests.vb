@@ -407,6 +407,12 @@ Public Class FileTests
                    Dialogs.Answer("No")
                    f.MenuItem12.PerformClick()
                    Assert.True(f.Visible)
+                   ' Closing asks to save a changed document: a save given up keeps the window and the text.
+                   f.FastColoredTextBox1.Text = "unsaved"
+                   AnswerFile(New String() {Nothing})
+                   AnswerMessages(AddressOf f.Close, "Yes")
+                   Assert.True(f.Visible)
+                   Assert.Equal("unsaved", f.FastColoredTextBox1.Text)
                End Sub)
         Dim info As New ProcessStartInfo("mono", "xunit.console.exe MiniSCEdit.Tests.dll -noappdomain -noshadow -method MiniSCEdit.Tests.FileTests.ExitAsksAndEndsTheProgram") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Application.StartupPath}
         info.EnvironmentVariables("SCE_EXIT_FILE") = NewFile(NewFolder(), "last.txt", "x")
