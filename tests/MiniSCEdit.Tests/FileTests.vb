@@ -471,13 +471,16 @@ Public Class FileTests
         Ui.Run(Sub()
                    Dim dir As String = NewFolder()
                    Dim file As String = NewFile(dir, "arg.txt", "from the command line")
-                   CommandLine(file)
+                   ' An extension in upper case is known too, and the files after it still open.
+                   Dim upper As String = NewFile(dir, "UP.TXT", "upper")
+                   CommandLine(upper, file)
                    Dim f As FrmMainForm = Nothing
                    Try
                        f = Ui.Start()
                        Assert.Equal("from the command line", f.FastColoredTextBox1.Text)
                        Assert.EndsWith("arg.txt - Mini SC Edit", f.Text)
                        Assert.Equal(file, f.MenuItem127.MenuItems(0).Tag)
+                       Assert.Equal(upper, f.MenuItem127.MenuItems(1).Tag)
                    Finally
                        CommandLine()
                        If f IsNot Nothing Then Ui.Close(f)
