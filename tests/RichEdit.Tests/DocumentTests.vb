@@ -440,6 +440,8 @@ Public Class DocumentTests
                      main.INIWrite(sett, "AutosaveAllOpenFiles", "AutosaveAllOpenFiles", "True")
                      text(1, "a1")
                      text(2, "b1")
+                     ' The shown tab has no file yet: the others are written all the same.
+                     main.TabControl1.SelectedIndex = 0
                      main.AutoSaveTMR.Interval = 100
                      main.AutoSaveTMR.Start()
                      Ui.Wait(400)
@@ -447,6 +449,7 @@ Public Class DocumentTests
                      Assert.Equal("a1", File.ReadAllText(a).TrimEnd())
                      Assert.Equal("b1", File.ReadAllText(b).TrimEnd())
                      Assert.False(Tab(main, 1).DocChanged)
+                     main.TabControl1.SelectedIndex = 2
                      ' Losing focus, the current file only.
                      main.INIWrite(sett, "Settings", "AutosaveLoseFocus", "True")
                      main.INIWrite(sett, "AutosaveCurrentFile", "AutosaveCurrentFile", "True")
