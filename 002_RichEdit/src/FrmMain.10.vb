@@ -421,10 +421,9 @@ Partial Public Class FrmMain
             If CBool(INIRead(Application.StartupPath & "/options.ini", "MRU", "asktodelete", "True")) = True Then
                 Dim extension As String = System.IO.Path.GetExtension(mruPath)
 
-                ' GetExtension returns the extension with its leading dot, and Select Case
-                ' compares it with case, so ".RTF" falls through to Case Else and opens as plain
-                ' text.
-                Select Case extension
+                ' GetExtension returns the extension with its leading dot, matched here without
+                ' regard to case, so ".RTF" opens as rich text.
+                Select Case extension.ToLowerInvariant()
                     Case ".txt"
                         ITEM_PlainText.PerformClick()
                         OpenTabTXT(mruPath)

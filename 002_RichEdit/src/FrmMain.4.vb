@@ -17,9 +17,9 @@ Partial Public Class FrmMain
         ' one decides both. With no arguments, nothing changes.
         For Each stOpenFN As String In My.Application.CommandLineArgs
             Dim extension As String = Path.GetExtension(stOpenFN)
-            ' Strings are compared case-sensitively under the default Option Compare Binary, so
-            ' ".RTF" goes to Case Else. A name without an extension gives "" and lands there too.
-            Select Case extension
+            ' The extension is matched without regard to case, so ".RTF" counts as rich text. A
+            ' name without an extension gives "" and goes to Case Else.
+            Select Case extension.ToLowerInvariant()
                 Case ".rtb"
                     Me.ITEM_PlainText.PerformClick()
                     Me.Text = GetDoubleClickedFileName(stOpenFN) & " - RichEdit™"

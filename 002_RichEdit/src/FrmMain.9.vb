@@ -239,9 +239,9 @@ Partial Public Class FrmMain
 
             Dim ext As String = System.IO.Path.GetExtension(INIRead(Application.StartupPath & "\INI.ini", "Last-saved-document-path", "LSD-path"))
 
-            ' The extension picks the text mode. The match is case-sensitive, so ".RTF" falls to
-            ' Case Else and opens as plain text.
-            Select Case ext
+            ' The extension picks the text mode, matched without regard to case, so ".RTF" opens
+            ' as rich text.
+            Select Case ext.ToLowerInvariant()
                 Case ".log"
                     ' PerformClick runs the menu item's own click handling, so the text mode is
                     ' switched before the file is opened.
