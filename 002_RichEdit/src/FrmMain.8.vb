@@ -381,7 +381,8 @@ Partial Public Class FrmMain
                             End If
                         End If
                     Next c
-                    e.Cancel = False
+                    ' A tab whose save failed or was given up is still changed: the form stays open.
+                    e.Cancel = x2.Any(Function(d) d.DocChanged)
                 ElseIf r = Windows.Forms.DialogResult.Cancel Then
                     e.Cancel = True
                 Else

@@ -239,6 +239,10 @@ Public Class DocumentTests
                                                                                                End Sub)
                      Assert.Equal(1, listed)
                      Assert.Equal({True}, cancelled)
+                     ' Yes with the Save As given up keeps the window too.
+                     AnswerFile(New String() {Nothing})
+                     WithDialog(Of RichEdit.FrmSaveOnClose)(AddressOf main.ITEM_Exit.PerformClick, Sub(f) f.BTN_Yes.PerformClick())
+                     Assert.Equal({True, True}, cancelled)
                      ' Save and exit of a document without a file asks for a name; cancelled, nothing is written.
                      AnswerFile(New String() {Nothing})
                      main.ITEM_SaveAndExit.PerformClick()
