@@ -388,14 +388,18 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ''' <summary>Exit ends the whole process, so Yes is answered in a second run of this test (SCE_EXIT_CHILD set) whose end is watched from here.</summary>
+    ''' <summary>Yes is answered in a second run of this test (SCE_EXIT_FILE set), so a program that ended at once would be seen from here; the window closes through its closing handler, which keeps the recent list.</summary>
     <Fact>
     Public Sub ExitAsksAndEndsTheProgram()
-        If Environment.GetEnvironmentVariable("SCE_EXIT_CHILD") = "1" Then
+        Dim file As String = Environment.GetEnvironmentVariable("SCE_EXIT_FILE")
+        If file IsNot Nothing Then
             Ui.Run(Sub()
                        Dim child As FrmMainForm = Ui.Start()
+                       OpenByMenu(child, file)
                        Dialogs.Answer("Yes")
                        child.MenuItem12.PerformClick()
+                       Assert.True(child.IsDisposed)
+                       Assert.Contains(file, IO.File.ReadAllText(Path.Combine(Application.StartupPath, "SCE_Recent Files.xml")))
                    End Sub)
             Return
         End If
@@ -403,15 +407,21 @@ Public Class FileTests
                    Dialogs.Answer("No")
                    f.MenuItem12.PerformClick()
                    Assert.True(f.Visible)
+                   ' Closing asks to save a changed document: a save given up keeps the window and the text.
+                   f.FastColoredTextBox1.Text = "unsaved"
+                   AnswerFile(New String() {Nothing})
+                   AnswerMessages(AddressOf f.Close, "Yes")
+                   Assert.True(f.Visible)
+                   Assert.Equal("unsaved", f.FastColoredTextBox1.Text)
                End Sub)
         Dim info As New ProcessStartInfo("mono", "xunit.console.exe MiniSCEdit.Tests.dll -noappdomain -noshadow -method MiniSCEdit.Tests.FileTests.ExitAsksAndEndsTheProgram") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Application.StartupPath}
-        info.EnvironmentVariables("SCE_EXIT_CHILD") = "1"
+        info.EnvironmentVariables("SCE_EXIT_FILE") = NewFile(NewFolder(), "last.txt", "x")
         Using p As Process = Process.Start(info)
             Dim output As String = p.StandardOutput.ReadToEnd()
             Assert.True(p.WaitForExit(60000))
             Assert.Equal(0, p.ExitCode)
             Assert.Contains("Starting:", output)
-            Assert.DoesNotContain("Total:", output)
+            Assert.Contains("Total: 1, Errors: 0, Failed: 0", output)
         End Using
     End Sub
 
@@ -428,12 +438,12 @@ Public Class FileTests
                    f.MenuItem141.PerformClick()
                    Assert.Equal(dir, Clipboard.GetText())
                    f.MenuItem133.PerformClick()
-                   Assert.StartsWith("{\rtf1", Clipboard.GetText())
-                   Assert.Contains("clip text", Clipboard.GetText())
+                   Assert.StartsWith("{\rtf1", Clipboard.GetText(TextDataFormat.Rtf))
+                   Assert.Contains("clip text", Clipboard.GetText(TextDataFormat.Rtf))
                    ' An untitled document has no path: the clipboard is left as it was.
                    f.MenuItem66.PerformClick()
                    f.MenuItem140.PerformClick()
-                   Assert.StartsWith("{\rtf1", Clipboard.GetText())
+                   Assert.StartsWith("{\rtf1", Clipboard.GetText(TextDataFormat.Rtf))
                End Sub)
     End Sub
 
@@ -461,13 +471,16 @@ Public Class FileTests
         Ui.Run(Sub()
                    Dim dir As String = NewFolder()
                    Dim file As String = NewFile(dir, "arg.txt", "from the command line")
-                   CommandLine(file)
+                   ' An extension in upper case is known too, and the files after it still open.
+                   Dim upper As String = NewFile(dir, "UP.TXT", "upper")
+                   CommandLine(upper, file)
                    Dim f As FrmMainForm = Nothing
                    Try
                        f = Ui.Start()
                        Assert.Equal("from the command line", f.FastColoredTextBox1.Text)
                        Assert.EndsWith("arg.txt - Mini SC Edit", f.Text)
                        Assert.Equal(file, f.MenuItem127.MenuItems(0).Tag)
+                       Assert.Equal(upper, f.MenuItem127.MenuItems(1).Tag)
                    Finally
                        CommandLine()
                        If f IsNot Nothing Then Ui.Close(f)

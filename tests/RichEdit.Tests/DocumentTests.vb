@@ -239,6 +239,10 @@ Public Class DocumentTests
                                                                                                End Sub)
                      Assert.Equal(1, listed)
                      Assert.Equal({True}, cancelled)
+                     ' Yes with the Save As given up keeps the window too.
+                     AnswerFile(New String() {Nothing})
+                     WithDialog(Of RichEdit.FrmSaveOnClose)(AddressOf main.ITEM_Exit.PerformClick, Sub(f) f.BTN_Yes.PerformClick())
+                     Assert.Equal({True, True}, cancelled)
                      ' Save and exit of a document without a file asks for a name; cancelled, nothing is written.
                      AnswerFile(New String() {Nothing})
                      main.ITEM_SaveAndExit.PerformClick()
@@ -440,6 +444,8 @@ Public Class DocumentTests
                      main.INIWrite(sett, "AutosaveAllOpenFiles", "AutosaveAllOpenFiles", "True")
                      text(1, "a1")
                      text(2, "b1")
+                     ' The shown tab has no file yet: the others are written all the same.
+                     main.TabControl1.SelectedIndex = 0
                      main.AutoSaveTMR.Interval = 100
                      main.AutoSaveTMR.Start()
                      Ui.Wait(400)
@@ -447,6 +453,7 @@ Public Class DocumentTests
                      Assert.Equal("a1", File.ReadAllText(a).TrimEnd())
                      Assert.Equal("b1", File.ReadAllText(b).TrimEnd())
                      Assert.False(Tab(main, 1).DocChanged)
+                     main.TabControl1.SelectedIndex = 2
                      ' Losing focus, the current file only.
                      main.INIWrite(sett, "Settings", "AutosaveLoseFocus", "True")
                      main.INIWrite(sett, "AutosaveCurrentFile", "AutosaveCurrentFile", "True")
