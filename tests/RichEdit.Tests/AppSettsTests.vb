@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports Microsoft.Win32
 
-''' <summary>Issue 12: the settings window's jobs (OK, Cancel, default headers, desktop shortcut, run command, Explorer).</summary>
+''' <summary>The settings window's jobs (OK, Cancel, default headers, desktop shortcut, run command, Explorer).</summary>
 Public Class AppSettsTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf
 

@@ -1,4 +1,4 @@
-''' <summary>Issue 12: each secondary form of RichEdit does its jobs from where the main window opens it.</summary>
+''' <summary>Each secondary form of RichEdit does its jobs from where the main window opens it.</summary>
 Public Class DialogTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf
 

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Issue 11: recent files, the file format, print, languages, exit, file jobs, the tab menu and strip and autosave, on the real main window with real files.</summary>
+''' <summary>Recent files, the file format, print, languages, exit, file jobs, the tab menu and strip and autosave, on the real main window with real files.</summary>
 Public Class DocumentTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf & "OneInstance=1" & vbCrLf
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance

@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-''' <summary>Issue 11: the Edit menu's jobs, each clicked on the real main window and read from the document or the clipboard.</summary>
+''' <summary>The Edit menu's jobs, each clicked on the real main window and read from the document or the clipboard.</summary>
 Public Class EditTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf & "OneInstance=1" & vbCrLf
     Private main As RichEdit.FrmMain

@@ -1,4 +1,4 @@
-''' <summary>Issue 11: the File menu's tab jobs, clicked on the real main window and read from its tabs.</summary>
+''' <summary>The File menu's tab jobs, clicked on the real main window and read from its tabs.</summary>
 Public Class FileTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf & "OneInstance=1" & vbCrLf
 

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Issue 11: the Edit menu's paragraph jobs, the Format menu, the format bar and the editor's links and line numbers, clicked on the real main window.</summary>
+''' <summary>The Edit menu's paragraph jobs, the Format menu, the format bar and the editor's links and line numbers, clicked on the real main window.</summary>
 Public Class FormatTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf & "OneInstance=1" & vbCrLf
     Private main As RichEdit.FrmMain

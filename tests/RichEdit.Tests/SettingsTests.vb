@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Issue 10: a choice made in the settings window or a menu is kept and comes back at the next start.</summary>
+''' <summary>A choice made in the settings window or a menu is kept and comes back at the next start.</summary>
 Public Class SettingsTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf
 

@@ -1,4 +1,4 @@
-''' <summary>Issue 9: RichEdit starts (with or without its welcome window), one copy at a time, and edits in tabs.</summary>
+''' <summary>RichEdit starts (with or without its welcome window), one copy at a time, and edits in tabs.</summary>
 Public Class StartTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf
 

@@ -1,4 +1,4 @@
-''' <summary>Issue 11: the Clips, View, Window, More and Help menus' jobs, clicked on the real main window.</summary>
+''' <summary>The Clips, View, Window, More and Help menus' jobs, clicked on the real main window.</summary>
 Public Class ViewTests
     Private Const NoWelcome As String = "[Program]" & vbCrLf & "ShowWelcome=True" & vbCrLf
 
