@@ -21,7 +21,7 @@ Public Class FrmInsURL
         If Me.RB_AppendExisting.Checked = True Then
             ' The first control on the selected tab is taken to be its RichTextBox, and the CType
             ' cast throws if it is anything else.
-            CType(CType(FrmMain.TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).AppendText(Me.ComboBox2.SelectedItem & Me.TextBox2.Text & Me.ComboBox1.Text)
+            CType(FrmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).AppendText(Me.ComboBox2.SelectedItem & Me.TextBox2.Text & Me.ComboBox1.Text)
         Else
             If Me.RB_InsertAtCursor.Checked = True Then
                 Dim temp As Object
@@ -29,8 +29,8 @@ Public Class FrmInsURL
                 temp = Me.ComboBox2.SelectedItem & Me.TextBox2.Text & Me.ComboBox1.Text
                 ' Collapsing the selection first makes SelectedText insert at the caret instead of
                 ' replacing whatever text is selected.
-                CType(CType(FrmMain.TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SelectionLength = 0
-                CType(CType(FrmMain.TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SelectedText = temp
+                CType(FrmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionLength = 0
+                CType(FrmMain.TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = temp
             End If
         End If
 

@@ -165,21 +165,21 @@ Partial Public Class FrmMain
                     fname = sfDialog.FileName
                     ' Each tab's Controls(0) is taken as its RichTextBox. With no tab selected,
                     ' SelectedTab is Nothing and the Catch shows the not-saved warning.
-                    DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SaveFile(fname, RichTextBoxStreamType.RichText)
+                    DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(fname, RichTextBoxStreamType.RichText)
                 End If
             ElseIf ITEM_PlainText.Checked = True Then
                 sfDialog.FileName = CopyAsTXT_FileName
                 sfDialog.Filter = CopyAsTXT_Filter
                 If sfDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     fname = sfDialog.FileName
-                    DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SaveFile(fname, RichTextBoxStreamType.PlainText)
+                    DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(fname, RichTextBoxStreamType.PlainText)
                 End If
             ElseIf ITEM_PlainTextUni.Checked = True Then
                 sfDialog.FileName = CopyAsUniTXT_FileName
                 sfDialog.Filter = CopyAsUniTXT_Filter
                 If sfDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     fname = sfDialog.FileName
-                    DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SaveFile(fname, RichTextBoxStreamType.UnicodePlainText)
+                    DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SaveFile(fname, RichTextBoxStreamType.UnicodePlainText)
                 End If
             End If
         Catch ex As Exception
@@ -194,10 +194,10 @@ Partial Public Class FrmMain
     Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_Print.Click
         Try
             ' Printing an empty document shows a hint instead of opening the preview.
-            If DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).Text = "" Then
+            If DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).Text = "" Then
                 If EnglishdefaultToolStripMenuItem.Checked Then MsgBox(Nocontent_Warning, MsgBoxStyle.Exclamation, ShowHint) Else If ArabicToolStripMenuItem.Checked Then MsgBox(Arabic_Nocontent_Warning, MsgBoxStyle.Exclamation, Arabic_ShowHint)
             Else
-                Dim rt As New PrintPreviewRichTextBox.RichTextBoxDocument(DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox))
+                Dim rt As New PrintPreviewRichTextBox.RichTextBoxDocument(DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox))
                 ' CBool throws on a stored value that is not a Boolean string. The joined header
                 ' is passed to String.Format with no arguments, so a brace in the stored text
                 ' throws FormatException. Both are reported by the Catch.
@@ -261,28 +261,28 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub UndoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_Undo.Click
-        DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).Undo()
+        DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).Undo()
     End Sub
 
     Private Sub RedoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_Redo.Click
-        DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).Redo()
+        DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).Redo()
     End Sub
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_Cut.Click
-        DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).Cut()
+        DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).Cut()
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_Copy.Click
-        DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).Copy()
+        DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).Copy()
     End Sub
 
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_Paste.Click
-        DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).Paste()
+        DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).Paste()
     End Sub
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_Delete.Click
         ' Assigning "" removes the selection. With nothing selected, the text is unchanged.
-        DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SelectedText = ""
+        DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = ""
     End Sub
 
 #Region "Advanced"
@@ -318,10 +318,10 @@ Partial Public Class FrmMain
             ' not the protection state of the current selection.
             If ITEM_ProtectSelectedText.Checked = False Then
                 ITEM_ProtectSelectedText.Checked = True
-                DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SelectionProtected = True
+                DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionProtected = True
             Else
                 ITEM_ProtectSelectedText.Checked = False
-                DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SelectionProtected = False
+                DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionProtected = False
             End If
         Catch ex As Exception
 
@@ -330,11 +330,11 @@ Partial Public Class FrmMain
 
     Private Sub CurrentFileNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITEM_CurrentFileName.Click
         Try
-            If DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Text, String).EndsWith(NoFileNamePath) Then
+            If TabControl1.SelectedTab.Text.EndsWith(NoFileNamePath) Then
                 ' TrimEnd removes the changed mark, its asterisk and the spaces before it.
-                My.Computer.Clipboard.SetText(DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Text, String).TrimEnd(New Char() {"*"c, " "c}))
+                My.Computer.Clipboard.SetText(TabControl1.SelectedTab.Text.TrimEnd(New Char() {"*"c, " "c}))
             Else
-                My.Computer.Clipboard.SetText(DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Text, String))
+                My.Computer.Clipboard.SetText(TabControl1.SelectedTab.Text)
             End If
         Catch ex As Exception
             If EnglishdefaultToolStripMenuItem.Checked Then MsgBox(Noopenedtab_Warning, MsgBoxStyle.Exclamation) Else If ArabicToolStripMenuItem.Checked Then MsgBox(Arabic_Noopenedtab_Warning, MsgBoxStyle.Exclamation)
@@ -373,12 +373,12 @@ Partial Public Class FrmMain
             ' SeparateEnter equals "false". With no selection, SelectedText is "" and nothing
             ' changes.
             If INIRead(Application.StartupPath & UserInformations, UserSeparateLines, Separte, "false") = SeparateEnter Then
-                DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SelectedText = DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SelectedText.Replace(SeparteE, SeparateSpace)
+                DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText.Replace(SeparteE, SeparateSpace)
             Else
                 ' The marker comes from the "Text" key and defaults to "[br]", so "a[br]b" becomes
                 ' "a" & SeparateSpace & "b". An empty stored marker makes String.Replace throw,
                 ' which is reported below.
-                DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SelectedText = DirectCast(DirectCast(TabControl1, TabControl).SelectedTab.Controls(0), RichTextBox).SelectedText.Replace(INIRead(Application.StartupPath & UserInformations, UserSeparateLines, "Text", "[br]"), SeparateSpace)
+                DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText = DirectCast(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectedText.Replace(INIRead(Application.StartupPath & UserInformations, UserSeparateLines, "Text", "[br]"), SeparateSpace)
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)

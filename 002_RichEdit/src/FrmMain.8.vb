@@ -392,7 +392,7 @@ Partial Public Class FrmMain
                 e.Cancel = False
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, "Error")
+            MessageBox.Show(ex.Message, "Error")
             e.Cancel = True
         End Try
     End Sub
@@ -442,7 +442,7 @@ Partial Public Class FrmMain
                 CType(TabControl1.SelectedTab.Controls(0), RichTextBox).SelectionFont = New Font(currentFont.FontFamily, currentFont.Size, newFontStyle)
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, "Error")
+            MessageBox.Show(ex.Message, "Error")
         End Try
     End Sub
 
