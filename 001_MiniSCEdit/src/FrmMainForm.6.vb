@@ -30,8 +30,8 @@ Partial Public Class FrmMainForm
     End Sub
 
     Private Sub MruError(ByVal ex As BrariLio.MRUMenu.MruException) Handles mruList.MruError
-        Dim temp As String = "Error: " & ex.ErrorType.ToString & Chr(13)
-        temp = temp & "Message: " & ex.message & Chr(13)
+        Dim temp As String = "Error: " & ex.ErrorType.ToString & vbCr
+        temp = temp & "Message: " & ex.message & vbCr
         temp = temp & "Inner Exception: " & ex.innerException
         MsgBox(temp, MsgBoxStyle.Critical, "Menu Error")
     End Sub

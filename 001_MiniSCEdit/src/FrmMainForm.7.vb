@@ -800,7 +800,7 @@ Partial Public Class FrmMainForm
             fol = System.IO.Path.GetDirectoryName(TabControl1.SelectedItem.Tag)
             Process.Start(fol)
         Catch Ex As Exception
-            MsgBox(Ex.Message, 48)
+            MsgBox(Ex.Message, MsgBoxStyle.Exclamation)
             Exit Sub
         End Try
     End Sub

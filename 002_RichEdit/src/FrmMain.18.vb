@@ -47,13 +47,13 @@ Partial Public Class FrmMain
                 Dim sizeKB = GetSizeKB(My.Forms.FrmFIN.TextBox1.Text)
                 Dim lSizeStr = String.Format("{0:0.00}", sizeKB) & " " & Chr(CInt(Math.Round((CDbl(1602) * CDbl(2) - 209 - CDbl(2900.6666666666665) + 1) / 6 + (CDbl(1.4695761589403975) * CDbl(379) * CDbl(1) / 138)))) & Chr(CInt(Math.Round((CDbl(5275) * CDbl(2) - 2 + 2 / 1 * 2 + (CDbl(2.090909090909091) * CDbl(3) * CDbl(3) / 3)))))
                 Dim info = My.Computer.FileSystem.GetFileInfo(My.Forms.FrmFIN.TextBox1.Text)
-                MsgBox("Name : " & info.Name & Chr(13) & Chr(10) &
-                       "Path and Name : " & My.Forms.FrmFIN.TextBox1.Text & Chr(13) & Chr(10) &
-                       "Folder : " & info.DirectoryName & Chr(13) & Chr(10) &
-                       "Create Date : " & info.CreationTime & Chr(13) & Chr(10) &
-                       "Last Modify Date : " & info.LastWriteTime & Chr(13) & Chr(10) &
-                       "Last Access Date : " & info.LastAccessTime & Chr(13) & Chr(10) &
-                       "Read Only : " & info.IsReadOnly & Chr(13) & Chr(10) & Chr(13) & Chr(10) &
+                MsgBox("Name : " & info.Name & vbCrLf &
+                       "Path and Name : " & My.Forms.FrmFIN.TextBox1.Text & vbCrLf &
+                       "Folder : " & info.DirectoryName & vbCrLf &
+                       "Create Date : " & info.CreationTime & vbCrLf &
+                       "Last Modify Date : " & info.LastWriteTime & vbCrLf &
+                       "Last Access Date : " & info.LastAccessTime & vbCrLf &
+                       "Read Only : " & info.IsReadOnly & vbCrLf & vbCrLf &
                        "File Size : " & lSizeStr & " (" & GetSizeByte(My.Forms.FrmFIN.TextBox1.Text) & Chr(CInt(Math.Round((CDbl(2810) * CDbl(1) - 116 + 1431.6666666666663 - 4099.6666666666661) / 2 + (CDbl(2.4999999999999964) * CDbl(97) * CDbl(0) / 51)))) &
                        ")" & Chr(13) & Chr(10) &
                        "Total Characters : " & DirectCast(TabControl1.SelectedTab.Controls.Item(0), RichTextBox).TextLength & Chr(13) & Chr(10) & Chr(13) & Chr(10) &
