@@ -16,8 +16,7 @@ Partial Public Class FrmMainForm
         If FastColoredTextBox1.IsChanged = True Then
             Dim result As DialogResult = MessageBox.Show("Do you want save " & TabControl1.SelectedItem.Title & " ?", "Save", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If result = DialogResult.Yes Then
-                Save(TabControl1.SelectedItem)
-                OpenMyFile(mruPath)
+                If Save(TabControl1.SelectedItem) Then OpenMyFile(mruPath)
             ElseIf result = DialogResult.No Then
                 OpenMyFile(mruPath)
 

@@ -170,7 +170,7 @@ Partial Public Class FrmMainForm
         If FastColoredTextBox1.IsChanged = True Then
             Dim result As DialogResult = MessageBox.Show("Do you want save " & TabControl1.SelectedItem.Title & " ?", "Save", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information)
             If result = Windows.Forms.DialogResult.Cancel Then Exit Sub
-            If result = Windows.Forms.DialogResult.Yes Then Save(TabControl1.SelectedItem)
+            If result = Windows.Forms.DialogResult.Yes AndAlso Not Save(TabControl1.SelectedItem) Then Exit Sub
         End If
         If ofd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             If OpenMyFile(ofd.FileName) Then mruList.AddItem(ofd.FileName)
@@ -560,10 +560,8 @@ Partial Public Class FrmMainForm
             MessageBox.Show("Do you want save " & TabControl1.SelectedItem.Title & " ?",
                             "Save", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information)
             If result = Windows.Forms.DialogResult.Yes Then
-                ' The result of Save is not checked. NewDoc runs even when the save dialog is
-                ' cancelled or the write fails, and the unsaved text is then cleared.
-                Save(TabControl1.SelectedItem)
-                NewDoc()
+                ' A save given up or failed keeps the text.
+                If Save(TabControl1.SelectedItem) Then NewDoc()
             Else
                 If result = Windows.Forms.DialogResult.Cancel Then
                     Exit Sub
@@ -728,8 +726,7 @@ Partial Public Class FrmMainForm
 
     ''' <summary>
     ''' There is one editor and one tab item. Closing the tab only resets that editor through
-    ''' NewDoc, and only Cancel keeps the tab open. As in the New command, NewDoc runs after Save
-    ''' whatever Save returns.
+    ''' NewDoc. Cancel, or a save given up or failed, keeps the tab open.
     ''' </summary>
     Private Sub TabControl1_TabStripItemClosing(ByVal e As FarsiLibrary.Win.TabStripItemClosingEventArgs) _
           Handles TabControl1.TabStripItemClosing
@@ -739,8 +736,7 @@ Partial Public Class FrmMainForm
                                                          "Save", MessageBoxButtons.YesNoCancel,
                                                          MessageBoxIcon.Question)
             If result = Windows.Forms.DialogResult.Yes Then
-                Save(e.Item)
-                NewDoc()
+                If Save(e.Item) Then NewDoc() Else e.Cancel = True
             Else
                 If result = Windows.Forms.DialogResult.Cancel Then
                     e.Cancel = True

@@ -124,14 +124,13 @@ Partial Public Class FrmMainForm
 	End Sub
 	''' <summary>
 	''' Cancel leaves the current document untouched. Yes saves the selected tab before NewDoc
-	''' runs.
+	''' runs; a save given up or failed leaves it untouched too.
 	''' </summary>
 	Private Sub MenuItem145_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem145.Click
 		If FastColoredTextBox1.IsChanged = True Then
 			Select Case MessageBox.Show(String.Concat("Do you want save ", TabControl1.SelectedItem.Title, " ?"), "Save", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
 				Case DialogResult.Yes
-					Save(TabControl1.SelectedItem)
-					NewDoc()
+					If Save(TabControl1.SelectedItem) Then NewDoc()
 				Case DialogResult.Cancel
 					Exit Sub
 				Case DialogResult.No

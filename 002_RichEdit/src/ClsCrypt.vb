@@ -27,7 +27,8 @@ Public Class ClsCrypt
 
         End While
         For cycle As Integer = 0 To file.Length - 1
-            cipher = Convert.ToInt64(file(cycle)) * key
+            ' Modulo 65536, so the product of any character still fits in a character.
+            cipher = CInt(Convert.ToInt64(file(cycle)) * key Mod 65536)
             encode = encode + (Convert.ToChar(cipher))
 
         Next
@@ -49,8 +50,14 @@ Public Class ClsCrypt
             enc = checkprime(key)
 
         End While
+        ' Multiplying by the key's inverse modulo 65536 undoes the multiplication; a product that
+        ' never wrapped comes back as it did by dividing.
+        Dim inverse As Long = 1
+        While inverse < 65536 AndAlso key * inverse Mod 65536 <> 1
+            inverse += 2
+        End While
         For cycle As Integer = 0 To enmsg.Length - 1
-            cipher = Convert.ToInt64(file(cycle)) / key
+            cipher = CInt(Convert.ToInt64(file(cycle)) * inverse Mod 65536)
             decode = decode + (Convert.ToChar(cipher))
 
         Next

@@ -110,10 +110,6 @@ Partial Public Class FrmAppSetts
         FrmMain.TBAR_SelFont.DisplayStyle = ToolStripItemDisplayStyle.Text
         FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Text", CStr(Me.RB_Text.Checked))
     End Sub
-    ''' <summary>
-    ''' Top and Bottom both write the Alignment key, so the stored value is the Checked state of
-    ''' whichever handler ran last.
-    ''' </summary>
     Private Sub RadioButton17_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Top.CheckedChanged
         FrmMain.RulerControl1.RulerAlignment = enumRulerAlignment.raTopOrLeft
         FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Top", CStr(Me.RB_Top.Checked))
@@ -123,10 +119,6 @@ Partial Public Class FrmAppSetts
         FrmMain.RulerControl1.RulerAlignment = enumRulerAlignment.raBottomOrRight
         FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Bottom", CStr(Me.RB_Bottom.Checked))
     End Sub
-    ''' <summary>
-    ''' All four unit buttons write the one ScaleMode key as True or False, so the key alone does
-    ''' not say which unit is chosen.
-    ''' </summary>
     Private Sub RadioButton15_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Points.CheckedChanged
         FrmMain.RulerControl1.ScaleMode = enumScaleMode.smPoints
         FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Points", CStr(Me.RB_Points.Checked))
@@ -147,9 +139,6 @@ Partial Public Class FrmAppSetts
         FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Inches2", CStr(Me.RB_Inches.Checked))
 
     End Sub
-    ''' <summary>
-    ''' All four border buttons share the BorderStyle key in the same way as the unit buttons.
-    ''' </summary>
     Private Sub RadioButton11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB_Etched.CheckedChanged
         FrmMain.RulerControl1.BorderStyle = System.Windows.Forms.Border3DStyle.Etched
         FrmMain.INIWrite(FrmMain.App_Path & IniSettingsFileName, "AppSettings", "Etched", CStr(Me.RB_Etched.Checked))

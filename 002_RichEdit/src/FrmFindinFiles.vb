@@ -81,10 +81,9 @@ Public Class FrmFindinFiles
 
             ' Process the files.
             For Each file_info As FileInfo In files
-                ' A file that matches more than one pattern is processed once per pattern, so it
-                ' can be listed more than once. The preset "*.fs" appears twice in the filter
-                ' list.
-                ProcessFile(lst, file_info, from_string, to_string)
+                ' A file that matches more than one pattern is processed once only, even where a
+                ' pattern repeats (the preset "*.fs" appears twice in the filter list).
+                If Not lst.Items.Contains(file_info.FullName) Then ProcessFile(lst, file_info, from_string, to_string)
             Next file_info
         Next pattern
 
@@ -106,7 +105,9 @@ Public Class FrmFindinFiles
             Else
                 ' See if the file contains the text.
                 Dim txt As String = System.IO.File.ReadAllText(file_info.FullName)
-                If txt.Contains(from_string) Then
+                ' A file holding NUL characters is binary (a word processor's .doc or .docx):
+                ' Replace All leaves it out rather than write it back as text.
+                If txt.Contains(from_string) AndAlso (to_string Is Nothing OrElse Not txt.Contains(vbNullChar)) Then
                     ' Add the file to the list.
                     lst.Items.Add(file_info.FullName)
 
@@ -174,6 +175,8 @@ Public Class FrmFindinFiles
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_FndNext.Click
         ' Nothing as the replacement makes this a read-only search.
         SearchForFiles2(lstFilePaths, cmbDir.Text, ComboBox1.Text, ComboBox2.Text, Nothing)
+        ' The list has changed, and Replace All needs at least one listed file.
+        ValidateInputs(Nothing, Nothing)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_Replace.Click
@@ -187,7 +190,8 @@ Public Class FrmFindinFiles
     End Sub
 
     Private Sub FrmFindinFiles_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Only the find and replace texts re-run ValidateInputs. Changing the filter does not.
+        ' The find and replace texts, and a search, re-run ValidateInputs. Changing the filter
+        ' does not.
         AddHandler ComboBox2.TextChanged, AddressOf ValidateInputs
         AddHandler ComboBox3.TextChanged, AddressOf ValidateInputs
 

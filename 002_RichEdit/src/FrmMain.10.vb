@@ -351,8 +351,8 @@ Partial Public Class FrmMain
         UpdateWindowList()
     End Sub
     ''' <summary>
-    ''' Lowercases the whole text, then uppercases the first character and any character that comes
-    ''' straight after ".", "!" or "?". For example "x!Y" becomes "X!Y".
+    ''' Lowercases the whole text, then uppercases the first character and the first character
+    ''' after ".", "!" or "?" and the spaces that follow it. For example "x! y" becomes "X! Y".
     ''' </summary>
     Public Function SentenceCase(ByVal strString As Char()) As String
         Dim bInSentence As Boolean
@@ -363,8 +363,8 @@ Partial Public Class FrmMain
                 strString(I) = CStr(strString(I)).ToUpper
             End If
             ' InStr returns 0 when the character is not one of ".!?", so the flag is set only
-            ' right after one of them.
-            If CStr(strString(I)) <> "" Then bInSentence = (InStr(".!?", CStr(strString(I))) <> 0)
+            ' right after one of them; a space leaves it as it is.
+            If CStr(strString(I)) <> " " Then bInSentence = (InStr(".!?", CStr(strString(I))) <> 0)
         Next I
         Return New String(strString)
     End Function

@@ -93,7 +93,8 @@ Public Class FrmUploadFTP
             End Using
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            ' Handed on, so RunWorkerCompleted sees the failure as e.Error and shows it.
+            Throw
         End Try
 
     End Sub
@@ -141,7 +142,7 @@ Public Class FrmUploadFTP
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         If Not e.Error Is Nothing Then
-            MsgBox(e.Error, MsgBoxStyle.Exclamation, "Error")
+            MsgBox(e.Error.Message, MsgBoxStyle.Exclamation, "Error")
 
             StatusBar1.Text = "Error  "
             TabControl1.TabPages(0).Enabled = True

@@ -221,14 +221,17 @@ End Function
                 ElseIf FrmMain.TabControl1.TabPages(HotTabIndex).Text.EndsWith("*") Then
                     Dim result As MsgBoxResult = MsgBox("Save file?", MsgBoxStyle.YesNo, "Close tab")
 
-                    If result = MsgBoxResult.No Then
-                        Exit Sub
-                    ElseIf result = MsgBoxResult.Yes Then
-                        FrmMain.TabControl1.TabPages.RemoveAt(HotTabIndex)
-                        FrmMain.TabControl1.SelectTab(FrmMain.TabControl1.TabPages.Count - 1)
-
-                        I -= 1
+                    ' Yes saves the tab as File > Save does; a save given up or failed keeps it.
+                    ' No closes it without saving.
+                    If result = MsgBoxResult.Yes Then
+                        FrmMain.TabControl1.SelectedIndex = HotTabIndex
+                        FrmMain.ITEM_CurrentFile.PerformClick()
+                        If DirectCast(FrmMain.TabControl1.SelectedTab, cTabPage).DocChanged Then Exit Sub
                     End If
+                    FrmMain.TabControl1.TabPages.RemoveAt(HotTabIndex)
+                    FrmMain.TabControl1.SelectTab(FrmMain.TabControl1.TabPages.Count - 1)
+
+                    I -= 1
                 Else
                     FrmMain.TabControl1.TabPages.RemoveAt(HotTabIndex)
                     FrmMain.TabControl1.SelectTab(FrmMain.TabControl1.TabPages.Count - 1)

@@ -179,7 +179,8 @@ Public Class cTabPage
         End Try
     End Sub
     ''' <summary>
-    ''' Prompts to save unsaved changes, then disposes the tab unless the user cancels.
+    ''' Prompts to save unsaved changes, then disposes the tab unless the user cancels or the save
+    ''' does not happen.
     ''' </summary>
     Public Sub Close()
         Dim abort As Boolean = False
@@ -222,9 +223,11 @@ Public Class cTabPage
                         FrmMain.SaveTabAsUNI(Me)
                     End If
                 End If
+                ' A save given up or failed leaves the text changed, and the tab stays.
+                abort = DocChanged
             End If
         End If
-        ' Only Cancel keeps the tab. Both Yes and No reach this point and dispose it.
+        ' Cancel, or Yes without a save, keeps the tab. No, and Yes with a save, dispose it.
         If abort = False Then
             Dispose()
         End If
@@ -267,6 +270,8 @@ Public Class cTabPage
                         FrmMain.SaveTabAsUNI(Me)
                     End If
                 End If
+                ' A save given up or failed leaves the text changed, and the tab stays.
+                abort = DocChanged
             End If
         End If
         If abort = False Then

@@ -800,7 +800,7 @@ Public Class EditingTests
                    f.MenuItem74.PerformClick()
                    Assert.True(f.MenuItem74.Checked)
                    Using k = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(key & "\command")
-                       Assert.EndsWith("Mini SC Edit.exe ""%1""", CStr(k.GetValue("")))
+                       Assert.Equal("""" & Path.Combine(Application.StartupPath, "Mini SC Edit.exe") & """ ""%1""", CStr(k.GetValue("")))
                    End Using
                    Assert.Equal("True", IniValue("GeneralSettings", "WindowsIntegration"))
                    f.MenuItem74.PerformClick()

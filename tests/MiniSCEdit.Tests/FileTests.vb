@@ -60,6 +60,10 @@ Public Class FileTests
                    Dialogs.Answer("Cancel")
                    f.MenuItem66.PerformClick()
                    Assert.Equal("draft", f.FastColoredTextBox1.Text)
+                   ' Yes with the save given up keeps the text.
+                   AnswerFile(New String() {Nothing})
+                   AnswerMessages(AddressOf f.MenuItem66.PerformClick, "Yes")
+                   Assert.Equal("draft", f.FastColoredTextBox1.Text)
                    Dialogs.Answer("No")
                    f.MenuItem66.PerformClick()
                    Assert.Equal("", f.FastColoredTextBox1.Text)
@@ -129,8 +133,10 @@ Public Class FileTests
         Dim second As String = NewFile(dir, "second.txt", "two"), third As String = NewFile(dir, "third.txt", "three")
         Ui.WithForm(Nothing, Sub(f)
                    f.FastColoredTextBox1.Text = "draft"
-                   ' Cancel keeps the document and shows no Open dialog: the answer armed here is taken by No's dialog.
-                   Dialogs.AnswerFile(second)
+                   ' Yes with the save given up, and Cancel, keep the document and show no Open dialog: the answers armed here are taken by the save dialog and No's dialog.
+                   Dialogs.AnswerFile(Nothing, second)
+                   AnswerMessages(AddressOf f.MenuItem23.PerformClick, "Yes")
+                   Assert.Equal("draft", f.FastColoredTextBox1.Text)
                    Assert.Equal({"Do you want save Untitled ?"}, AnswerMessages(AddressOf f.MenuItem23.PerformClick, "Cancel"))
                    Assert.Equal("draft", f.FastColoredTextBox1.Text)
                    AnswerMessages(AddressOf f.MenuItem23.PerformClick, "No")
@@ -225,6 +231,12 @@ Public Class FileTests
         Dim dir As String = NewFolder()
         Dim file As String = NewFile(dir, "note.txt", "kept")
         Ui.WithForm(Nothing, Sub(f)
+                   ' Yes with the save given up keeps the text.
+                   f.FastColoredTextBox1.Text = "draft"
+                   AnswerFile(New String() {Nothing})
+                   AnswerMessages(AddressOf f.MenuItem145.PerformClick, "Yes")
+                   Assert.Equal("draft", f.FastColoredTextBox1.Text)
+                   Dialogs.Answer("No")
                    OpenByMenu(f, file)
                    f.FastColoredTextBox1.Text = "changed"
                    Dialogs.Answer("Cancel")

@@ -250,24 +250,29 @@ Public Class DialogTests
                      File.WriteAllText(Path.Combine(dir, "a.txt"), "hello world")
                      File.WriteAllText(Path.Combine(dir, "sub", "b.txt"), "say hello")
                      File.WriteAllText(Path.Combine(dir, "c.txt"), "bye")
+                     ' A binary file (NUL characters, as in a .doc) is found but not rewritten.
+                     File.WriteAllText(Path.Combine(dir, "d.txt"), "hello" & vbNullChar)
                      Dim messages As New List(Of String)
                      Dim listed As String() = Nothing
                      WithDialog(Of RichEdit.FrmFindinFiles)(AddressOf main.ITEM_FindInFiles.PerformClick, Sub(f)
                          f.cmbDir.Text = Path.Combine(dir, "none")
-                         f.ComboBox1.Text = "*.txt"
+                         ' a.txt matches both patterns and is taken once.
+                         f.ComboBox1.Text = "*.txt;a.*"
                          f.ComboBox2.Text = "hello"
+                         f.ComboBox3.Text = "hi"
                          AnswerMessages(AddressOf f.BTN_FndNext.PerformClick, "OK", messages)
                          f.cmbDir.Text = dir
                          AnswerMessages(AddressOf f.BTN_FndNext.PerformClick, "OK", messages)
-                         f.ComboBox3.Text = "hi"
+                         Assert.True(f.BTN_Replace.Enabled)
                          AnswerMessages(AddressOf f.BTN_Replace.PerformClick, "OK", messages)
                          listed = f.lstFilePaths.Items.Cast(Of String)().ToArray()
                          f.BTN_Close.PerformClick()
                      End Sub)
                      Assert.Equal(3, messages.Count)
                      Assert.Contains("none", messages(0))
-                     Assert.Equal({"Found in 2 files!", "Replaced in 2 files!"}, messages.Skip(1))
+                     Assert.Equal({"Found in 3 files!", "Replaced in 2 files!"}, messages.Skip(1))
                      Assert.Equal(2, listed.Length)
+                     Assert.Equal("hello" & vbNullChar, File.ReadAllText(Path.Combine(dir, "d.txt")))
                      Assert.Equal("hi world", File.ReadAllText(Path.Combine(dir, "a.txt")))
                      Assert.Equal("say hi", File.ReadAllText(Path.Combine(dir, "sub", "b.txt")))
                      Assert.Equal("bye", File.ReadAllText(Path.Combine(dir, "c.txt")))
@@ -575,6 +580,22 @@ Public Class DialogTests
                          Assert.True(completed.Cancelled)
                          Assert.True(progress.Last() < 100)
                          Assert.True(f.TabPage1.Enabled)
+                         ' A refused login and a file that is gone end as errors, each shown once, not as a success.
+                         For Each failing In {({"wrong", small}), ({"secret", Path.Combine(dir, "gone.txt")})}
+                             completed = Nothing
+                             f.TB_Pass.Text = failing(0)
+                             f.TB_File.Text = failing(1)
+                             Dim said = AnswerMessages(Sub()
+                                                           f.BTN_Upload.PerformClick()
+                                                           For i As Integer = 1 To 200
+                                                               If completed IsNot Nothing Then Exit For
+                                                               Ui.Wait(100)
+                                                           Next
+                                                       End Sub)
+                             Assert.NotNull(completed.Error)
+                             Assert.Equal({completed.Error.Message}, said)
+                             Assert.Equal("Error  ", f.StatusBar1.Text)
+                         Next
                          f.Close()
                          Dim ini = File.ReadAllText(Ui.Setting("Config.ini"))
                          Assert.Contains("host=127.0.0.1", ini)

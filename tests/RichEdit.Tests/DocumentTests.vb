@@ -373,7 +373,12 @@ Public Class DocumentTests
                      ' Double-click closes the selected tab (its switch is a hidden-named INI key, FrmMain.19.vb:152; on by default).
                      main.ITEM_NewTab.PerformClick()
                      Dim extra = strip.SelectedTab
-                     Raise(strip, "OnDoubleClick", EventArgs.Empty)
+                     ' A changed tab: Yes with the Save As given up keeps it, No closes it.
+                     Ui.Editor(main).Text = "unsaved"
+                     AnswerFile(New String() {Nothing})
+                     AnswerMessages(Sub() Raise(strip, "OnDoubleClick", EventArgs.Empty), "Yes")
+                     Assert.Equal(4, strip.TabCount)
+                     AnswerMessages(Sub() Raise(strip, "OnDoubleClick", EventArgs.Empty), "No")
                      Assert.Equal(3, strip.TabCount)
                      Assert.DoesNotContain(extra, strip.TabPages.Cast(Of TabPage)())
                      strip.SelectedIndex = 1
@@ -408,6 +413,34 @@ Public Class DocumentTests
                      Assert.Equal({third, dragged}, {strip.TabPages(1), strip.TabPages(2)})
                      Assert.Equal(3, strip.TabCount)
                      Assert.Same(dragged, strip.SelectedTab)
+                 End Sub)
+    End Sub
+
+    ''' <summary>A tab's close button: a changed tab asks to save; Yes saves it first (a Save As given up keeps it), No closes it unsaved.</summary>
+    <Fact>
+    Public Sub CloseButtonAsksToSaveAChangedTab()
+        WithMain(Sub(main)
+                     Dim strip = main.TabControl1
+                     Dim saved = Doc("closed.rtf")
+                     Dim press = Sub()
+                                     Dim r = DirectCast(strip.GetType().GetMethod("GetCloseButtonRect", Flags).Invoke(strip, {1}), Rectangle)
+                                     Cursor.Position = strip.PointToScreen(Center(r))
+                                     Raise(strip, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, Center(r).X, Center(r).Y, 0))
+                                     strip.GetType().GetMethod("WndProc", Flags).Invoke(strip, {Message.Create(strip.Handle, &H201, IntPtr.Zero, IntPtr.Zero)})
+                                 End Sub
+                     main.ITEM_NewTab.PerformClick()
+                     Ui.Editor(main).Text = "first"
+                     AnswerFile(New String() {Nothing})
+                     AnswerMessages(press, "Yes")
+                     Assert.Equal(2, strip.TabCount)
+                     AnswerFile(saved)
+                     AnswerMessages(press, "Yes")
+                     Assert.Equal(1, strip.TabCount)
+                     Assert.Contains("first", File.ReadAllText(saved))
+                     main.ITEM_NewTab.PerformClick()
+                     Ui.Editor(main).Text = "second"
+                     AnswerMessages(press, "No")
+                     Assert.Equal(1, strip.TabCount)
                  End Sub)
     End Sub
 

@@ -108,7 +108,7 @@ Public Class EditTests
         WithMain(Sub()
                      Assert.Equal("HELLO world", Apply(main.ITEM_UpperCase, "hello world", 0, 5))
                      Assert.Equal("hello", Apply(main.ITEM_LowerCase, "HeLLo"))
-                     Assert.Equal("Hello world", Apply(main.ITEM_SentenceCase, "hello world"))
+                     Assert.Equal("Hello world. Again", Apply(main.ITEM_SentenceCase, "hello world. again"))
                      Assert.Equal("Hello World", Apply(main.ITEM_TitleCase, "hELLO world"))
                      Assert.Equal("hElLo", Apply(main.ITEM_InvertedCase, "hello"))
                      Assert.Equal("cba", Apply(main.ITEM_ReversedCase, "abc"))

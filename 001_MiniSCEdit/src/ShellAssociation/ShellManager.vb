@@ -54,7 +54,7 @@ Namespace ShellAssociation
             If registryKey Is Nothing Then
                 registryKey = Registry.CurrentUser.CreateSubKey([String].Format("Software\Classes\*\shell\{0}\command", className))
             End If
-            registryKey.SetValue(String.Empty, Path.Combine(ApplicationExecutionPath(), "Mini SC Edit.exe") & " ""%1""")
+            registryKey.SetValue(String.Empty, """" & Path.Combine(ApplicationExecutionPath(), "Mini SC Edit.exe") & """ ""%1""")
         End Sub
 
         ''' <summary>
